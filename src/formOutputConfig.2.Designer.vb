@@ -1,0 +1,53 @@
+Partial Class formOutputConfig
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents scrollGain As System.Windows.Forms.TrackBar
+    Friend WithEvents labelGain As System.Windows.Forms.Label
+    Friend WithEvents eqBar1_boost As System.Windows.Forms.TrackBar
+    Friend WithEvents groupEqualizer As System.Windows.Forms.GroupBox
+    Friend WithEvents eqBar7_boost As System.Windows.Forms.TrackBar
+    Friend WithEvents eqBar6_boost As System.Windows.Forms.TrackBar
+    Friend WithEvents eqBar3_boost As System.Windows.Forms.TrackBar
+    Friend WithEvents eqBar4_boost As System.Windows.Forms.TrackBar
+    Friend WithEvents eqBar2_boost As System.Windows.Forms.TrackBar
+    Friend WithEvents eqBar5_boost As System.Windows.Forms.TrackBar
+    Friend WithEvents eqBar7_QSlope As System.Windows.Forms.NumericUpDown
+    Friend WithEvents eqBar6_QSlope As System.Windows.Forms.NumericUpDown
+    Friend WithEvents eqBar5_QSlope As System.Windows.Forms.NumericUpDown
+    Friend WithEvents eqBar4_QSlope As System.Windows.Forms.NumericUpDown
+    Friend WithEvents eqBar3_QSlope As System.Windows.Forms.NumericUpDown
+    Friend WithEvents eqBar2_QSlope As System.Windows.Forms.NumericUpDown
+    Friend WithEvents eqBar1_QSlope As System.Windows.Forms.NumericUpDown
+    Friend WithEvents eqBar7_gain As System.Windows.Forms.NumericUpDown
+    Friend WithEvents eqBar6_gain As System.Windows.Forms.NumericUpDown
+    Friend WithEvents eqBar5_gain As System.Windows.Forms.NumericUpDown
+    Friend WithEvents eqBar4_gain As System.Windows.Forms.NumericUpDown
+    Friend WithEvents eqBar3_gain As System.Windows.Forms.NumericUpDown
+    Friend WithEvents eqBar2_gain As System.Windows.Forms.NumericUpDown
+    Friend WithEvents eqBar1_gain As System.Windows.Forms.NumericUpDown
+    Friend WithEvents eqBar7_freq As System.Windows.Forms.NumericUpDown
+    Friend WithEvents eqBar6_freq As System.Windows.Forms.NumericUpDown
+    Friend WithEvents eqBar5_freq As System.Windows.Forms.NumericUpDown
+    Friend WithEvents eqBar4_freq As System.Windows.Forms.NumericUpDown
+    Friend WithEvents eqBar3_freq As System.Windows.Forms.NumericUpDown
+    Friend WithEvents eqBar2_freq As System.Windows.Forms.NumericUpDown
+    Friend WithEvents eqBar1_freq As System.Windows.Forms.NumericUpDown
+    Friend WithEvents eqBar1_filterType As System.Windows.Forms.ComboBox
+    Friend WithEvents eqBar2_filterType As System.Windows.Forms.ComboBox
+    Friend WithEvents eqBar3_filterType As System.Windows.Forms.ComboBox
+    Friend WithEvents eqBar4_filterType As System.Windows.Forms.ComboBox
+    Friend WithEvents eqBar5_filterType As System.Windows.Forms.ComboBox
+    Friend WithEvents eqBar6_filterType As System.Windows.Forms.ComboBox
+    Friend WithEvents eqBar7_filterType As System.Windows.Forms.ComboBox
+    Friend WithEvents eqEnable As System.Windows.Forms.CheckBox
+    Friend WithEvents groupVolume As System.Windows.Forms.GroupBox
+    Friend WithEvents panelControlesEQ As System.Windows.Forms.Panel
+    Friend WithEvents groupLoudness As System.Windows.Forms.GroupBox
+    Friend WithEvents checkLoudnessEnable As System.Windows.Forms.CheckBox
+    Friend WithEvents groupHardClip As System.Windows.Forms.GroupBox
+    Friend WithEvents numHardClipLOW As System.Windows.Forms.NumericUpDown
+    Friend WithEvents numHardClipHI As System.Windows.Forms.NumericUpDown
+    Friend WithEvents labelLoudnessLevel As System.Windows.Forms.Label
+    Friend WithEvents scrollLoudnessLevel As System.Windows.Forms.TrackBar
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+End Class
