@@ -4,6 +4,12 @@ Public Class formAcsiDevices
 
     Private parentLoc As Point
 
+    Public Sub New(ByVal neo As MELDAREL.Device.NEO240EN, ByVal loc As Point)
+        InitializeComponent()
+        Me.neo = neo
+        parentLoc = loc
+    End Sub
+
     ' Variables
     Private Iniciado As Boolean
     ''' <summary>

@@ -6,6 +6,12 @@ Public Class formAdauTest
     Private Iniciado As Boolean
     Private Automatico As Boolean
     Private parentLoc As Point
+
+    Public Sub New(ByVal neo As MELDAREL.Device.NEO240EN, ByVal loc As Point)
+        InitializeComponent()
+        Me.neo = neo
+        parentLoc = loc
+    End Sub
     '------------------------------------------------------------------------------------------------
     Private Sub formLoad(sender As Object, e As EventArgs) Handles Me.Load
         Location = Point.Add(parentLoc, New Size(20, 40))

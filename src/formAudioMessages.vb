@@ -18,6 +18,12 @@ Public Class formAudioMessages
     Private clearTextTime As DateTime
 
     Private parentLoc As Point
+
+    Public Sub New(ByVal neo As MELDAREL.Device.NEO240EN, ByVal loc As Point)
+        InitializeComponent()
+        Me.neo = neo
+        parentLoc = loc
+    End Sub
     '******************************************
     '*       Form Events
     '******************************************

@@ -11,6 +11,12 @@ Public Class formCobranetConfig
     Private slotBundles As ArrayList
     Private parentLoc As Point
 
+    Public Sub New(ByVal neo As MELDAREL.Device.NEO240EN, ByVal loc As Point)
+        InitializeComponent()
+        Me.neo = neo
+        parentLoc = loc
+    End Sub
+
     Private Sub formLoad(sender As Object, e As EventArgs) Handles Me.Load
         'Ubicamos la pantalla debajo del padre
         Me.Location = Point.Add(parentLoc, New Size(20, 40))

@@ -5,6 +5,12 @@ Partial Public Class formETXCommTool
     Private WithEvents neo As MELDAREL.Device.NEO240EN
 
     Private parentLoc As Drawing.Point
+
+    Public Sub New(ByVal neo As MELDAREL.Device.NEO240EN, ByVal loc As Point)
+        InitializeComponent()
+        Me.neo = neo
+        parentLoc = loc
+    End Sub
     Dim Iniciado As Boolean
     Dim Automatico As Boolean
     Dim updateScreen As Boolean

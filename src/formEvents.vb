@@ -119,6 +119,12 @@ Partial Public Class formEvents
     ''' </summary>
     Private parentLoc As Point
 
+    Public Sub New(ByVal neo As MELDAREL.Device.NEO240EN, ByVal loc As Point)
+        InitializeComponent()
+        Me.neo = neo
+        parentLoc = loc
+    End Sub
+
     ''' <summary>
     ''' As a Const, this value is compiled into every place that reads it and cannot be changed at
     ''' run time.

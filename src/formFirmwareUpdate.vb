@@ -15,6 +15,12 @@ Public Class formFirmwareUpdate
     Private lastMessage As Date
     Private parentLoc As Point
 
+    Public Sub New(ByVal neo As MELDAREL.Device.NEO240EN, ByVal loc As Point)
+        InitializeComponent()
+        Me.neo = neo
+        parentLoc = loc
+    End Sub
+
     Private Sub formLoad(sender As Object, e As EventArgs) Handles Me.Load
         ' The form is placed 220 to the right of and 100 below parentLoc.
         Me.Location = Point.Add(parentLoc, New Size(220, 100))

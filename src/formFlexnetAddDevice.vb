@@ -4,6 +4,12 @@ Public Class formFlexnetAddDevice
     Dim Automatico As Boolean
     Dim parentLoc As Point
 
+    Public Sub New(ByVal neo As MELDAREL.Device.NEO240EN, ByVal loc As Point)
+        InitializeComponent()
+        Me.neo = neo
+        parentLoc = loc
+    End Sub
+
     Private Sub formLoad(sender As Object, e As EventArgs) Handles MyBase.Load
 
         Me.Location = Point.Add(parentLoc, New Size(20, 40))

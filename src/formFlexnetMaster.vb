@@ -227,6 +227,12 @@ theError:
     Private ofd As OpenFileDialog
     Private parentLoc As Point
 
+    Public Sub New(ByVal neo As MELDAREL.Device.NEO240EN, ByVal loc As Point)
+        InitializeComponent()
+        Me.neo = neo
+        parentLoc = loc
+    End Sub
+
     Private Sub btnViewDevConfig_Click(sender As System.Object, e As System.EventArgs) Handles btnViewDevConfig.Click
         If Iniciado = False Then Exit Sub
         If neo Is Nothing Then Exit Sub

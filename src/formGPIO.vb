@@ -102,6 +102,12 @@ Partial Public Class formGPIO
     ''' </summary>
     Private parentLoc As Point
 
+    Public Sub New(ByVal neo As MELDAREL.Device.NEO240EN, ByVal loc As Point)
+        InitializeComponent()
+        Me.neo = neo
+        parentLoc = loc
+    End Sub
+
     ''' <summary>
     ''' Both flags start False, and anything that reads them before they are set sees that value.
     ''' </summary>

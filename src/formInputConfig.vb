@@ -5,6 +5,13 @@ Public Class formInputConfig
     ' VARIABLES PARA GUARDAR EL ESTADO DEL CANAL    
     '---------------------------------------------------------------
     Private parentLoc As Point
+
+    Public Sub New(ByVal neo As MELDAREL.Device.NEO240EN, ByVal channel As Byte, ByVal loc As Point)
+        InitializeComponent()
+        Me.neo = neo
+        Me.channel = channel
+        parentLoc = loc
+    End Sub
     Private Iniciado As Boolean
     Private RefrescandoPantalla As Boolean
 

@@ -22,6 +22,13 @@ Public Class formLogViewer
 
     Private parentLoc As Point
 
+    Public Sub New(ByVal neo As NEO240EN, ByVal loc As Point, ByVal delMode As Boolean)
+        InitializeComponent()
+        Me.neo = neo
+        parentLoc = loc
+        Me.delMode = delMode
+    End Sub
+
     Private Iniciado As Boolean
     Private Automatico As Boolean
 

@@ -16,6 +16,12 @@ Public Class formMeasurements
 
     Private parentLoc As Point
 
+    Public Sub New(ByVal neo As MELDAREL.Device.NEO240EN, ByVal loc As Point)
+        InitializeComponent()
+        Me.neo = neo
+        parentLoc = loc
+    End Sub
+
     Private Sub formLoad(sender As Object, e As EventArgs)
         ' The form opens 20 px right of and 40 px below parentLoc.
         Location = Point.Add(parentLoc, New Size(20, 40))

@@ -1,6 +1,12 @@
 Public Class formMonitorConfig
     Dim neo As MELDAREL.Device.NEO240EN
     Dim parentLoc As Point
+
+    Public Sub New(ByVal neo As MELDAREL.Device.NEO240EN, ByVal loc As Point)
+        InitializeComponent()
+        Me.neo = neo
+        parentLoc = loc
+    End Sub
     Dim Iniciado, Automatico As Boolean
 
     Private Sub formLoad(sender As System.Object, e As System.EventArgs)

@@ -6,6 +6,12 @@ Public Class formNeoTrace
     Private WithEvents neo As MELDAREL.Device.NEO240EN
 
     Private parentLoc As Point
+
+    Public Sub New(ByVal neo As MELDAREL.Device.NEO240EN, ByVal loc As Point)
+        InitializeComponent()
+        Me.neo = neo
+        parentLoc = loc
+    End Sub
     Private Iniciado, Automatico As Boolean
     Private updateScreen As Boolean
     Private clearTextTime As DateTime

@@ -263,12 +263,12 @@ toolate:
         Dim b3 As Byte
         Select Case [next]
 
-            Case CONTROLS_CHANGED.Volume
+            Case CONTROLS_CHANGED.ChGain
                 neo.foSetVolume(2, channel, scrollGain.Value, False)
 
 
-            Case CONTROLS_CHANGED.EQ1, CONTROLS_CHANGED.EQ2, CONTROLS_CHANGED.EQ3, CONTROLS_CHANGED.EQ4, CONTROLS_CHANGED.EQ5, _
-                CONTROLS_CHANGED.EQ6, CONTROLS_CHANGED.EQ7
+            Case CONTROLS_CHANGED.EqBar1, CONTROLS_CHANGED.EqBar2, CONTROLS_CHANGED.EqBar3, CONTROLS_CHANGED.EqBar4, CONTROLS_CHANGED.EqBar5, _
+                CONTROLS_CHANGED.EqBar6, CONTROLS_CHANGED.EqBar7
                 ' b2 is the numeric value of the EQ code and is used as a one-based band number;
                 ' its control row is b2 - 1.
                 Dim b2 As Byte = [next] - 1 + 1
@@ -291,7 +291,7 @@ toolate:
                                fc, b, q, slope, False)
 
 
-            Case CONTROLS_CHANGED.EQ1_ENABLE
+            Case CONTROLS_CHANGED.EqEnable
                 neo.foSetEqEnable(2, channel, eqEnable.Checked, False)
 
 
@@ -308,7 +308,7 @@ toolate:
                                  numRMSTC_limiter.Value, numDecay_limiter.Value, numThreshold_limiter.Value, False)
 
 
-            Case CONTROLS_CHANGED.ToneGen
+            Case CONTROLS_CHANGED.ToneGenerator
                 neo.foSetToneGenerator(2, channel, rbToneOn.Checked, numToneFreq.Value, False)
 
 

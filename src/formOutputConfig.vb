@@ -76,6 +76,13 @@ Partial Public Class formOutputConfig
     #Region "Variables"
 
     Private parentLoc As Point
+
+    Public Sub New(ByVal neo As MELDAREL.Device.NEO240EN, ByVal channel As Byte, ByVal loc As Point)
+        InitializeComponent()
+        Me.neo = neo
+        Me.channel = channel
+        parentLoc = loc
+    End Sub
     Private Iniciado As Boolean
     Private RefrescandoPantalla As Boolean
     ''' <summary>
@@ -108,7 +115,7 @@ Partial Public Class formOutputConfig
     ''' This is a value type, so an item read from the list is a copy. Changing a field on that copy
     ''' leaves the stored entry unchanged unless the item is written back by index.
     ''' </summary>
-    Private Structure CONTROLS_CHANGED
+    Private Structure CONTROL_CHANGED_VALUE
         Dim myControl As System.Windows.Forms.Control
         Dim value As Decimal
     End Structure

@@ -5,6 +5,12 @@ Public Class formPresets
 #Region "Privates"
     Private WithEvents neo As MELDAREL.Device.NEO240EN
     Private parentLoc As Point
+
+    Public Sub New(ByVal neo As MELDAREL.Device.NEO240EN, ByVal loc As Point)
+        InitializeComponent()
+        Me.neo = neo
+        parentLoc = loc
+    End Sub
     Private Iniciado As Boolean
     Private Automatico As Boolean
     Private updateScreen As Boolean

@@ -9,6 +9,12 @@ Public Class formPrioInConfig
 
     Private neo As MELDAREL.Device.NEO240EN
     Private parentLoc As System.Drawing.Point
+
+    Public Sub New(ByVal neo As MELDAREL.Device.NEO240EN, ByVal loc As Point)
+        InitializeComponent()
+        Me.neo = neo
+        parentLoc = loc
+    End Sub
     Private Iniciado As Boolean
     Private Automatico As Boolean
 

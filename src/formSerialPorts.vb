@@ -7,6 +7,12 @@ Imports MELDAREL.Device
 ''' </summary>
 Public Class formSerialPorts
     Dim parentLoc As Point
+
+    Public Sub New(ByVal neo As MELDAREL.Device.NEO240EN, ByVal loc As Point)
+        InitializeComponent()
+        Me.neo = neo
+        parentLoc = loc
+    End Sub
     Dim Iniciado As Boolean
     Dim Automatico As Boolean
     Dim Need2UpdateForm As Boolean

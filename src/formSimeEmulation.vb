@@ -7,6 +7,12 @@ Partial Public Class formSimeEmulation
 
     Dim parentLoc As Point
 
+    Public Sub New(ByVal ip As String, ByVal loc As Point)
+        InitializeComponent()
+        neoDeviceIp = ip
+        parentLoc = loc
+    End Sub
+
     Private Sub formLoad(sender As Object, e As EventArgs)
         ' This places the form 20 px right of and 40 px below parentLoc.
         Me.Location = Point.Add(parentLoc, New Size(20, 40))

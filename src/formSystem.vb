@@ -55,6 +55,12 @@ Partial Public Class formSystem
     Friend WithEvents checkEnableUserLog As System.Windows.Forms.CheckBox
 
     Private parentLoc As Point
+
+    Public Sub New(ByVal neo As MELDAREL.Device.NEO240EN, ByVal loc As Point)
+        InitializeComponent()
+        Me.neo = neo
+        parentLoc = loc
+    End Sub
     ''' <summary>
     ''' Boolean fields start as False, so each of these flags reads False until code sets it.
     ''' </summary>

@@ -7,6 +7,12 @@ Partial Public Class formVumeters
 
     Private WithEvents neo As NEO240EN
     Private parentLoc As Point
+
+    Public Sub New(ByVal neo As MELDAREL.Device.NEO240EN, ByVal loc As Point)
+        InitializeComponent()
+        Me.neo = neo
+        parentLoc = loc
+    End Sub
     Private Iniciado As Boolean
 
     Private Sub formLoad(ByVal sender As System.Object, ByVal e As System.EventArgs)

@@ -49,6 +49,12 @@ Partial Public Class formZoneManager
     ''' </summary>
     Private WithEvents neo As NEO240EN
     Dim parentLoc As Point
+
+    Public Sub New(ByVal neo As MELDAREL.Device.NEO240EN, ByVal loc As Point)
+        InitializeComponent()
+        Me.neo = neo
+        parentLoc = loc
+    End Sub
     ''' <summary>
     ''' Boolean fields start as False, so every flag here begins cleared until code sets it.
     ''' </summary>

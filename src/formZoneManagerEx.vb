@@ -8,6 +8,12 @@ Public Class formZoneManagerEx
     Private Iniciado As Boolean
     Private parentLoc As Point
 
+    Public Sub New(ByVal neo As MELDAREL.Device.NEO240EN, ByVal loc As Point)
+        InitializeComponent()
+        Me.neo = neo
+        parentLoc = loc
+    End Sub
+
     Private Automatico As Boolean
 
     Private need2UpdatePanel As Boolean

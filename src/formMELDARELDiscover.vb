@@ -1,0 +1,5 @@
+Imports MELDAREL.Device
+
+Public Class formMELDARELDiscover
+
+End Class
