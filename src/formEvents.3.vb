@@ -9,7 +9,7 @@ Partial Public Class formEvents
     ''' The window opens 20 pixels right and 40 pixels below the parent's stored location. For
     ''' example, a parent at (100, 100) places it at (120, 140).
     ''' </summary>
-    Private Sub formLoad(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub formLoad(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         'Cambia la ubicación del formulario para que no se superponga al padre
         Me.Location = Point.Add(parentLoc, New Size(20, 40))
         Me.BringToFront()

@@ -57,7 +57,7 @@ Partial Public Class formEvents
                         ' When editing without a new GPIO choice, the number is taken from the
                         ' first element of the selected row's second cell, at characters 1 and 2
                         ' of its trimmed text.
-                        numGpio = CByte(datagridTriggers.SelectedRows(0).Cells(1).Value(0).ToString.Trim.Substring(1, 2))
+                        numGpio = CByte(datagridTriggers.SelectedRows(0).Cells(1).Value.ToString.Trim.Substring(1, 2))
                     Else
                         numGpio = CByte(lbTrigFreeGPIO.SelectedItem.ToString.Trim.Substring(1, 2))
                     End If
@@ -76,7 +76,7 @@ Partial Public Class formEvents
                         For Each trigInstalled In neo.NeoConfig.events.tInstalled
                             ' Adding is refused when any installed trigger has the same trigger
                             ' code. Editing skips this check.
-                            If trigInstalled.code = trigCode Then
+                            If trigInstalled.code = CStr(triggerInfo.Item("code")) Then
                                 bCanAdd = False
                             End If
                         Next

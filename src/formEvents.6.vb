@@ -61,7 +61,7 @@ Partial Public Class formEvents
                 ' list becomes B,A,B,C, and the RemoveAt below expects SelectedIndex to point at
                 ' the original, now at 2.
                 lbActionsSequence.Items.Insert(aux, lbActionsSequence.SelectedItem)
-                lbActionsSequence.Items.RemoveAt(lbActionsSequence.SelectedIndex)
+                lbActionsSequence.Items.RemoveAt(aux + 2)
                 lbActionsSequence.SelectedIndex = aux
             End If
         ElseIf texto = ContextMenuActionList.Items(1).ToString Then
@@ -326,7 +326,7 @@ Partial Public Class formEvents
 
         ' Splits on any separator and joins the hex groups; an odd-length group gets a leading
         ' zero. For "1,ABC" the groups become "01" and "0ABC", giving bytes 01 0A BC.
-        Do While Not txt Is Nothing
+        Do While txt <> ""
             If txt.IndexOfAny(alf) >= 0 Then
                 ah = txt.IndexOfAny(alf)
             Else
@@ -345,7 +345,7 @@ Partial Public Class formEvents
                 End If
             End If
         Loop
-        If Not aux Is Nothing Then
+        If aux <> "" Then
             ' Every group was padded to even length, so aux has even length and the division is
             ' exact.
             ReDim bytes(((aux.Length / 2) - 1))

@@ -123,6 +123,9 @@ Partial Public Class formEvents
         InitializeComponent()
         Me.neo = neo
         parentLoc = loc
+        events_working_path = IO.Path.Combine(Application.StartupPath, EVENT_MANAGER_SUBDIRECTORY)
+        needToUpdatePanel = True
+        Iniciado = True
     End Sub
 
     ''' <summary>

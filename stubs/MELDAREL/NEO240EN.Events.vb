@@ -76,7 +76,8 @@ Namespace MELDAREL.Device
             Public to_sec As Byte
             Public name As String
             Public desc As String
-            Public lastExecution As Date
+            ''' <summary>Nothing until the event first runs.</summary>
+            Public lastExecution As Date?
         End Structure
 
         Public Structure sNEO240EN_EVENTS
@@ -202,6 +203,7 @@ Namespace MELDAREL.Device
         End Function
 
         Private Shared ReadOnly DAY_NAMES() As String = {"Sun", "Mon", "Tue", "Wed", "Thu", "Fri", "Sat"}
+        Private Shared ReadOnly INPUT_NAMES() As String = {"Any input", "Input #1", "Input #2", "Input #3", "Input #4", "Input #5", "Mic", "Record"}
 
         ''' <summary>A trigger in words; Nothing when its data can't be read.</summary>
         Public Shared Function fDecodeTrigger(ByVal t As sT_TRIGGER) As Object
@@ -216,7 +218,7 @@ Namespace MELDAREL.Device
                     Case "R"c : info = "RS485 " & If(d(1) = 1, "VA", "PA") & " command: " & Bytes(d, 2)
                     Case "C"c : info = "Condition " & d(1).ToString("00")
                     Case "E"c : info = "Event " & d(1).ToString("00")
-                    Case "I"c : info = If(d(1) = 0, "Any input", "Input #" & d(1)) & " above " & CSByte(If(d(2) > 127, CInt(d(2)) - 256, d(2))) & " dB"
+                    Case "I"c : info = INPUT_NAMES(d(1)) & " above " & CSByte(If(d(2) > 127, CInt(d(2)) - 256, d(2))) & " dB"
                     Case "D"c
                         Dim anyText As Func(Of Integer, String) = Function(k) If(d(k) = 1, " any year", "") & If(d(k + 1) = 1, " any month", "") & If(d(k + 2) = 1, " any day", "")
                         Select Case d(1)
@@ -376,7 +378,13 @@ Namespace MELDAREL.Device
 
         Private Shared Function IdList(list() As UShort, what As String) As String
             If list.Length = 0 Then Return ""
-            Return what & " " & String.Join(",", list)
+            Return what & " " & AllOr(list)
+        End Function
+
+        ''' <summary>A list of zones or sources, where 0 stands for all of them.</summary>
+        Private Shared Function AllOr(list() As UShort) As String
+            If list.Contains(0US) Then Return "all"
+            Return String.Join(",", list)
         End Function
 
         ''' <summary>An action in words; Nothing when its data can't be read.</summary>
@@ -390,7 +398,7 @@ Namespace MELDAREL.Device
                     Case ActionType.Route
                         Dim source As Integer = CInt(d(1)) << 8 Or d(2)
                         pos = 3
-                        info = "Route source " & source & " to zones " & String.Join(",", ReadIds(d, pos))
+                        info = "Route source " & source & " to zones " & AllOr(ReadIds(d, pos))
                     Case ActionType.Volume, ActionType.VolumeIncrement, ActionType.Mute
                         Dim head As String
                         If d(0) = ActionType.Mute Then
@@ -467,29 +475,42 @@ Namespace MELDAREL.Device
             If Device Is Nothing OrElse code Is Nothing OrElse code.Length <> 3 OrElse data Is Nothing Then Return
             Dim installed As List(Of sT_TRIGGER) = unit.Config.events.tInstalled.ToList
             If installed.Count >= SimulatedUnit.MAX_EVENT_ITEMS Then Return
-            If installed.Any(Function(t) t.code = code) Then
-                If code(0) = "G"c Then Return
-                ' Other kinds are numbered by the unit: the first free number of the letter.
-                Dim n As Integer = 1
-                While installed.Any(Function(t) t.code = code(0) & n.ToString("00"))
-                    n += 1
-                End While
-                code = code(0) & n.ToString("00")
+            ' A GPIO trigger's code is its input: adding one that is installed sets that trigger anew.
+            Dim i As Integer = installed.FindIndex(Function(t) t.code = code)
+            If i >= 0 AndAlso code(0) = "G"c Then
+                installed(i) = New sT_TRIGGER With {.id = installed(i).id, .code = code, .name = If(name, ""), .desc = If(desc, ""), .data = data}
+                unit.Config.events.tInstalled = installed.ToArray
+                EventsChanged("Trigger " & code & " set")
+                Return
             End If
+            code = FreeCode(code, installed, 0)
             installed.Add(New sT_TRIGGER With {.id = SimulatedUnit.FreeId(installed.Select(Function(t) t.id)), .code = code, .name = If(name, ""), .desc = If(desc, ""), .data = data})
             unit.Config.events.tInstalled = installed.OrderBy(Function(t) t.id).ToArray
             EventsChanged("Trigger " & code & " added")
         End Sub
+
+        ''' <summary>
+        ''' The code a trigger gets: a GPIO keeps its own; other kinds are numbered by the unit, the
+        ''' first number of the letter that no other trigger (but the one with that id) has.
+        ''' </summary>
+        Private Shared Function FreeCode(code As String, installed As IEnumerable(Of sT_TRIGGER), id As Byte) As String
+            If code(0) = "G"c Then Return code
+            Dim n As Integer = 1
+            While installed.Any(Function(t) t.id <> id AndAlso t.code = code(0) & n.ToString("00"))
+                n += 1
+            End While
+            Return code(0) & n.ToString("00")
+        End Function
 
         Public Sub foSetEditTrigger(ByVal id As Byte, ByVal code As String, ByVal name As String, ByVal desc As String, ByVal data() As Byte)
             If Device Is Nothing OrElse data Is Nothing Then Return
             Dim i As Integer = Array.FindIndex(unit.Config.events.tInstalled, Function(t) t.id = id)
             If i < 0 Then Return
             With unit.Config.events.tInstalled(i)
-                ' A trigger keeps its code unless it changes kind (or GPIO).
+                ' A trigger keeps its code unless it changes kind (or GPIO); a GPIO in use elsewhere is refused.
                 If code IsNot Nothing AndAlso code.Length = 3 AndAlso (code(0) <> .code(0) OrElse code(0) = "G"c) Then
-                    If unit.Config.events.tInstalled.Any(Function(t) t.id <> id AndAlso t.code = code) Then Return
-                    .code = code
+                    If code(0) = "G"c AndAlso unit.Config.events.tInstalled.Any(Function(t) t.id <> id AndAlso t.code = code) Then Return
+                    .code = FreeCode(code, unit.Config.events.tInstalled, id)
                 End If
                 .name = If(name, "")
                 .desc = If(desc, "")
@@ -576,6 +597,13 @@ Namespace MELDAREL.Device
                 kept(i) = a
             Next
             unit.Config.events.aInstalled = kept.ToArray
+            For a = 0 To kept.Count - 1
+                Dim d() As Byte = kept(a).data
+                If d(0) <> ActionType.ExecuteActions Then Continue For
+                Dim pos As Integer = 1
+                Dim others() As UShort = ReadIds(d, pos).Where(Function(n) n <> id).Select(Function(n) If(n > id, CUShort(n - 1), n)).ToArray
+                unit.Config.events.aInstalled(a).data = Action(ActionType.ExecuteActions, Ids(others))
+            Next
             For e = 0 To unit.Config.events.eInstalled.Length - 1
                 unit.Config.events.eInstalled(e).actions = unit.Config.events.eInstalled(e).actions.Where(Function(a) a <> id).Select(Function(a) If(a > id, CByte(a - 1), a)).ToArray
             Next
@@ -624,9 +652,10 @@ Namespace MELDAREL.Device
             If Device Is Nothing OrElse Not ValidEvent(condIn, retType, actions) Then Return
             Dim i As Integer = Array.FindIndex(unit.Config.events.eInstalled, Function(e) e.id = id)
             If i < 0 Then Return
-            Dim last As Date = unit.Config.events.eInstalled(i).lastExecution
+            Dim old As sT_EVENT = unit.Config.events.eInstalled(i)
             unit.Config.events.eInstalled(i) = NewEvent(id, prio, condIn, condOut, retType, partialEvent, undoChanges, evacSequence, rememberTrigger, repetitions, toMin, toSec, actions, name, desc, enabled)
-            unit.Config.events.eInstalled(i).lastExecution = last
+            unit.Config.events.eInstalled(i).uiid = old.uiid
+            unit.Config.events.eInstalled(i).lastExecution = old.lastExecution
             EventsChanged("Event " & id & " edited")
         End Sub
 
@@ -709,7 +738,7 @@ Namespace MELDAREL.Device
                 Next
                 For Each e In If(events.eInstalled, {})
                     lines.Add(String.Join(vbTab, "E", e.id, e.prio, e.cond_in, e.cond_out, e.ret, Flag(e.partialEvent), Flag(e.undoChanges), Flag(e.evacSequence),
-                                          Flag(e.rememberTrig), e.repetitions, e.to_min, e.to_sec, Hex(e.actions), Field(e.name), Field(e.desc), Flag(e.enabled)))
+                                          Flag(e.rememberTrig), e.repetitions, e.to_min, e.to_sec, Hex(e.actions), Field(e.name), Field(e.desc), Flag(e.enabled), e.uiid))
                 Next
                 File.WriteAllLines(path, lines)
                 result.Add(NEO_RESULT.NEO_RESULT_OK, "state")
@@ -745,7 +774,7 @@ Namespace MELDAREL.Device
                             e.Add(New sT_EVENT With {.id = CByte(f(1)), .prio = CByte(f(2)), .cond_in = CByte(f(3)), .cond_out = CByte(f(4)), .ret = CByte(f(5)),
                                 .partialEvent = f(6) = "1", .undoChanges = f(7) = "1", .evacSequence = f(8) = "1", .rememberTrig = f(9) = "1",
                                 .repetitions = CByte(f(10)), .to_min = CByte(f(11)), .to_sec = CByte(f(12)), .actions = FromHex(f(13)), .name = f(14), .desc = f(15),
-                                .enabled = f(16) = "1"})
+                                .enabled = f(16) = "1", .uiid = CUInt(f(17))})
                         Case Else : Return Nothing
                     End Select
                 Next
@@ -834,8 +863,11 @@ Namespace MELDAREL.Device
         End Function
 
         ''' <summary>
-        ''' The counts, what is in use and what is active: GPIO and system triggers follow the unit's
-        ''' state, a condition is active when its expression holds, an event when its condition is.
+        ''' The counts, what is in use and what is active. In use: a trigger that a condition names,
+        ''' a condition that an event or a condition trigger names, an action that an event or another
+        ''' action runs, an event that an event trigger names. Active: GPIO, system and event triggers
+        ''' follow the unit's state, a condition trigger its condition; a condition is active when its
+        ''' expression holds, an event when it is enabled and its condition is active.
         ''' </summary>
         Public Sub RecomputeEvents()
             With Config.events
@@ -845,25 +877,35 @@ Namespace MELDAREL.Device
                     If TriggerActive(t) Then activeCodes.Add(t.code)
                 Next
                 Dim cActive As New List(Of Byte)
-                For Each c In .cInstalled
-                    Dim pos As Integer = 0, v As Boolean
-                    If c.enabled AndAlso ParseCondition(c.expr, pos, Nothing, activeCodes, v) AndAlso v Then cActive.Add(c.id)
+                For pass = 1 To 2
+                    cActive.Clear()
+                    For Each c In .cInstalled
+                        Dim pos As Integer = 0, v As Boolean
+                        If c.enabled AndAlso ParseCondition(c.expr, pos, Nothing, activeCodes, v) AndAlso v Then cActive.Add(c.id)
+                    Next
+                    For Each t In .tInstalled.Where(Function(x) x.code(0) = "C"c AndAlso x.data.Length > 1 AndAlso cActive.Contains(x.data(1)))
+                        activeCodes.Add(t.code)
+                    Next
                 Next
+                Dim triggers() As NEO240EN.sT_TRIGGER = .tInstalled
+                Dim conditions() As NEO240EN.sT_CONDITION = .cInstalled
+                Dim actions() As NEO240EN.sT_ACTION = .aInstalled
+                Dim events() As NEO240EN.sT_EVENT = .eInstalled
+                Dim names As Func(Of Char, Byte, Boolean) = Function(k, id) triggers.Any(Function(t) t.code(0) = k AndAlso t.data.Length > 1 AndAlso t.data(1) = id)
                 For i = 0 To .tInstalled.Length - 1
                     Dim code As String = .tInstalled(i).code
-                    .tInstalled(i).in_use = .cInstalled.Any(Function(c) c.expr.Contains(code))
+                    .tInstalled(i).in_use = conditions.Any(Function(c) c.expr.Contains(code))
                 Next
-                Dim events() As NEO240EN.sT_EVENT = .eInstalled
                 For i = 0 To .cInstalled.Length - 1
                     Dim id As Byte = .cInstalled(i).id
-                    .cInstalled(i).in_use = events.Any(Function(e) e.cond_in = id OrElse e.cond_out = id)
+                    .cInstalled(i).in_use = events.Any(Function(e) e.cond_in = id OrElse e.cond_out = id) OrElse names("C"c, id)
                 Next
                 For i = 0 To .aInstalled.Length - 1
                     Dim id As Byte = .aInstalled(i).id
-                    .aInstalled(i).in_use = events.Any(Function(e) e.actions.Contains(id))
+                    .aInstalled(i).in_use = events.Any(Function(e) e.actions.Contains(id)) OrElse actions.Any(Function(a) RunsAction(a, id))
                 Next
                 For i = 0 To .eInstalled.Length - 1
-                    .eInstalled(i).in_use = .eInstalled(i).enabled
+                    .eInstalled(i).in_use = names("E"c, .eInstalled(i).id)
                 Next
                 .tCount = .tInstalled.Length
                 .cCount = .cInstalled.Length
@@ -877,8 +919,15 @@ Namespace MELDAREL.Device
             End With
         End Sub
 
+        ''' <summary>True when the action runs other actions, that one among them.</summary>
+        Private Shared Function RunsAction(a As NEO240EN.sT_ACTION, id As Byte) As Boolean
+            If a.data Is Nothing OrElse a.data.Length < 2 OrElse a.data(0) <> 12 Then Return False
+            Dim pos As Integer = 1
+            Return NEO240EN.ReadIdsOf(a.data, pos).Contains(id)
+        End Function
+
         Private Function TriggerActive(t As NEO240EN.sT_TRIGGER) As Boolean
-            If t.data Is Nothing OrElse t.data.Length < 3 Then Return False
+            If t.data Is Nothing OrElse t.data.Length < 2 Then Return False
             Select Case ChrW(t.data(0))
                 Case "G"c
                     Return t.data(2) = 0 AndAlso GpioInputActive(t.data(1))
@@ -937,13 +986,14 @@ Namespace MELDAREL.Device
             Return c
         End Function
 
-        ''' <summary>Applies one action (by its 1-based position) to the unit's state.</summary>
+        ''' <summary>Applies one action (by its 1-based position) to the unit's state; running holds the
+        ''' actions that run it, so none runs itself.</summary>
         Private Sub RunAction(position As Integer, eventId As Byte, running As HashSet(Of Integer))
             If position < 1 OrElse position > Config.events.aInstalled.Length OrElse running.Contains(position) Then Return
-            running.Add(position)
             Dim d() As Byte = Config.events.aInstalled(position - 1).data
             Dim info As Object = NEO240EN.fDecodeAction(Config.events.aInstalled(position - 1))
             If info Is Nothing Then Return
+            running.Add(position)
             AddLog("Event " & eventId & ": " & CType(info, NEO240EN.DecodedItem).info)
             Dim pos As Integer
             Select Case d(0)
@@ -964,7 +1014,7 @@ Namespace MELDAREL.Device
                     End If
                     Dim sources() As UShort = NEO240EN.ReadIdsOf(d, pos)
                     For s = 0 To Config.zm.sources.Length - 1
-                        If Not sources.Contains(Config.zm.sources(s).id) Then Continue For
+                        If Not sources.Contains(Config.zm.sources(s).id) AndAlso Not sources.Contains(0US) Then Continue For
                         If d(0) = 4 Then Config.zm.sources(s).mute = d(1) = 1 Else Config.zm.sources(s).gain = Gain(If(d(0) = 2, 0, Config.zm.sources(s).gain) + vol)
                     Next
                     For Each z In ZoneTargets(d, pos)
@@ -987,15 +1037,18 @@ Namespace MELDAREL.Device
                 Case 11 ' undo changes
                     If eventUndo.ContainsKey(eventId) Then Config.zm = CopyZm(eventUndo(eventId))
             End Select
+            running.Remove(position)
         End Sub
 
         Private Shared Function Gain(v As Integer) As SByte
             Return CSByte(Math.Max(-100, Math.Min(12, v)))
         End Function
 
-        ''' <summary>The zone indexes a list of zone ids names.</summary>
+        ''' <summary>The zone indexes a list of zone ids names; 0 names them all.</summary>
         Private Function ZoneTargets(d() As Byte, ByRef pos As Integer) As IEnumerable(Of Integer)
-            Return NEO240EN.ReadIdsOf(d, pos).Select(Function(id) ZoneIndex(id)).Where(Function(i) i >= 0).ToList
+            Dim ids() As UShort = NEO240EN.ReadIdsOf(d, pos)
+            If ids.Contains(0US) Then Return Enumerable.Range(0, Config.zm.zones.Length).ToList
+            Return ids.Select(Function(id) ZoneIndex(id)).Where(Function(i) i >= 0).ToList
         End Function
 
     End Class

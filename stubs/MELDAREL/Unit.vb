@@ -184,6 +184,7 @@ Namespace MELDAREL.Device
                 End If
             Next
             UpdateStatus()
+            RecomputeEvents()
             For Each c In Clients.ToArray
                 c.UnitChanged(touched)
             Next
