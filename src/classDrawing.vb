@@ -588,6 +588,8 @@ Public Class myValueTable
             values(i).Width = 80
             values(i).Show()
         Next
+        ' A form that sizes itself (AutoSize) leaves its children's size alone under Mono.
+        table.Size = table.PreferredSize
         ' Set again after the rows are added, since the auto-sized table may now be wider.
         title_label.Width = table.Width
         table.Location = loc

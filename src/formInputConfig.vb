@@ -11,6 +11,18 @@ Public Class formInputConfig
         Me.neo = neo
         Me.channel = channel
         parentLoc = loc
+        ControlesEQ = New ArrayList
+        ControlesEQ.Add(New ArrayList From {eqBar1_filterType, eqBar1_gain, eqBar1_freq, eqBar1_boost, eqBar1_QSlope})
+        ControlesEQ.Add(New ArrayList From {eqBar2_filterType, eqBar2_gain, eqBar2_freq, eqBar2_boost, eqBar2_QSlope})
+        ControlesEQ.Add(New ArrayList From {eqBar3_filterType, eqBar3_gain, eqBar3_freq, eqBar3_boost, eqBar3_QSlope})
+        ControlesEQ.Add(New ArrayList From {eqBar4_filterType, eqBar4_gain, eqBar4_freq, eqBar4_boost, eqBar4_QSlope})
+        ControlesEQ.Add(New ArrayList From {eqBar5_filterType, eqBar5_gain, eqBar5_freq, eqBar5_boost, eqBar5_QSlope})
+        ControlesEQ.Add(New ArrayList From {eqBar6_filterType, eqBar6_gain, eqBar6_freq, eqBar6_boost, eqBar6_QSlope})
+        ControlesEQ.Add(New ArrayList From {eqBar7_filterType, eqBar7_gain, eqBar7_freq, eqBar7_boost, eqBar7_QSlope})
+        listPendingActions = New List(Of CONTROLS_CHANGED)
+        ' The unit's values are shown at the first tick, without waiting for a change event.
+        UpdateScreen = True
+        Iniciado = True
     End Sub
     Private Iniciado As Boolean
     Private RefrescandoPantalla As Boolean
@@ -87,9 +99,9 @@ Public Class formInputConfig
         AnnotateEvent(CONTROLS_CHANGED.EqEnable)
     End Sub
     ''' <summary>
-    ''' Visibility changes of band 1's combo and slider also queue EqBar1.
+    ''' Only value changes queue a band: showing the window sends nothing.
     ''' </summary>
-    Private Sub setEqBar(sender As System.Object, e As System.EventArgs) Handles eqBar1_boost.Scroll, eqBar2_boost.Scroll, eqBar3_boost.Scroll, eqBar4_boost.Scroll, eqBar5_boost.Scroll, eqBar6_boost.Scroll, eqBar7_boost.Scroll, eqBar1_filterType.SelectedIndexChanged, eqBar2_filterType.SelectedIndexChanged, eqBar3_filterType.SelectedIndexChanged, eqBar4_filterType.SelectedIndexChanged, eqBar5_filterType.SelectedIndexChanged, eqBar6_filterType.SelectedIndexChanged, eqBar7_filterType.SelectedIndexChanged, eqBar6_QSlope.ValueChanged, eqBar1_QSlope.ValueChanged, eqBar7_QSlope.ValueChanged, eqBar5_QSlope.ValueChanged, eqBar4_QSlope.ValueChanged, eqBar3_QSlope.ValueChanged, eqBar2_QSlope.ValueChanged, eqBar1_gain.ValueChanged, eqBar2_gain.ValueChanged, eqBar3_gain.ValueChanged, eqBar4_gain.ValueChanged, eqBar5_gain.ValueChanged, eqBar6_gain.ValueChanged, eqBar7_gain.ValueChanged, eqBar1_freq.ValueChanged, eqBar2_freq.ValueChanged, eqBar3_freq.ValueChanged, eqBar4_freq.ValueChanged, eqBar5_freq.ValueChanged, eqBar6_freq.ValueChanged, eqBar7_freq.ValueChanged, eqBar1_filterType.VisibleChanged, eqBar1_boost.VisibleChanged
+    Private Sub setEqBar(sender As System.Object, e As System.EventArgs) Handles eqBar1_boost.Scroll, eqBar2_boost.Scroll, eqBar3_boost.Scroll, eqBar4_boost.Scroll, eqBar5_boost.Scroll, eqBar6_boost.Scroll, eqBar7_boost.Scroll, eqBar1_filterType.SelectedIndexChanged, eqBar2_filterType.SelectedIndexChanged, eqBar3_filterType.SelectedIndexChanged, eqBar4_filterType.SelectedIndexChanged, eqBar5_filterType.SelectedIndexChanged, eqBar6_filterType.SelectedIndexChanged, eqBar7_filterType.SelectedIndexChanged, eqBar6_QSlope.ValueChanged, eqBar1_QSlope.ValueChanged, eqBar7_QSlope.ValueChanged, eqBar5_QSlope.ValueChanged, eqBar4_QSlope.ValueChanged, eqBar3_QSlope.ValueChanged, eqBar2_QSlope.ValueChanged, eqBar1_gain.ValueChanged, eqBar2_gain.ValueChanged, eqBar3_gain.ValueChanged, eqBar4_gain.ValueChanged, eqBar5_gain.ValueChanged, eqBar6_gain.ValueChanged, eqBar7_gain.ValueChanged, eqBar1_freq.ValueChanged, eqBar2_freq.ValueChanged, eqBar3_freq.ValueChanged, eqBar4_freq.ValueChanged, eqBar5_freq.ValueChanged, eqBar6_freq.ValueChanged, eqBar7_freq.ValueChanged
         If Not Iniciado Or RefrescandoPantalla Then Exit Sub
         If neo Is Nothing OrElse Not neo.Connected Then Exit Sub
 

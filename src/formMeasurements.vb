@@ -20,9 +20,10 @@ Public Class formMeasurements
         InitializeComponent()
         Me.neo = neo
         parentLoc = loc
+        Iniciado = True
     End Sub
 
-    Private Sub formLoad(sender As Object, e As EventArgs)
+    Private Sub formLoad(sender As Object, e As EventArgs) Handles MyBase.Load
         ' The form opens 20 px right of and 40 px below parentLoc.
         Location = Point.Add(parentLoc, New Size(20, 40))
         BringToFront()
@@ -38,7 +39,7 @@ Public Class formMeasurements
     ''' <summary>
     ''' KeyPreview is set on the form, so Escape is seen here even when a grid has focus.
     ''' </summary>
-    Private Sub form_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub form_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.neo.foGetStopVumetersRead()
             Me.Close()

@@ -6,10 +6,12 @@ Public Class formMonitorConfig
         InitializeComponent()
         Me.neo = neo
         parentLoc = loc
+        Iniciado = True
+        TimerRefresco.Start()
     End Sub
     Dim Iniciado, Automatico As Boolean
 
-    Private Sub formLoad(sender As System.Object, e As System.EventArgs)
+    Private Sub formLoad(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Me.Location = Point.Add(parentLoc, New Size(20, 40))
         Me.BringToFront()
     End Sub
@@ -18,7 +20,7 @@ Public Class formMonitorConfig
         Me.Close()
     End Sub
 
-    Private Sub form_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs)
+    Private Sub form_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Escape Then Me.Close()
     End Sub
 

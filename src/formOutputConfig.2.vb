@@ -10,7 +10,7 @@ Partial Public Class formOutputConfig
 
     Private WithEvents neo As MELDAREL.Device.NEO240EN
 
-    Private Sub formLoad(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub formLoad(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Places the window 20 pixels right and 40 pixels below parentLoc.
         Me.Location = Point.Add(parentLoc, New System.Drawing.Size(20, 40))
         Me.BringToFront()
@@ -26,7 +26,7 @@ Partial Public Class formOutputConfig
         Me.Dispose()
     End Sub
 
-    Private Sub form_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub form_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         ' Escape closes the window the same way Salir does everywhere else.
         If e.KeyCode = Keys.Escape Then Salir()
     End Sub

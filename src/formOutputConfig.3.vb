@@ -154,7 +154,7 @@ Partial Public Class formOutputConfig
 
 
         If neo.NeoConfig.adau.outProc(channel - 1).eq_bar Is Nothing Then GoTo finEQ
-        If neo.NeoConfig.adau.outProc(channel - 1).eq_bar.Length < 6 Then GoTo finEQ
+        If neo.NeoConfig.adau.outProc(channel - 1).eq_bar.Length < 7 Then GoTo finEQ
         eqEnable.Checked = neo.NeoConfig.adau.outProc(channel - 1).eq_enable
 
         For t As Byte = 0 To 6

@@ -82,6 +82,18 @@ Partial Public Class formOutputConfig
         Me.neo = neo
         Me.channel = channel
         parentLoc = loc
+        ControlesEQ = New ArrayList
+        ControlesEQ.Add(New ArrayList From {eqBar1_filterType, eqBar1_gain, eqBar1_freq, eqBar1_boost, eqBar1_QSlope})
+        ControlesEQ.Add(New ArrayList From {eqBar2_filterType, eqBar2_gain, eqBar2_freq, eqBar2_boost, eqBar2_QSlope})
+        ControlesEQ.Add(New ArrayList From {eqBar3_filterType, eqBar3_gain, eqBar3_freq, eqBar3_boost, eqBar3_QSlope})
+        ControlesEQ.Add(New ArrayList From {eqBar4_filterType, eqBar4_gain, eqBar4_freq, eqBar4_boost, eqBar4_QSlope})
+        ControlesEQ.Add(New ArrayList From {eqBar5_filterType, eqBar5_gain, eqBar5_freq, eqBar5_boost, eqBar5_QSlope})
+        ControlesEQ.Add(New ArrayList From {eqBar6_filterType, eqBar6_gain, eqBar6_freq, eqBar6_boost, eqBar6_QSlope})
+        ControlesEQ.Add(New ArrayList From {eqBar7_filterType, eqBar7_gain, eqBar7_freq, eqBar7_boost, eqBar7_QSlope})
+        listPendingActions = New List(Of CONTROLS_CHANGED)
+        ' The unit's values are shown at the first tick, without waiting for a change event.
+        updateScreen = True
+        Iniciado = True
     End Sub
     Private Iniciado As Boolean
     Private RefrescandoPantalla As Boolean

@@ -10,6 +10,9 @@ Public Class formPresets
         InitializeComponent()
         Me.neo = neo
         parentLoc = loc
+        ' The grid is filled at the first tick, without waiting for a change event.
+        updateScreen = True
+        Iniciado = True
     End Sub
     Private Iniciado As Boolean
     Private Automatico As Boolean
@@ -24,14 +27,14 @@ Public Class formPresets
 #End Region
 
 #Region "Events"
-    Private Sub formLoad(sender As Object, e As System.EventArgs)
+    Private Sub formLoad(sender As Object, e As System.EventArgs) Handles MyBase.Load
         Me.Location = Point.Add(parentLoc, New Size(20, 40))
         Me.BringToFront()
     End Sub
     Private Sub btnBack_Click(sender As System.Object, e As System.EventArgs) Handles btnBack.Click
         MyBase.Close()
     End Sub
-    Private Sub form_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs)
+    Private Sub form_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Escape Then Me.Close()
     End Sub
     Private Sub btnCreateNew_Click(sender As System.Object, e As System.EventArgs) Handles btnCreateNew.Click

@@ -14,6 +14,9 @@ Public Class formPrioInConfig
         InitializeComponent()
         Me.neo = neo
         parentLoc = loc
+        prioTxSources = New ArrayList From {rbPrioNetTX_Input1, rbPrioNetTX_Input2, rbPrioNetTX_Input3, rbPrioNetTX_Input4, rbPrioNetTX_Input5, rbPrioNetTX_Input6, rbPrioNetTX_Input7, rbPrioNetTX_Input8}
+        Iniciado = True
+        TimerRefresco.Start()
     End Sub
     Private Iniciado As Boolean
     Private Automatico As Boolean
@@ -21,7 +24,7 @@ Public Class formPrioInConfig
     Dim prioTxSources As ArrayList
 
 
-    Private Sub formLoad(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub formLoad(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Me.Location = System.Drawing.Point.Add(parentLoc, New System.Drawing.Size(20, 40))
 
@@ -32,7 +35,7 @@ Public Class formPrioInConfig
         Me.Close()
     End Sub
 
-    Private Sub form_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub form_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Windows.Forms.Keys.Escape Then
             Me.Close()
         End If

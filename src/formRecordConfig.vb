@@ -7,11 +7,13 @@ Public Class formRecordConfig
         InitializeComponent()
         Me.neo = neo
         parentLoc = loc
+        Iniciado = True
+        TimerRefresco.Start()
     End Sub
     Private Iniciado As Boolean
     Private Automatico As Boolean
 
-    Private Sub formLoad(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub formLoad(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Location = Point.Add(Me.parentLoc, New Size(20, 40))
         Me.BringToFront()
     End Sub
@@ -20,7 +22,7 @@ Public Class formRecordConfig
         Me.Close()
     End Sub
 
-    Private Sub form_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub form_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         End If

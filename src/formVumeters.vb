@@ -12,10 +12,35 @@ Partial Public Class formVumeters
         InitializeComponent()
         Me.neo = neo
         parentLoc = loc
+        ' One row of tables a channel (senses, input, output), the other tables in a column beside.
+        ReDim table_senses(7), table_inputs(7), table_outputs(7)
+        Dim y As Integer = 5
+        For i As Integer = 0 To 7
+            table_senses(i) = New myValueTable(Me, "Sense " & (i + 1), New Point(5, y), 3, {"V", "I", "Z"})
+            table_inputs(i) = New myValueTable(Me, "Input " & (i + 1), New Point(table_senses(i).getPos.X + table_senses(i).getWidth + 5, y), 3, {"peakA", "rmsA", "peakB"})
+            table_outputs(i) = New myValueTable(Me, "Output " & (i + 1), New Point(table_inputs(i).getPos.X + table_inputs(i).getWidth + 5, y), 6, {"peakA", "rmsB", "rmsA", "rmsBfilter", "actFlag", "actRatio"})
+            y = table_outputs(i).getPos.Y + table_outputs(i).getHeight + 5
+        Next
+        Dim x As Integer = table_outputs(0).getPos.X + table_outputs(0).getWidth + 10
+        table_adcs_adau = New myValueTable(Me, "ADCs ADAU", New Point(x, 5), 8, {"ADC 1", "ADC 2", "ADC 3", "ADC 4", "ADC 5", "ADC 6", "ADC 7", "ADC 8"})
+        table_adcs_uC = New myValueTable(Me, "ADCs uC", Below(table_adcs_adau), 8, {"ADC 1", "ADC 2", "ADC 3", "ADC 4", "ADC 5", "ADC 6", "ADC 7", "ADC 8"})
+        table_toneDet = New myValueTable(Me, "Tone Detector", Below(table_adcs_uC), 1, {"toneDet"})
+        table_power_24V = New myValueTable(Me, "Power 24V", Below(table_toneDet), 2, {"active", "ok"})
+        table_power_supply_dc = New myValueTable(Me, "Power Supply DC", Below(table_power_24V), 4, {"dc_on 1", "dc_on 2", "vBat 1", "vBat 2"})
+        table_power_supply_ac = New myValueTable(Me, "Power Supply AC", Below(table_power_supply_dc), 8, {"mode", "F", "V 1", "V 2", "I 1 [A]", "I 2 [A]", "P 1", "P 2"})
+        table_cm2_inputs = New myValueTable(Me, "CobraNet Inputs", Below(table_power_supply_ac), 8, {"In 1", "In 2", "In 3", "In 4", "In 5", "In 6", "In 7", "In 8"})
+        table_cm2_outputs = New myValueTable(Me, "CobraNet Outputs", Below(table_cm2_inputs), 8, {"Out 1", "Out 2", "Out 3", "Out 4", "Out 5", "Out 6", "Out 7", "Out 8"})
+        btnClose.Location = Below(table_cm2_outputs)
+        Iniciado = True
+        Timer1.Start()
     End Sub
+
+    Private Function Below(ByVal table As myValueTable) As Point
+        Return New Point(table.getPos.X, table.getPos.Y + table.getHeight + 5)
+    End Function
     Private Iniciado As Boolean
 
-    Private Sub formLoad(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub formLoad(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Opens 20 right and 40 below parentLoc.
         Me.Location = Point.Add(parentLoc, New Size(20, 40))
         Me.BringToFront()

@@ -343,18 +343,19 @@ Namespace MELDAREL.Device
             SetChannel(2, ch, If(mute, "noise muted", "noise unmuted"), Nothing, Sub(ByRef p As sT_OUTPUT_PROC) p.noiseMute = mute)
         End Sub
 
+        ' noiseType: 2 = pink, 1 = white (formOutputConfig shows 2 as "PINK").
         Public Sub foSetNoiseTypePink()
-            SetNoiseType(1)
+            SetNoiseType(2)
         End Sub
 
         Public Sub foSetNoiseTypeWhite()
-            SetNoiseType(2)
+            SetNoiseType(1)
         End Sub
 
         Private Sub SetNoiseType(type As Byte)
             If Device Is Nothing Then Return
             unit.Config.adau.noiseType = type
-            unit.AddLog("Noise type " & If(type = 1, "pink", "white"))
+            unit.AddLog("Noise type " & If(type = 2, "pink", "white"))
             unit.Changed(NEO_DATA_VERSIONS.ADAU)
         End Sub
 
@@ -474,11 +475,13 @@ Namespace MELDAREL.Device
         Private vumetersOn As Boolean
         Private ampMeasuring As Boolean
 
-        ''' <summary>The unit's meters, computed from its state.</summary>
+        ''' <summary>
+        ''' The unit's meters, computed from its state, while they are read (foGetCobranetVumeters or
+        ''' the amplifier supervision readings); empty otherwise.
+        ''' </summary>
         Public ReadOnly Property Vumeters As sNEO240EN_VUMETERS
             Get
-                If Device Is Nothing Then Return New sNEO240EN_VUMETERS
-                vumetersOn = True
+                If Device Is Nothing OrElse Not (vumetersOn OrElse ampMeasuring) Then Return New sNEO240EN_VUMETERS
                 Return unit.ComputeVumeters()
             End Get
         End Property
@@ -530,7 +533,8 @@ Namespace MELDAREL.Device
             FactoryAudioSettings()
             PresetData.Clear()
             Config.presets = New NEO240EN.sT_PRESET() {}
-            Dim n As Integer = OutputsCount
+            ' Eight channels, as the windows read them; those past the unit's outputs are unused.
+            Dim n As Integer = 8
             With Config.ampSupervisionConfig
                 .chEnable = Enumerable.Repeat(True, n).ToArray
                 .lineZmeasEnable = Enumerable.Repeat(False, n).ToArray
@@ -551,7 +555,7 @@ Namespace MELDAREL.Device
             ReDim a.inProc(7)
             For i = 0 To 7
                 a.inProc(i).linGain = 1
-                a.inProc(i).avc = New NEO240EN.sT_AVC With {.decayRate = 1, .maxAtt = -10, .maxGain = 10, .outputLvl = -10, .freezeLvl = -40}
+                a.inProc(i).avc = New NEO240EN.sT_AVC With {.decayRate = 1, .maxAtt = 11, .maxGain = 0, .outputLvl = -3, .freezeLvl = -20}
                 a.inProc(i).hardClip = New NEO240EN.sT_HARD_CLIP With {.hi = 1, .low = -1}
                 a.inProc(i).eq_bar = FlatEq()
             Next
@@ -596,21 +600,50 @@ Namespace MELDAREL.Device
         End Function
 
         ''' <summary>
-        ''' The level of an output in dB: its tone generator through the mixer and its volume, when on
-        ''' and not muted; silence otherwise (no audio reaches the simulated inputs).
+        ''' The level of an output in dB before it is limited to 0: its tone generator and the noise
+        ''' generator through the mixer, plus its volume; silence when muted or when neither plays (no
+        ''' audio reaches the simulated inputs).
         ''' </summary>
-        Public Function OutputLevel(o As Integer) As Single
+        Private Function MixLevel(o As Integer) As Single
             If o >= OutputsCount Then Return SILENCE_DB
             With Config.adau.outProc(o)
-                If .mute OrElse Not .toneGen.enable Then Return SILENCE_DB
-                Return Math.Max(SILENCE_DB, Math.Min(0, CSng(.vol) + .toneMix.tone_signal_dB))
+                Dim power As Double = 0
+                If .toneGen.enable Then power += Math.Pow(10, .toneMix.tone_signal_dB / 10)
+                If Not .noiseMute AndAlso .toneMix.noise_signal_dB > SILENCE_DB Then power += Math.Pow(10, .toneMix.noise_signal_dB / 10)
+                If .mute OrElse power = 0 Then Return SILENCE_DB
+                Return CSng(Math.Max(SILENCE_DB, .vol + 10 * Math.Log10(power)))
             End With
         End Function
 
-        Private Function OutputVolts(o As Integer) As Single
+        ''' <summary>The DSP output level of an output in dBV (0 at most).</summary>
+        Public Function OutputLevel(o As Integer) As Single
+            Return Math.Min(0, MixLevel(o))
+        End Function
+
+        ''' <summary>The gain from DSP output to line in dB: 100 V line at 0 dBV, times the linear gain out.</summary>
+        Private Function AmpGain(o As Integer) As Single
+            Dim g As Single = Config.adau.outProc(o).linearGainOut
+            If g <= 0 Then Return SILENCE_DB
+            Return CSng(20 * Math.Log10(LINE_VOLTAGE * g))
+        End Function
+
+        ''' <summary>The amplifier output in dBV, up to the line voltage; silence with no signal.</summary>
+        Private Function AmpLevel(o As Integer) As Single
             Dim level As Single = OutputLevel(o)
+            If level <= SILENCE_DB Then Return SILENCE_DB
+            Return CSng(Math.Max(SILENCE_DB, Math.Min(20 * Math.Log10(LINE_VOLTAGE), level + AmpGain(o))))
+        End Function
+
+        ''' <summary>True when the signal asks for more than the DSP or the amplifier can give.</summary>
+        Private Function Clipping(o As Integer) As Boolean
+            Dim level As Single = MixLevel(o)
+            Return level > SILENCE_DB AndAlso (level > 0 OrElse OutputLevel(o) + AmpGain(o) > 20 * Math.Log10(LINE_VOLTAGE))
+        End Function
+
+        Private Function OutputVolts(o As Integer) As Single
+            Dim level As Single = AmpLevel(o)
             If level <= SILENCE_DB Then Return 0
-            Return CSng(LINE_VOLTAGE * Math.Pow(10, level / 20))
+            Return CSng(Math.Pow(10, level / 20))
         End Function
 
         Public Function ComputeVumeters() As NEO240EN.sNEO240EN_VUMETERS
@@ -627,7 +660,7 @@ Namespace MELDAREL.Device
                 Dim z As Single = If(i < OutputsCount, Config.ampSupervisionConfig.zNominal(i), 0)
                 v.sense(i) = New NEO240EN.sT_SENSE With {.readV = volts, .readI = If(z > 0, volts / z, 0), .readZ = If(volts > 0, z, 0)}
                 If z > 0 Then load += volts * volts / z
-                If playing Then v.toneDet += 1
+                If playing AndAlso Config.adau.outProc(i).toneGen.enable Then v.toneDet += 1
             Next
             v.dc_on = {False, False}
             v.vBat = {27.2F, 27.2F}
@@ -640,33 +673,39 @@ Namespace MELDAREL.Device
             Return v
         End Function
 
+        ''' <summary>
+        ''' The amplifier supervision readings (V, mA, ohms, dBV, gain in dB; status bits: 128 line OK
+        ''' while measuring a supervised channel, 2 clipping, 32768 tone generator on).
+        ''' </summary>
         Public Function ComputeAmpData(measuring As Boolean) As NEO240EN.sNEO240EN_AMP_SUPERVISION_DATA
             Dim d As New NEO240EN.sNEO240EN_AMP_SUPERVISION_DATA
             ReDim d.amp(1), d.ch(7)
             Dim vu As NEO240EN.sNEO240EN_VUMETERS = ComputeVumeters()
             For a = 0 To 1
                 Dim used As Single = 0
+                Dim clip As Boolean = False
                 For o = a * 4 To a * 4 + 3
                     used = Math.Max(used, vu.sense(o).readV / LINE_VOLTAGE * 100)
+                    clip = clip OrElse Clipping(o)
                 Next
-                d.amp(a) = New NEO240EN.sT_AMP_DATA With {.readyA = True, .readyB = True, .temp = 30 + used / 5, .overload = If(used >= 100, 100, 0)}
+                d.amp(a) = New NEO240EN.sT_AMP_DATA With {.readyA = True, .readyB = True, .temp = 30 + used / 5, .overload = If(clip, 100, 0)}
             Next
             For o = 0 To 7
                 If o >= OutputsCount Then Continue For
                 Dim s As NEO240EN.sT_SENSE = vu.sense(o)
                 Dim flags As Integer = 0
                 If Config.ampSupervisionConfig.chEnable(o) AndAlso measuring Then flags = flags Or 128
+                If Clipping(o) Then flags = flags Or 2
                 If Config.adau.outProc(o).toneGen.enable Then flags = flags Or 32768
-                Dim level As Single = OutputLevel(o)
                 With d.ch(o)
                     .statusFlags = CUShort(flags)
                     .vSense = s.readV : .vSense_mean = s.readV
                     .iSense = s.readI * 1000 : .iSense_mean = s.readI * 1000
                     .zSense = If(Config.ampSupervisionConfig.lineZmeasEnable(o), Config.ampSupervisionConfig.zNominal(o), 0)
                     .zSense_mean = .zSense
-                    .dspOut = level : .dspOut_mean = level
-                    .ampOut = If(level > SILENCE_DB, level + 40, SILENCE_DB) : .ampOut_mean = .ampOut
-                    .currGain = Config.adau.outProc(o).linearGainOut : .currGain_mean = .currGain
+                    .dspOut = OutputLevel(o) : .dspOut_mean = .dspOut
+                    .ampOut = AmpLevel(o) : .ampOut_mean = .ampOut
+                    .currGain = AmpGain(o) : .currGain_mean = .currGain
                     .accuracy = If(measuring, 100, 0)
                 End With
             Next
