@@ -1,7 +1,7 @@
 ' Stand-in for the maker's device library MELDAREL and the NEO unit behind it (see README).
 ' Audio: the routing matrix, the DSP of every input and output, PrioNet, record and monitor
 ' outputs, presets, amplifier supervision, vumeters and measurements. Measurements are computed
-' from the unit's state: silence unless a tone generator is on.
+' from the unit's state: silence unless a tone or noise generator plays.
 
 Namespace MELDAREL
 
