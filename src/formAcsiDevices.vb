@@ -8,6 +8,25 @@ Public Class formAcsiDevices
         InitializeComponent()
         Me.neo = neo
         parentLoc = loc
+        typeText = {"<none>", "MPS8Z", "Fire Panel"}
+        colType.Items.AddRange(typeText)
+        ' Combos de zonas: combosZn(zone slot)(button), en la columna slot + 1 y la fila button + 1
+        combosZn = New ArrayList
+        For zone As Integer = 0 To 7
+            combosZn.Add(New ArrayList)
+            For btn As Integer = 0 To 7
+                Dim combo As New ComboBox
+                combo.DropDownStyle = ComboBoxStyle.DropDownList
+                combo.Dock = DockStyle.Fill
+                combo.Margin = New Padding(0)
+                AddHandler combo.SelectedIndexChanged, AddressOf comboBox_SelectedIndexChanged
+                tableButtons.Controls.Add(combo, zone + 1, btn + 1)
+                combosZn(zone).Add(combo)
+            Next
+        Next
+        combosZn1 = combosZn(0)
+        need2UpdatePanel = True
+        Iniciado = True
     End Sub
 
     ' Variables
@@ -43,7 +62,7 @@ Public Class formAcsiDevices
     Private typeText() As String
 
     ' Methods
-    Private Sub formLoad(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub formLoad(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
 
         ' Centramos la ventana
         Me.Location = parentLoc + New Size(20, 40)
@@ -55,7 +74,7 @@ Public Class formAcsiDevices
         Me.Close()
     End Sub
 
-    Private Sub form_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs)
+    Private Sub form_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         End If
@@ -200,8 +219,10 @@ SinConfiguracion:
 
         If rellenar Then FillCombosForButtons()
 
-        For Each combo In combosZn1
-            combo.SelectedIndex = 0
+        For Each a As ArrayList In combosZn
+            For Each combo In a
+                combo.SelectedIndex = 0
+            Next
         Next
 
         Automatico = False
@@ -695,7 +716,7 @@ SinConfiguracion:
         If ContextMenuStrip1.Items.Count <= 0 Then Exit Sub
 
         Dim text = e.ClickedItem.Text
-        Dim filename As String = dgAcsiFirmwares.SelectedRows(0).Cells(0).Value
+        Dim filename As String = dgAcsiFirmwares.SelectedRows(0).Cells(1).Value
         ' The Remove item is told apart from the "Send to..." items by its first three letters, so
         ' the item texts here and in UpdateContextStripMenu must stay in step.
         If text.Trim.Substring(0, 3).ToLower = "rem" Then

@@ -10,7 +10,7 @@ Partial Public Class formGPIO
     Inherits System.Windows.Forms.Form
 
 #Region "Form Events"
-    Private Sub formLoad(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub formLoad(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         ' Opens 20 px right of and 40 px below parentLoc, so the window sits offset over its
         ' parent.
         Me.Location = Point.Add(parentLoc, New Size(20, 40))
@@ -25,7 +25,7 @@ Partial Public Class formGPIO
         Me.Close()
     End Sub
 
-    Private Sub form_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub form_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Escape Then
             neo.SetParameterSyncEnable(NEO240EN.NEO_DATA_VERSIONS.CLIENT_GPIO_DATA_VERSION, False)
             Me.Close()

@@ -76,6 +76,35 @@ Partial Public Class formGPIO
         End Try
     End Sub
 
+    ' Refresca en pantalla la configuracion y el estado de los GPIOs, overrides y entradas CIE
+    Private Sub TimerRefresco_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerRefresco.Tick
+        If (Not Iniciado) Then Return
+        If (neo Is Nothing) Then Return
+        If (Not (neo.Connected)) Then Return
+        If (Not neo.OnDate(MELDAREL.Device.NEO240EN.NEO_DATA_VERSIONS.CLIENT_GPIO_DATA_VERSION)) Then Return
+        With neo.NeoConfig.gpio
+            ' Automatico keeps the zone handler from sending back the values shown here.
+            Automatico = True
+            For i = 0 To 15
+                labelsDir(i).Text = If(.pinDir(i) = 1, textoIn, textoOut)
+                labelsDir(i).ForeColor = If(.pinDir(i) = 1, textoInColor, textoOutColor)
+                labelsVal(i).Text = If(.pinValue(i) = 1, textoHigh, textoLow)
+                labelsVal(i).ForeColor = If(.pinValue(i) = 1, textoHighColor, textoLowColor)
+                labelsRead(i).Text = If(.pinRead(i) = 1, "H", "L")
+            Next
+            For i = 0 To 7
+                ovZones(i).Value = .ovZone(i)
+                labelsOverride(i).Text = If(.ovStatus(i), "H", "L")
+            Next
+            For i = 0 To 9
+                labelsCieZxStatus(i).Text = GetCieStatusText(.cieStatus(i))
+                labelsCieZxStatus(i).ForeColor = GetCieStatusColor(.cieStatus(i))
+                labelsCieZxValues(i).Text = .cieStatus(i).ToString
+            Next
+            Automatico = False
+        End With
+    End Sub
+
     Private Function GetCieStatusText(ByVal status As Byte) As String
         ' Any code other than 0 to 4 or 255 falls through to "Unknown". Keep these cases paired
         ' with GetCieStatusColor.

@@ -106,6 +106,24 @@ Partial Public Class formGPIO
         InitializeComponent()
         Me.neo = neo
         parentLoc = loc
+        labelsDir = New ArrayList({labelDir1, labelDir2, labelDir3, labelDir4, labelDir5, labelDir6, labelDir7, labelDir8, labelDir9, labelDir10, labelDir11, labelDir12, labelDir13, labelDir14, labelDir15, labelDir16})
+        labelsVal = New ArrayList({labelVal1, labelVal2, labelVal3, labelVal4, labelVal5, labelVal6, labelVal7, labelVal8, labelVal9, labelVal10, labelVal11, labelVal12, labelVal13, labelVal14, labelVal15, labelVal16})
+        labelsRead = New ArrayList({labelRead1, labelRead2, labelRead3, labelRead4, labelRead5, labelRead6, labelRead7, labelRead8, labelRead9, labelRead10, labelRead11, labelRead12, labelRead13, labelRead14, labelRead15, labelRead16})
+        labelsOverride = New ArrayList({labelOverride1, labelOverride2, labelOverride3, labelOverride4, labelOverride5, labelOverride6, labelOverride7, labelOverride8})
+        ovZones = New ArrayList({numOv1Zone, numOv2Zone, numOv3Zone, numOv4Zone, numOv5Zone, numOv6Zone, numOv7Zone, numOv8Zone})
+        labelsCieZxStatus = New ArrayList({cieStatus_Z1, cieStatus_Z2, cieStatus_Z3, cieStatus_Z4, cieStatus_Z5, cieStatus_Z6, cieStatus_Z7, cieStatus_Z8, cieStatus_RST, cieStatus_EMG})
+        labelsCieZxValues = New ArrayList({cieValue_Z1, cieValue_Z2, cieValue_Z3, cieValue_Z4, cieValue_Z5, cieValue_Z6, cieValue_Z7, cieValue_Z8, cieValue_RST, cieValue_EMG})
+        textoIn = "IN"
+        textoOut = "OUT"
+        textoHigh = "HIGH"
+        textoLow = "LOW"
+        textoInColor = Purple
+        textoOutColor = GreenYellow
+        textoHighColor = Red
+        textoLowColor = Blue
+        ' Closing the window turns the GPIO sync off; opening it turns it back on.
+        neo.SetParameterSyncEnable(NEO240EN.NEO_DATA_VERSIONS.CLIENT_GPIO_DATA_VERSION, True)
+        Iniciado = True
     End Sub
 
     ''' <summary>

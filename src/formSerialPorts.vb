@@ -12,6 +12,13 @@ Public Class formSerialPorts
         InitializeComponent()
         Me.neo = neo
         parentLoc = loc
+        ' The item index is the enum value (SERIAL_BAUD_RATES, SERIAL_PARITY).
+        cbBaudRatesPA.Items.AddRange({"1200", "2400", "4800", "9600", "19200", "38400", "57600", "115200"})
+        cbBaudRatesVA.Items.AddRange({"1200", "2400", "4800", "9600", "19200", "38400", "57600", "115200"})
+        cbParityPA.Items.AddRange({"None", "Even", "Odd"})
+        cbParityVA.Items.AddRange({"None", "Even", "Odd"})
+        Need2UpdateForm = True
+        Iniciado = True
     End Sub
     Dim Iniciado As Boolean
     Dim Automatico As Boolean
@@ -68,8 +75,8 @@ Public Class formSerialPorts
 
         ' If the requested data is not ready yet, Need2UpdateForm stays set and the refresh is
         ' retried on a later tick.
-        If (Not neo.get_OnDate(NEO240EN.NEO_DATA_VERSIONS.NEO_VER_SERIAL_PORT_CONFIG Or _
-                               NEO240EN.NEO_DATA_VERSIONS.NEO_VER_VCC_CONFIG)) Then
+        If (Not neo.get_OnDate(NEO240EN.NEO_DATA_VERSIONS.NEO_VER_SERIAL_PORT_CONFIG) Or _
+            Not neo.get_OnDate(NEO240EN.NEO_DATA_VERSIONS.NEO_VER_VCC_CONFIG)) Then
             Exit Sub
         End If
 

@@ -3,7 +3,7 @@ Partial Public Class formSystem
 
     Private WithEvents neo As MELDAREL.Device.NEO240EN
 
-    Private Sub formLoad(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub formLoad(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The window sits 20 right and 40 down from parentLoc, which is (0, 0) until assigned.
         Me.Location = Point.Add(parentLoc, New Size(20, 40))
         Me.BringToFront()
@@ -15,7 +15,7 @@ Partial Public Class formSystem
     ''' Escape reaches this only when key events come to the form, for example with KeyPreview on,
     ''' since a child control usually has focus.
     ''' </summary>
-    Private Sub form_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub form_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         End If

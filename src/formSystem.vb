@@ -60,6 +60,8 @@ Partial Public Class formSystem
         InitializeComponent()
         Me.neo = neo
         parentLoc = loc
+        need2Update = True
+        Iniciado = True
     End Sub
     ''' <summary>
     ''' Boolean fields start as False, so each of these flags reads False until code sets it.

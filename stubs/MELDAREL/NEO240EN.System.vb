@@ -158,17 +158,23 @@ Namespace MELDAREL.Device
 
 #Region " Ethernet and device settings "
 
+        ''' <summary>An address of 0.0.0.0 keeps the current one (the window sends it for a blank block).</summary>
         Public Sub foSetEthernetConfig(ByVal ip() As Byte, ByVal mask() As Byte, ByVal gateway() As Byte, ByVal dns() As Byte, ByVal wait As Boolean)
             If Device Is Nothing OrElse {ip, mask, gateway, dns}.Any(Function(b) b Is Nothing OrElse b.Length <> 4) Then Return
             With unit.Config.ethConfig
                 ' The unit keeps answering at the address the program reaches it on.
-                .mask = CType(mask.Clone, Byte())
-                .gateway = CType(gateway.Clone, Byte())
-                .dns = CType(dns.Clone, Byte())
-                .ip = CType(ip.Clone, Byte())
+                .mask = KeepIfZero(mask, .mask)
+                .gateway = KeepIfZero(gateway, .gateway)
+                .dns = KeepIfZero(dns, .dns)
+                .ip = KeepIfZero(ip, .ip)
             End With
-            SystemChanged("Ethernet configuration " & SimulatedUnit.IpText(ip), NEO_DATA_VERSIONS.DATA_VER_ETHERNET)
+            SystemChanged("Ethernet configuration " & SimulatedUnit.IpText(unit.Config.ethConfig.ip), NEO_DATA_VERSIONS.DATA_VER_ETHERNET)
         End Sub
+
+        Private Shared Function KeepIfZero(value() As Byte, current() As Byte) As Byte()
+            If value.All(Function(b) b = 0) Then Return current
+            Return CType(value.Clone, Byte())
+        End Function
 
         Public Sub foSetVLAN(ByVal data As UShort, ByVal audio As UShort)
             If Device Is Nothing OrElse data = audio OrElse data < 1 OrElse audio < 1 OrElse data > 4095 OrElse audio > 4095 Then Return
@@ -479,12 +485,11 @@ Namespace MELDAREL.Device
             unit.Changed(NEO_DATA_VERSIONS.DATA_VERSION_ACSI_CONFIG)
         End Sub
 
-        Public Sub foSetAcsiFirmwareRemove(ByVal fileOrVersion As String)
-            If Device Is Nothing Then Return
-            Dim f As String = unit.AcsiFirmwareFile(fileOrVersion)
-            If f Is Nothing Then Return
-            unit.PicFiles.Remove(f)
-            AcsiChanged("ACSI firmware removed: " & f)
+        ''' <summary>Removes an ACSI firmware file kept on the unit, named by its file name.</summary>
+        Public Sub foSetAcsiFirmwareRemove(ByVal file As String)
+            If Device Is Nothing OrElse Not unit.Config.acsi.firmwareFiles.Any(Function(f) f.fileName = file) Then Return
+            unit.PicFiles.Remove(file)
+            AcsiChanged("ACSI firmware removed: " & file)
         End Sub
 
         ''' <summary>Sends an ACSI firmware file to the unit; with addresses, then updates those devices.</summary>
