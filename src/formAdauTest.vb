@@ -24,7 +24,7 @@ Public Class formAdauTest
         Me.Close()
     End Sub
     '----------------------------------------------------------------------------------------------------------
-    Private Sub form_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub form_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
 
         If e.KeyCode = Keys.Escape Then
             Me.Close()
@@ -53,11 +53,11 @@ Public Class formAdauTest
     Private Function IsValidHexadecimalText(ByVal text As String) As Boolean
 
         Dim tempValid As Boolean = True
-        Dim strHexadecimal As String = "0123456789ABCDEF"
+        Dim strHexadecimal As String = "0123456789ABCDEF ,;.:-"
         Dim kar As Char
 
-        ' Only the upper-case digits 0-9 and A-F pass, so this relies on the text being
-        ' upper-cased first.
+        ' Only the upper-case digits 0-9 and A-F and the separators ConvertHexCodes2Bytes splits on
+        ' pass, so this relies on the text being upper-cased first.
         For Each kar In text
             If strHexadecimal.IndexOf(kar) < 0 Then
                 tempValid = False
@@ -115,7 +115,7 @@ Public Class formAdauTest
             End If
         End If
 
-        While txt IsNot Nothing
+        While txt <> ""
 
             If txt.IndexOfAny(mask) >= 0 Then
                 dataword = txt.IndexOfAny(mask)

@@ -23,11 +23,13 @@ Public Class formAudioMessages
         InitializeComponent()
         Me.neo = neo
         parentLoc = loc
+        updateScreen = True
+        Iniciado = True
     End Sub
     '******************************************
     '*       Form Events
     '******************************************
-    Private Sub formLoad(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub formLoad(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         ' Opens offset 20 px right and 40 px down from parentLoc.
         Me.Location = Point.Add(Me.parentLoc, New Size(20, 40))
         Me.BringToFront()
@@ -37,7 +39,7 @@ Public Class formAudioMessages
         Me.Close()
     End Sub
 
-    Private Sub form_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub form_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         End If
@@ -155,7 +157,7 @@ Public Class formAudioMessages
                 End If
                 Me.dgMessages.Rows.Clear()
 
-                Dim item As Object
+                Dim item As Object()
                 If Not Me.neo.NeoConfig.audioRecords Is Nothing Then
                     If Me.neo.NeoConfig.audioRecords.Length > 0 Then
                         For i = 0 To Me.neo.NeoConfig.audioRecords.Length - 1

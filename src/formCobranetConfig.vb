@@ -147,7 +147,7 @@ Public Class formCobranetConfig
         ' eliminamos la configuración si es que ya estaba en alguna posición el puerto
         For i = 1 To slot
             For z = 1 To 8
-                If Me.neo.NeoConfig.cm2.outSlot(i - 1).submap(z - 1) = subM Then neo.foSetCobranetSubmap(inOut, i, z, 0, False)
+                If If(inOut = 1, Me.neo.NeoConfig.cm2.inSlot, Me.neo.NeoConfig.cm2.outSlot)(i - 1).submap(z - 1) = subM Then neo.foSetCobranetSubmap(inOut, i, z, 0, False)
             Next
         Next
 

@@ -10,6 +10,25 @@ Partial Public Class formETXCommTool
         InitializeComponent()
         Me.neo = neo
         parentLoc = loc
+
+        ' One panel per port, in the order of the labels: B, A, DSP, X, MCU.
+        ReDim port_forms(4)
+        For i As Integer = 0 To 4
+            port_forms(i) = New formEtxCommSinglePort(CType(i, Device.NEO240EN.ETX_COMM_PORTS))
+            port_forms(i).TopLevel = False
+            TableLayoutPorts.Controls.Add(port_forms(i), 0, i)
+            port_forms(i).Show()
+            AddHandler port_forms(i).ConfigurationChanged, AddressOf ConfigurationChangedListener
+        Next
+
+        ' One row per register, in address order: the row index is the address written.
+        For addr As Integer = 0 To 127
+            dgRegistersTable.Rows.Add(addr, "0x" & addr.ToString("X2"), "", "", getRegisterName(addr))
+        Next
+
+        Me.neo.SetParameterSyncEnable(Device.NEO240EN.NEO_DATA_VERSIONS.etx_comm, True)
+        need2UpdatePanel = True
+        Iniciado = True
     End Sub
     Dim Iniciado As Boolean
     Dim Automatico As Boolean
@@ -20,7 +39,7 @@ Partial Public Class formETXCommTool
 
     Private port_forms() As formEtxCommSinglePort
 
-    Private Sub formLoad(sender As Object, e As EventArgs)
+    Private Sub formLoad(sender As Object, e As EventArgs) Handles Me.Load
         'Show window at parent site
         Me.Location = Drawing.Point.Add(parentLoc, New Size(20, 40))
         Me.BringToFront()
@@ -30,7 +49,7 @@ Partial Public Class formETXCommTool
         Me.Close()
     End Sub
 
-    Private Sub form_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs)
+    Private Sub form_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 
         'capture key and do same as close button 
         If e.KeyCode = Keys.Escape Then Me.Close()
@@ -40,7 +59,7 @@ Partial Public Class formETXCommTool
     ''' <summary>
     ''' Stop register polling and turn off etx_comm sync with the device when the window closes.
     ''' </summary>
-    Private Sub formETXCommTool_FormClosing(sender As Object, e As FormClosingEventArgs)
+    Private Sub formETXCommTool_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         TimerRegistersRead.Stop()
         Me.neo.SetParameterSyncEnable(Device.NEO240EN.NEO_DATA_VERSIONS.etx_comm, False)
     End Sub

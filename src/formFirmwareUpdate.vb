@@ -19,6 +19,7 @@ Public Class formFirmwareUpdate
         InitializeComponent()
         Me.neo = neo
         parentLoc = loc
+        Iniciado = True
     End Sub
 
     Private Sub formLoad(sender As Object, e As EventArgs) Handles Me.Load

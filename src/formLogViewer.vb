@@ -27,6 +27,12 @@ Public Class formLogViewer
         Me.neo = neo
         parentLoc = loc
         Me.delMode = delMode
+        ' Without a connection the window still decodes a log file, with a device object of its own.
+        If Me.neo Is Nothing Then
+            Me.neo = New NEO240EN
+            neoObjCreated = True
+        End If
+        logs_directory = Me.neo.NEOLDAWorkingPath
     End Sub
 
     Private Iniciado As Boolean
@@ -44,7 +50,7 @@ Public Class formLogViewer
 
 #Region " Form Functions "
 
-    Private Sub formLoad(sender As Object, e As EventArgs)
+    Private Sub formLoad(sender As Object, e As EventArgs) Handles Me.Load
         Me.Location = Point.Add(parentLoc, New Size(330, 120))
         Me.BringToFront()
     End Sub
@@ -77,7 +83,7 @@ Public Class formLogViewer
 
     End Sub
 
-    Private Sub form_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs)
+    Private Sub form_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 
         If e.KeyCode = Keys.Escape Then Me.Close()
 
@@ -87,7 +93,7 @@ Public Class formLogViewer
     ''' Only a neo object flagged as created here is disposed. Otherwise only its pending file
     ''' transfers are aborted.
     ''' </summary>
-    Private Sub Form_Closing(sender As Object, e As CancelEventArgs)
+    Private Sub Form_Closing(sender As Object, e As CancelEventArgs) Handles Me.FormClosing
 
 
         If neoObjCreated = True Then

@@ -11,6 +11,10 @@ Public Class formNeoTrace
         InitializeComponent()
         Me.neo = neo
         parentLoc = loc
+        sockets = New MELDAREL.Tools.UDP() {}
+        _mutex = New Mutex
+        messageList = New List(Of stTraceMessage)
+        btnAddDevice.Enabled = True
     End Sub
     Private Iniciado, Automatico As Boolean
     Private updateScreen As Boolean
@@ -36,7 +40,7 @@ Public Class formNeoTrace
         ReDim sockets(-1)
     End Sub
 
-    Private Sub formLoad(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub formLoad(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Me.Location = Point.Add(parentLoc, New Size(20, 40))
         Me.BringToFront()
     End Sub
@@ -128,14 +132,15 @@ Public Class formNeoTrace
     End Sub
 
     Private Sub btnAddDevice_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddDevice.Click
-        ReDim sockets(sockets.Length)
+        ReDim Preserve sockets(sockets.Length)
         sockets(sockets.Length - 1) = New MELDAREL.Tools.UDP()
         With sockets(sockets.Length - 1)
             .LocalPort = formNeoTrace.TRACE_PORT
             .RemoteHost = "192.168.1.30"
             .RemotePort = 60000
 
-            AddHandler .DataArrival, AddressOf DataArrivalEventHandler
+            Dim socket As MELDAREL.Tools.UDP = sockets(sockets.Length - 1)
+            AddHandler .DataArrival, Sub(totalBytes As UInt16) DataArrivalEventHandler(socket, totalBytes)
 
             .Bind()
         End With
@@ -145,9 +150,9 @@ Public Class formNeoTrace
 
 #Region "UDP Network"
 
-    Private Sub DataArrivalEventHandler(ByVal totalBytes As UInt16)
+    Private Sub DataArrivalEventHandler(ByVal socket As MELDAREL.Tools.UDP, ByVal totalBytes As UInt16)
         Dim trace As String = String.Empty
-        sockets(0).GetData(trace)
+        socket.GetData(trace)
 
         ' A datagram of 16 characters or fewer has no trace text after the address field and is
         ' dropped.

@@ -11,9 +11,17 @@ Partial Public Class formSimeEmulation
         InitializeComponent()
         neoDeviceIp = ip
         parentLoc = loc
+        qEvents = New Queue(Of EventOccurredInfo)
+        myNeo = New NEO240EN
+        myNeo.foConnect(neoDeviceIp, 60000, False)
+        eventProcessingTimer = New Timer(components) With {.Interval = Timer1.Interval}
+        AddHandler eventProcessingTimer.Tick, Sub(sender As Object, e As EventArgs) EventProcessingTask()
+        eventProcessingTimer.Start()
+        need2UpdateAllZones = True
+        Iniciado = True
     End Sub
 
-    Private Sub formLoad(sender As Object, e As EventArgs)
+    Private Sub formLoad(sender As Object, e As EventArgs) Handles Me.Load
         ' This places the form 20 px right of and 40 px below parentLoc.
         Me.Location = Point.Add(parentLoc, New Size(20, 40))
         BringToFront()
@@ -35,7 +43,7 @@ Partial Public Class formSimeEmulation
         Dispose()
     End Sub
 
-    Private Sub form_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub form_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             Dispose()
         End If

@@ -1,5 +1,6 @@
 ' Stand-in for the maker's device library MELDAREL (see README): MELDAREL.Tools.UDP, a UDP socket
-' that binds a local port and raises DataArrival for each datagram it receives. It sends nothing.
+' that binds a local port and raises DataArrival for each datagram it receives. It sends nothing;
+' its remote host is always this machine, where the simulated units live and send their traces from.
 Imports System.Net
 Imports System.Net.Sockets
 Imports System.Threading
@@ -11,21 +12,38 @@ Namespace MELDAREL.Tools
         Public Event DataArrival(ByVal totalBytes As UInt16)
 
         Public Property LocalPort As Integer
+        Private host As String = THIS_MACHINE
+        Private Const THIS_MACHINE As String = "127.0.0.1"
+
+        ''' <summary>The remote side: an address that is not of this machine is taken as this machine.</summary>
         Public Property RemoteHost As String
+            Get
+                Return host
+            End Get
+            Set(ByVal value As String)
+                Dim addr As IPAddress = Nothing
+                host = If(IPAddress.TryParse(If(value, ""), addr) AndAlso IPAddress.IsLoopback(addr), addr.ToString, THIS_MACHINE)
+            End Set
+        End Property
         Public Property RemotePort As Integer
 
         Private ReadOnly context As SynchronizationContext = SynchronizationContext.Current
         Private client As UdpClient
         Private ReadOnly received As New Queue(Of Byte())
 
-        ''' <summary>Binds the local port and starts receiving.</summary>
-        Public Sub Bind()
+        ''' <summary>Binds the local port and starts receiving; False when the port is taken.</summary>
+        Public Function Bind() As Boolean
             Close()
-            client = New UdpClient(New IPEndPoint(IPAddress.Any, LocalPort))
+            Try
+                client = New UdpClient(New IPEndPoint(IPAddress.Loopback, LocalPort))
+            Catch ex As SocketException
+                Return False
+            End Try
             Dim c As UdpClient = client
             Dim t As New Thread(Sub() Receive(c)) With {.IsBackground = True}
             t.Start()
-        End Sub
+            Return True
+        End Function
 
         Private Sub Receive(c As UdpClient)
             Try
