@@ -68,7 +68,7 @@ Public Class myCobranetTable
         table.Parent = box
         table.AutoSize = True
         table.AutoSizeMode = AutoSizeMode.GrowAndShrink
-        table.Dock = DockStyle.Fill
+        table.Location = box.DisplayRectangle.Location
         table.ColumnCount = 2
         table.RowCount = 9
 

@@ -33,7 +33,7 @@ Partial Class formCobranetInfo
         Me.panelSlots.AutoScroll = True
         Me.panelSlots.Location = New System.Drawing.Point(6, 6)
         Me.panelSlots.Name = "panelSlots"
-        Me.panelSlots.Size = New System.Drawing.Size(1080, 560)
+        Me.panelSlots.Size = New System.Drawing.Size(925, 540)
         Me.panelSlots.TabIndex = 0
         '
         'btnBack
@@ -41,7 +41,7 @@ Partial Class formCobranetInfo
         Me.btnBack.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.btnBack.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.btnBack.ForeColor = System.Drawing.Color.Red
-        Me.btnBack.Location = New System.Drawing.Point(1012, 572)
+        Me.btnBack.Location = New System.Drawing.Point(857, 550)
         Me.btnBack.Name = "btnBack"
         Me.btnBack.Size = New System.Drawing.Size(74, 27)
         Me.btnBack.TabIndex = 1
@@ -57,7 +57,7 @@ Partial Class formCobranetInfo
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(1092, 606)
+        Me.ClientSize = New System.Drawing.Size(937, 585)
         Me.Controls.Add(Me.btnBack)
         Me.Controls.Add(Me.panelSlots)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow

@@ -17,7 +17,6 @@ Partial Public Class formETXCommTool
             port_forms(i) = New formEtxCommSinglePort(CType(i, Device.NEO240EN.ETX_COMM_PORTS))
             port_forms(i).TopLevel = False
             TableLayoutPorts.Controls.Add(port_forms(i), 0, i)
-            port_forms(i).Show()
             AddHandler port_forms(i).ConfigurationChanged, AddressOf ConfigurationChangedListener
         Next
 
@@ -43,6 +42,10 @@ Partial Public Class formETXCommTool
         'Show window at parent site
         Me.Location = Drawing.Point.Add(parentLoc, New Size(20, 40))
         Me.BringToFront()
+        ' Shown here, once the window is up, so that opening it as a dialog does not disable them.
+        For Each port In port_forms
+            port.Show()
+        Next
     End Sub
 
     Private Sub btnBack_Click(sender As System.Object, e As System.EventArgs) Handles btnBack.Click

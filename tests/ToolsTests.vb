@@ -186,17 +186,33 @@ Public Class ToolsTests
         Ui.Run(Sub()
                    Dim neo As NEO240EN = Ui.FreshUnit()
                    Dim form As New formETXCommTool(neo, Point.Empty)
-                   form.Show()
-                   Assert.True(Ui.Pump(Function() Not CBool(Ui.Field(form, "need2UpdatePanel"))))
-                   Dim ports() As formEtxCommSinglePort = Ui.Field(form, "port_forms")
-                   Assert.Equal("Port B", ports(0).GroupBoxTop.Text)
-                   Assert.False(form.groupChanges.Enabled)
-                   ports(0).checkFilter.Checked = True
-                   Assert.True(form.groupChanges.Enabled AndAlso form.btnApply.Enabled)
-                   ports(3).checkEnabled.Checked = False
-                   form.btnApply.PerformClick()
-                   Assert.True(neo.NeoConfig.etx_comm.ports(0).filter_enable)
-                   Assert.False(neo.NeoConfig.etx_comm.ports(3).enabled)
+                   Dim failure As Exception = Nothing
+                   Dim ticks As Integer = 0
+                   Dim checks As New Timer With {.Interval = 100}
+                   ' Opened as the main window opens it, as a dialog: the checks run while it is up.
+                   AddHandler checks.Tick, Sub()
+                                               ticks += 1
+                                               If CBool(Ui.Field(form, "need2UpdatePanel")) AndAlso ticks < 100 Then Return
+                                               checks.Stop()
+                                               Try
+                                                   Dim ports() As formEtxCommSinglePort = Ui.Field(form, "port_forms")
+                                                   Assert.Equal("Port B", ports(0).GroupBoxTop.Text)
+                                                   Assert.True(ports(0).checkFilter.CanSelect)
+                                                   Assert.False(form.groupChanges.Enabled)
+                                                   ports(0).checkFilter.Checked = True
+                                                   Assert.True(form.groupChanges.Enabled AndAlso form.btnApply.Enabled)
+                                                   ports(3).checkEnabled.Checked = False
+                                                   form.btnApply.PerformClick()
+                                                   Assert.True(neo.NeoConfig.etx_comm.ports(0).filter_enable)
+                                                   Assert.False(neo.NeoConfig.etx_comm.ports(3).enabled)
+                                               Catch ex As Exception
+                                                   failure = ex
+                                               End Try
+                                               form.Close()
+                                           End Sub
+                   checks.Start()
+                   form.ShowDialog()
+                   If failure IsNot Nothing Then Throw failure
                End Sub)
     End Sub
 
@@ -338,7 +354,7 @@ Public Class ToolsTests
     End Sub
 
     <Fact>
-    Public Sub TracesStillArriveAfterASecondAddDevice()
+    Public Sub TracesArriveAfterASecondAddDevice()
         Ui.Run(Sub()
                    Dim form As New formNeoTrace(Ui.Connect(), Point.Empty)
                    form.Show()

@@ -31,19 +31,14 @@ Namespace MELDAREL.Tools
         Private client As UdpClient
         Private ReadOnly received As New Queue(Of Byte())
 
-        ''' <summary>Binds the local port and starts receiving; False when the port is taken.</summary>
-        Public Function Bind() As Boolean
+        ''' <summary>Binds the local port and starts receiving.</summary>
+        Public Sub Bind()
             Close()
-            Try
-                client = New UdpClient(New IPEndPoint(IPAddress.Loopback, LocalPort))
-            Catch ex As SocketException
-                Return False
-            End Try
+            client = New UdpClient(New IPEndPoint(IPAddress.Loopback, LocalPort))
             Dim c As UdpClient = client
             Dim t As New Thread(Sub() Receive(c)) With {.IsBackground = True}
             t.Start()
-            Return True
-        End Function
+        End Sub
 
         Private Sub Receive(c As UdpClient)
             Try
