@@ -136,7 +136,7 @@ Public Class formNeoTrace
         sockets(sockets.Length - 1) = New MELDAREL.Tools.UDP()
         With sockets(sockets.Length - 1)
             .LocalPort = formNeoTrace.TRACE_PORT
-            .RemoteHost = "192.168.1.30"
+            .RemoteHost = My.Settings.TraceDeviceIP
             .RemotePort = 60000
 
             Dim socket As MELDAREL.Tools.UDP = sockets(sockets.Length - 1)

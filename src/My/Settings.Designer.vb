@@ -43,6 +43,16 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+
+        '''<summary>Address of the unit whose debug traces the trace window takes (this machine by default).</summary>
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("127.0.0.1")> _
+        Public ReadOnly Property TraceDeviceIP() As String
+            Get
+                Return CType(Me("TraceDeviceIP"), String)
+            End Get
+        End Property
     End Class
 End Namespace
 

@@ -1,6 +1,5 @@
 ' Stand-in for the maker's device library MELDAREL (see README): MELDAREL.Tools.UDP, a UDP socket
-' that binds a local port and raises DataArrival for each datagram it receives. It sends nothing;
-' its remote host is always this machine, where the simulated units live and send their traces from.
+' that binds a local port and raises DataArrival for each datagram it receives. It sends nothing.
 Imports System.Net
 Imports System.Net.Sockets
 Imports System.Threading
@@ -12,19 +11,7 @@ Namespace MELDAREL.Tools
         Public Event DataArrival(ByVal totalBytes As UInt16)
 
         Public Property LocalPort As Integer
-        Private host As String = THIS_MACHINE
-        Private Const THIS_MACHINE As String = "127.0.0.1"
-
-        ''' <summary>The remote side: an address that is not of this machine is taken as this machine.</summary>
         Public Property RemoteHost As String
-            Get
-                Return host
-            End Get
-            Set(ByVal value As String)
-                Dim addr As IPAddress = Nothing
-                host = If(IPAddress.TryParse(If(value, ""), addr) AndAlso IPAddress.IsLoopback(addr), addr.ToString, THIS_MACHINE)
-            End Set
-        End Property
         Public Property RemotePort As Integer
 
         Private ReadOnly context As SynchronizationContext = SynchronizationContext.Current
