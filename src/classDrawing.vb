@@ -231,6 +231,7 @@ Public Class myFlexnetSlaveInfoTable
         End If
 
         neo = New MELDAREL.Device.NEO240EN()
+        lastDataVersion = 0
         Dim connMsg As Collection = neo.foConnect(extension_ip, 60000, False)
         ' Only state 1 counts as connected. On any other state the device object is released, and
         ' Connected then returns False.

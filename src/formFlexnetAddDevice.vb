@@ -8,6 +8,7 @@ Public Class formFlexnetAddDevice
         InitializeComponent()
         Me.neo = neo
         parentLoc = loc
+        Iniciado = True
     End Sub
 
     Private Sub formLoad(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -18,7 +19,7 @@ Public Class formFlexnetAddDevice
     Private Sub btnBack_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBack.Click
         Me.Close()
     End Sub
-    Private Sub form_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub form_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         End If

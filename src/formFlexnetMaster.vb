@@ -22,14 +22,14 @@ Public Class formFlexnetMaster
         Me.Close()
     End Sub
 
-    Private Sub form_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub form_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         End If
     End Sub
 
     Private Automatico As Boolean
-    Private Sub Form_Closing(sender As Object, e As CancelEventArgs)
+    Private Sub Form_Closing(sender As Object, e As CancelEventArgs) Handles Me.FormClosing
         ' Closes and disposes every extension connection and the detail table, so none outlive the
         ' form.
         If neoExtensions IsNot Nothing Then
@@ -231,6 +231,16 @@ theError:
         InitializeComponent()
         Me.neo = neo
         parentLoc = loc
+        sfd = SaveFileDialog1
+        ofd = New OpenFileDialog
+        slaveInfo = New myFlexnetSlaveInfoTable(GroupBoxExtraInfo, Point.Empty)
+        ReDim PING_MONITOR_MAX_ERRORS(PING_MONITOR_MAX_DEV - 1)
+        For count As Integer = 1 To PING_MONITOR_MAX_DEV - 1
+            dgFlexLinkMonitor.Columns.Add(New DataGridViewTextBoxColumn With {.DefaultCellStyle = Column1.DefaultCellStyle, .MinimumWidth = Column1.MinimumWidth})
+        Next
+        dgFlexLinkMonitor.RowCount = S_TX_BRO + 1
+        updateScreen = True
+        Iniciado = True
     End Sub
 
     Private Sub btnViewDevConfig_Click(sender As System.Object, e As System.EventArgs) Handles btnViewDevConfig.Click

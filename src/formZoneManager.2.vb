@@ -6,7 +6,7 @@ Imports MELDAREL.Device
 Partial Public Class formZoneManager
     Inherits System.Windows.Forms.Form
 
-    Private Sub formLoad(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub formLoad(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Opens offset 20 right and 40 down from the parent's location.
         Location = Point.Add(parentLoc, New Size(20, 40))
         BringToFront()
@@ -16,7 +16,7 @@ Partial Public Class formZoneManager
         Close()
     End Sub
 
-    Private Sub form_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub form_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then Close() : Exit Sub
     End Sub
 

@@ -54,6 +54,10 @@ Partial Public Class formZoneManager
         InitializeComponent()
         Me.neo = neo
         parentLoc = loc
+        checkBroadcastSrcList = New ArrayList From {checkBroadcastSrc1, checkBroadcastSrc2, checkBroadcastSrc3, checkBroadcastSrc4, checkBroadcastSrc5, checkBroadcastSrc6, checkBroadcastSrc7, checkBroadcastSrc8}
+        need2UpdatePanel = True
+        Iniciado = True
+        rbNormalSources_CheckedChanged(Nothing, Nothing)
     End Sub
     ''' <summary>
     ''' Boolean fields start as False, so every flag here begins cleared until code sets it.

@@ -12,6 +12,8 @@ Public Class formZoneManagerEx
         InitializeComponent()
         Me.neo = neo
         parentLoc = loc
+        need2UpdatePanel = True
+        Iniciado = True
     End Sub
 
     Private Automatico As Boolean
@@ -85,7 +87,7 @@ Public Class formZoneManagerEx
         updating = True
         Automatico = True
 
-        If neo.NeoConfig.zm_ex.outputs Is Nothing Then Exit Sub
+        If neo.NeoConfig.zm_ex.outputs Is Nothing Then GoTo L0
 
         If currOuputsCount <> neo.NeoConfig.zm_ex.outputs.Length Then
             BuildDataGrids(neo.NeoConfig.zm_ex.outputs.Length)
@@ -172,10 +174,11 @@ L0:
         If dgSourceInfo.Rows.Count <= 0 Then Exit Sub
         If e.RowIndex < 0 Or e.ColumnIndex < 0 Then Exit Sub
 
-        Dim row As DataGridViewRow = dgSourceInfo.Rows(e.RowIndex)
+        Dim row As DataGridViewRow = sender.Rows(e.RowIndex)
         Dim iSrcId As Byte
 
         If e.ColumnIndex = 1 Then 'Volume
+            If sender Is dgZoneInfo Then neo.foSetZoneVolume(row.Cells(0).Value, row.Cells(1).Value, False) : Exit Sub
             neo.foSetSourceVolume(row.Cells(0).Value, row.Cells(1).Value, False)
             Exit Sub
         End If
@@ -202,36 +205,20 @@ L0:
         If e.RowIndex < 0 Or e.ColumnIndex < 0 Then Exit Sub
 
 
-        Dim row As DataGridViewRow = dgSourceInfo.Rows(e.RowIndex)
+        Dim row As DataGridViewRow = sender.Rows(e.RowIndex)
 
         'Mute
         If e.ColumnIndex = 2 Then
             ' The cell still holds the pre-click value, so the negation is the new mute state.
+            If sender Is dgZoneInfo Then neo.foSetZoneMute(row.Cells(0).Value, Not row.Cells(2).Value, False) : Exit Sub
             neo.foSetSourceMute(row.Cells(0).Value, Not row.Cells(2).Value, False)
             Exit Sub
-        End If
-
-        'RX FX
-        If e.ColumnIndex = 3 Then
-            ' Only source IDs below 9 are sent this setting.
-            If (row.Cells(0).Value < 9) Then
-                neo.foSetSourceEnhancer(row.Cells(0).Value, Not row.Cells(3).Value, False)
-                Exit Sub
-            End If
-        End If
-
-        'EQ
-        If e.ColumnIndex = 4 Then
-            If (row.Cells(0).Value < 9) Then
-                neo.foSetSourceEqualizer(row.Cells(0).Value, Not row.Cells(4).Value, False)
-                Exit Sub
-            End If
         End If
 
     End Sub
 
 
-    Private Sub dgOutputs_CellValueChanged(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs)
+    Private Sub dgOutputs_CellValueChanged(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles dgOutputConfig.CellValueChanged
         If Not Iniciado Then Exit Sub
         If Automatico Then Exit Sub
 
@@ -246,8 +233,8 @@ L0:
         Dim row As DataGridViewRow = dgOutputConfig.Rows(e.RowIndex)
 
         'Gain
-        If e.ColumnIndex = 3 Then
-            neo.foSetOutputVolume(row.Cells(0).Value, row.Cells(3).Value, False)
+        If e.ColumnIndex = 2 Then
+            neo.foSetOutputVolume(row.Cells(0).Value, row.Cells(2).Value, False)
             Exit Sub
         End If
 
@@ -261,7 +248,7 @@ L0:
     End Sub
 
 
-    Private Sub dgOutputs_CellContentClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs)
+    Private Sub dgOutputs_CellContentClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles dgOutputConfig.CellContentClick
         If Not Iniciado Then Exit Sub
         If Automatico Then Exit Sub
         If (neo Is Nothing) Then Exit Sub
@@ -274,20 +261,20 @@ L0:
         Dim row As DataGridViewRow = dgOutputConfig.Rows(e.RowIndex)
 
         'Mute
-        If e.ColumnIndex = 4 Then
-            neo.foSetOutputMute(row.Cells(0).Value, Not row.Cells(4).Value, False)
+        If e.ColumnIndex = 3 Then
+            neo.foSetOutputMute(row.Cells(0).Value, Not row.Cells(3).Value, False)
             Exit Sub
         End If
 
         'loudness
-        If e.ColumnIndex = 5 Then
-            neo.foSetOutputLoudness(row.Cells(0).Value, Not row.Cells(5).Value, False)
+        If e.ColumnIndex = 4 Then
+            neo.foSetOutputLoudness(row.Cells(0).Value, Not row.Cells(4).Value, False)
             Exit Sub
         End If
 
         'EQ
-        If e.ColumnIndex = 6 Then
-            neo.foSetOutputEqualizer(row.Cells(0).Value, Not row.Cells(6).Value, False)
+        If e.ColumnIndex = 5 Then
+            neo.foSetOutputEqualizer(row.Cells(0).Value, Not row.Cells(5).Value, False)
             Exit Sub
         End If
     End Sub
