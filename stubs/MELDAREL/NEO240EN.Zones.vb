@@ -203,6 +203,7 @@ Namespace MELDAREL.Device
 
         Private Sub ZmChanged(z As SimulatedUnit, what As String, ParamArray touched() As NEO_DATA_VERSIONS)
             z.AddLog(what)
+            If Not z.Master Then touched = touched.Concat({NEO_DATA_VERSIONS.ZoneMgr_Extended}).ToArray
             z.Changed(touched)
         End Sub
 
@@ -241,6 +242,11 @@ Namespace MELDAREL.Device
                 kept.Add(zone)
             Next
             z.Config.zm.zones = kept.ToArray
+            Dim routes = z.SimeRoutes.Where(Function(r) renumber.ContainsKey(r.Key)).ToList
+            z.SimeRoutes.Clear()
+            For Each r In routes
+                z.SimeRoutes(renumber(r.Key)) = r.Value
+            Next
             For o = 0 To z.Config.zm.outputs.Length - 1
                 Dim old As UShort = z.Config.zm.outputs(o).zone
                 z.Config.zm.outputs(o).zone = If(renumber.ContainsKey(old), renumber(old), 0US)
@@ -278,7 +284,12 @@ Namespace MELDAREL.Device
         Public Sub foSetZoneManagerFactoryReset()
             Dim z As SimulatedUnit = Zm()
             If z Is Nothing Then Return
-            z.FactoryZones()
+            Dim slaves() As sNEO240EN_FLEXNET_SLAVES_INFO = z.Config.flexnetSlaves
+            Dim eci As sNEO240EN_ECI = z.Config.eci
+            z.FactoryZones(True)
+            z.Config.flexnetSlaves = slaves
+            z.Config.eci = eci
+            z.Renumber()
             ZmChanged(z, "Zone manager factory reset", NEO_DATA_VERSIONS.GroupsData, NEO_DATA_VERSIONS.SoundData)
         End Sub
 
@@ -348,6 +359,7 @@ Namespace MELDAREL.Device
                 If i < 0 OrElse cn Is Nothing Then Return
                 cn(z.Config.zm.sources_cn(i))
             End If
+            z.RecomputeZones()
             ZmChanged(z, "Source " & id & ": " & what, NEO_DATA_VERSIONS.SoundData)
         End Sub
 
@@ -440,9 +452,10 @@ Namespace MELDAREL.Device
             ZmChanged(z, "Output " & ZmOutput(id) & ": " & what, NEO_DATA_VERSIONS.GroupsData)
         End Sub
 
+        ''' <summary>The output's total gain (its own gain plus its zone's), as the zone manager sends it.</summary>
         Public Sub foSetOutputVolume(ByVal id As UShort, ByVal volume As Integer, ByVal wait As Boolean)
             Dim v As SByte = CSByte(Math.Max(-100, Math.Min(12, volume)))
-            SetOutput(id, "volume " & v & " dB", Sub(ByRef o As sT_OUTPUT_STATUS) o.localGain = v)
+            SetOutput(id, "volume " & v & " dB", Sub(ByRef o As sT_OUTPUT_STATUS) o.localGain = CSByte(v - o.zoneGain))
         End Sub
 
         Public Sub foSetOutputMute(ByVal id As UShort, ByVal mute As Boolean, ByVal wait As Boolean)
@@ -560,18 +573,19 @@ Namespace MELDAREL.Device
             ZmChanged(unit, "Prio input volume " & volume & " dB", NEO_DATA_VERSIONS.ZoneMgr_Extended)
         End Sub
 
-        ''' <summary>The priority settings of one of this extension's outputs (local id).</summary>
-        Public Sub foSetOutputPrioConfig(ByVal output As Byte, ByVal modeChanged As Boolean, ByVal muteOverride As Boolean,
+        ''' <summary>
+        ''' The priority settings of one of this extension's outputs (local id); modeOn says whether
+        ''' any of the three modes is on.
+        ''' </summary>
+        Public Sub foSetOutputPrioConfig(ByVal output As Byte, ByVal modeOn As Boolean, ByVal muteOverride As Boolean,
                                          ByVal volOverride As Boolean, ByVal volOffsetMode As Boolean, ByVal volOffset As SByte)
             If Device Is Nothing OrElse unit.Config.zm_ex.outputs Is Nothing Then Return
             Dim i As Integer = Array.FindIndex(unit.Config.zm_ex.outputs, Function(o) o.localId = output)
             If i < 0 Then Return
             With unit.Config.zm_ex.outputs(i)
-                If modeChanged Then
-                    .prio_modeMuteOverride = muteOverride
-                    .prio_modeVolOverride = volOverride
-                    .prio_modeVolOffset = volOffsetMode
-                End If
+                .prio_modeMuteOverride = muteOverride
+                .prio_modeVolOverride = volOverride
+                .prio_modeVolOffset = volOffsetMode
                 .prio_gain = volOffset
             End With
             ZmChanged(unit, "Output " & output & " priority settings", NEO_DATA_VERSIONS.ZoneMgr_Extended)
@@ -688,7 +702,7 @@ Namespace MELDAREL.Device
             If linkMonitor Is Nothing OrElse linkMonitor.Length <> n + 1 Then linkMonitor = New sNEO240EN_FLEXNET_LINK_MONITOR_NODE(n) {}
             linkRounds += 1UI
             For i = 0 To n
-                Dim answers As Boolean = (i = 0) OrElse Not unit.Config.flexnetSlaves(i - 1).missing
+                Dim answers As Boolean = If(i = 0, unit.Master OrElse unit.MasterUnit IsNot Nothing, Not unit.Config.flexnetSlaves(i - 1).missing)
                 With linkMonitor(i)
                     .txUni += 1UI : .txBro += 1UI
                     If answers Then
@@ -831,7 +845,13 @@ Namespace MELDAREL.Device
         Public MasterUnit As SimulatedUnit
         Public FirstOutputId As Integer
 
-        Friend Sub FactoryZones()
+        Friend Sub FactoryZones(Optional keepLinks As Boolean = False)
+            If Not keepLinks AndAlso units IsNot Nothing Then
+                For Each e In All().Where(Function(x) x.MasterUnit Is Me)
+                    e.SetLink(Nothing, 0)
+                Next
+            End If
+            If Not keepLinks AndAlso MasterUnit IsNot Nothing Then MasterUnit.Unlink({Address})
             SimeRoutes.Clear()
             Dim zm As New NEO240EN.sNEO240EN_ZM
             zm.sources = Enumerable.Range(1, 8).Select(Function(i) New NEO240EN.sT_SOURCE_STATUS With {.id = CUShort(i), .name = SOURCE_NAMES(i - 1), .desc = ""}).ToArray
@@ -1045,7 +1065,8 @@ Namespace MELDAREL.Device
             Else
                 info.serial = "" : info.so_ver = "" : info.ap_ver = ""
                 info.MAC = New Byte(5) {}
-                info.outputsCount = If(model = NEO240EN.NEO_DEVICE_MODELS.NEO4250E OrElse model = NEO240EN.NEO_DEVICE_MODELS.NEO4250E_020, 4US, 8US)
+                info.outputsCount = If(model = NEO240EN.NEO_DEVICE_MODELS.NEO4250E OrElse model = NEO240EN.NEO_DEVICE_MODELS.NEO4250E_020, 4US,
+                                       If(model = NEO240EN.NEO_DEVICE_MODELS.NEO2500E, 2US, 8US))
             End If
             Config.flexnetSlaves = Config.flexnetSlaves.Concat({info}).ToArray
             Renumber()
@@ -1067,7 +1088,7 @@ Namespace MELDAREL.Device
         End Sub
 
         ''' <summary>Ids from 2 and output ranges after the master's own; the zone manager's outputs follow.</summary>
-        Private Sub Renumber()
+        Public Sub Renumber()
             Dim nextOut As Integer = OutputsCount + 1
             Dim outputs As List(Of NEO240EN.sT_OUTPUT_STATUS) = Config.zm.outputs.Where(Function(o) o.id <= OutputsCount).ToList
             For i = 0 To Config.flexnetSlaves.Length - 1

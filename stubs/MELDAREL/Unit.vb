@@ -77,11 +77,12 @@ Namespace MELDAREL.Device
 
         ''' <summary>
         ''' Reads units.txt: one unit a line, "address model master|extension outputs"; '#' starts
-        ''' a comment. Only loopback addresses are taken.
+        ''' a comment. Only loopback addresses are taken. The file sits beside the assembly's
+        ''' original location (CodeBase), also when the test runner runs a shadow copy of it.
         ''' </summary>
         Private Shared Function LoadUnits() As Dictionary(Of String, SimulatedUnit)
             Dim list As New Dictionary(Of String, SimulatedUnit)
-            Dim file As String = Path.Combine(Path.GetDirectoryName(GetType(SimulatedUnit).Assembly.Location), SETTINGS_FILE)
+            Dim file As String = Path.Combine(Path.GetDirectoryName(New Uri(GetType(SimulatedUnit).Assembly.CodeBase).LocalPath), SETTINGS_FILE)
             If IO.File.Exists(file) Then
                 For Each raw In IO.File.ReadAllLines(file)
                     Dim line As String = raw
