@@ -54,6 +54,40 @@ Partial Public Class MainForm
 opret:
         If Not s Is Nothing Then s.Close()
     End Function
+    Private Sub MainForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        Dim i As Integer
+
+        ' Controles de la matriz, en el orden de entradas y salidas del equipo (indice 0 = 1)
+        entradas = New ArrayList(New Object() {rbInput1, rbInput2, rbInput3, rbInput4, rbInput5, rbInput6, rbInput7, rbInput8, _
+                                               rbInput9, rbInput10, rbInput11, rbInput12, rbInput13, rbInput14, rbInput15, rbInput16})
+        entradas_conf = New ArrayList(New Object() {btnInConf1, btnInConf2, btnInConf3, btnInConf4, btnInConf5, btnInConf6, btnInConf7, btnInConf8, _
+                                                    btnConfigCobranet1, btnConfigCobranet2, btnConfigCobranet3, btnConfigCobranet4, _
+                                                    btnConfigCobranet5, btnConfigCobranet6, btnConfigCobranet7, btnConfigCobranet8})
+        salidas = New ArrayList(New Object() {chkOutput1, chkOutput2, chkOutput3, chkOutput4, chkOutput5, chkOutput6, chkOutput7, chkOutput8, chkOutput9, chkOutput10})
+        lineas = New ArrayList(New Object() {LineShape1, LineShape2, LineShape3, LineShape4, LineShape5, LineShape6, LineShape7, LineShape8, LineShape9, LineShape10})
+        ReDim conexiones(salidas.Count - 1)
+        ReDim entradas_positions(entradas.Count - 1)
+        ReDim entradas_conf_positions(entradas_conf.Count - 1)
+
+        ' The master layout's places, which SwitchFormMode restores after an extension.
+        For i = 0 To entradas.Count - 1
+            entradas_positions(i) = entradas(i).Location
+            entradas_conf_positions(i) = entradas_conf(i).Location
+        Next
+
+        ' A line runs from the right edge of an input to the left edge of an output, in the
+        ' coordinates of the ShapeContainer that draws it. -1 marks no route drawn yet.
+        margenInput = New Point(rbInput1.Width - ShapeContainer1.Left, rbInput1.Height \ 2 - ShapeContainer1.Top)
+        margenOutput = New Point(-ShapeContainer1.Left, chkOutput1.Height \ 2 - ShapeContainer1.Top)
+        For i = 0 To salidas.Count - 1
+            conexiones(i) = -1
+            lineas(i).EndPoint = CType(salidas(i).Location, Point) + margenOutput
+            lineas(i).Visible = False
+        Next
+
+        LoadConfig()
+        Iniciado = True
+    End Sub
     Private Sub Form_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
         ' Child windows are closed before neo.pClose, since several were created with neo and must
         ' not use it after the connection is closed.

@@ -393,7 +393,7 @@ Partial Public Class MainForm
         If (logFileName Is Nothing) Then Return
         If (File.Exists(logFileName) = False) Then Return
 
-        If (String.Compare(Path.GetExtension(logFileName), ".log") = 0) Then
+        If (String.Compare(Path.GetExtension(logFileName).ToLower, ".log") = 0) Then
             Dim I As Integer
             textLogs.Text = ""
             lines = File.ReadAllLines(logFileName)
@@ -607,8 +607,8 @@ Partial Public Class MainForm
             End If
         ElseIf ((CType(e.KeyCode, Integer) >= 65) And (CType(e.KeyCode, Integer) <= 90)) Or ((CType(e.KeyCode, Integer) >= 65) And (CType(e.KeyCode, Integer) <= 90)) Then
             keyBuffer = keyBuffer & CType(e.KeyCode, Keys).ToString.ToUpper
-            ' Keeps only the last three letters typed.
-            If (keyBuffer.Length > 3) Then keyBuffer = keyBuffer.Substring(keyBuffer.Length - 3, 3)
+            ' Keeps only the last eight letters typed, as many as the key has.
+            If (keyBuffer.Length > 8) Then keyBuffer = keyBuffer.Substring(keyBuffer.Length - 8, 8)
         End If
 
     End Sub

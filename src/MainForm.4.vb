@@ -169,6 +169,18 @@ error0:
     End Sub
 
     ''' <summary>
+    ''' The audio test mode group belongs to an extension, whose test pulses TimerRefresco sends, so
+    ''' it is shown only while one is connected.
+    ''' </summary>
+    Private Sub TimerAudioTestMode_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerAudioTestMode.Tick
+        If (neo Is Nothing) Then
+            GroupAudioTestMode.Visible = False
+        Else
+            GroupAudioTestMode.Visible = neo.Connected And neo.NeoConfig.deviceInfo.extension
+        End If
+    End Sub
+
+    ''' <summary>
     ''' Every tick returns through finished/error0, which releases the static lock. An error part
     ''' way through therefore ends only that tick.
     ''' </summary>
@@ -303,7 +315,7 @@ error0:
                 If form_Master_Mode Then
                     SwitchFormMode(False, (neo.NeoConfig.deviceInfo.outputsCount > 4))
                 Else
-                    If (neo.NeoConfig.deviceInfo.outputsCount > 4) <> form_Master_Mode Then
+                    If (neo.NeoConfig.deviceInfo.outputsCount > 4) <> form_Mode_8_Ch Then
                         SwitchFormMode(False, (neo.NeoConfig.deviceInfo.outputsCount > 4))
                     End If
                 End If
