@@ -368,7 +368,7 @@ Namespace MELDAREL.Device
                 If send Then
                     started = StartTransfer(True, name, ReadLocal(file), Sub()
                                                                              unit.PicFiles(name) = ReadLocal(file)
-                                                                             FirmwareInstalled(name)
+                                                                             Post(Sub() FirmwareInstalled(name))
                                                                          End Sub)
                 ElseIf unit.PicFiles.ContainsKey(name) AndAlso Not (transferStatus.sending OrElse transferStatus.recieving) Then
                     started = True
@@ -379,10 +379,14 @@ Namespace MELDAREL.Device
             Return result
         End Function
 
+        ''' <summary>
+        ''' The unit takes the firmware (after the transfer's end when it was sent) and asks to be
+        ''' powered off and on to finish, the last word of an update.
+        ''' </summary>
         Private Sub FirmwareInstalled(name As String)
             unit.AddLog("Firmware update from " & name)
-            RaiseEvent unplug_to_finish_fw_update()
             RaiseEvent firmware_update_result(True)
+            RaiseEvent unplug_to_finish_fw_update()
         End Sub
 
 #End Region

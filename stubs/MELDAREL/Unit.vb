@@ -81,7 +81,8 @@ Namespace MELDAREL.Device
         ''' </summary>
         Private Shared Function LoadUnits() As Dictionary(Of String, SimulatedUnit)
             Dim list As New Dictionary(Of String, SimulatedUnit)
-            Dim file As String = Path.Combine(Path.GetDirectoryName(GetType(SimulatedUnit).Assembly.Location), SETTINGS_FILE)
+            ' CodeBase: the library's own folder, also when a test runner loads a shadow copy of it.
+            Dim file As String = Path.Combine(Path.GetDirectoryName(New Uri(GetType(SimulatedUnit).Assembly.CodeBase).LocalPath), SETTINGS_FILE)
             If IO.File.Exists(file) Then
                 For Each raw In IO.File.ReadAllLines(file)
                     Dim line As String = raw
