@@ -290,7 +290,7 @@ Public Class MainFormTests
                     Assert.Equal(New Byte() {3}, Ui.Field(Ui.Field(other, "unit"), "LastDebugTest"))
                     form.ButtonDebug3.PerformClick()
                     Assert.All(other.NeoConfig.zm.zones, Sub(z) Assert.Equal(-10, CInt(z.gain)))
-                    Assert.Equal(-11, CInt(other.NeoConfig.zm.outputs(0).localGain))
+                    Assert.Equal(-11, CInt(other.NeoConfig.zm.outputs(0).gain))
                     other.foSetFactoryReset(False)
                     ' Last, with no pumping after it: the trace window's own timer isn't set up in this branch.
                     For Each b In {form.btnCobranetInfo, form.btnAdauTest, form.btnPrioConfig, form.btnSimeTest, form.btnTrace}
