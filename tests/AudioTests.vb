@@ -100,6 +100,25 @@ Public Class AudioTests
     End Sub
 
     <Fact>
+    Public Sub InputAvcSettingsOnOlderFirmwareReachTheUnit()
+        WithUnit(Ui.OLD_FIRMWARE_IP, Sub(neo, reader)
+                                         Dim f = OpenInput(neo)
+                                         Assert.True(f.groupAVC.Visible And Not f.groupCompressor.Visible)
+                                         f.numDecayRate.Value = 5
+                                         f.numAVCMaxAtt.Value = 15
+                                         f.numAVCMaxGain.Value = 10
+                                         f.numAVCOutputLvl.Value = -10
+                                         f.numAVCFreezeLvl.Value = -30
+                                         f.checkAVCEnable.Checked = True
+                                         Assert.True(Ui.Pump(Function()
+                                                                 Dim a = Adau(reader).inProc(1).avc
+                                                                 Return a.enable AndAlso a.decayRate = 5 AndAlso a.maxAtt = 15 AndAlso a.maxGain = 10 AndAlso
+                                                                     a.outputLvl = -10 AndAlso a.freezeLvl = -30
+                                                             End Function))
+                                     End Sub)
+    End Sub
+
+    <Fact>
     Public Sub InputEqualizerBandsReachTheUnitAndShowBack()
         WithUnit(Ui.EXTENSION_IP, Sub(neo, reader)
                                       Dim f = OpenInput(neo)

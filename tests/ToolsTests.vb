@@ -127,15 +127,14 @@ Public Class ToolsTests
                End Sub)
     End Sub
 
-    ' The Test Tools group shows only on a master whose ETX firmware is older than 122; the
-    ' simulated units report 124, so these tests show the group as such a unit would.
+    ' The Test Tools group shows only on a master whose ETX firmware is older than 122.
     <Fact>
     Public Sub CobranetTestThenFactoryConfiguration()
         Ui.Run(Sub()
-                   Dim neo As NEO240EN = Ui.FreshUnit()
+                   Assert.False(OpenCobranet(Ui.FreshUnit()).GroupBoxTools.Visible)
+                   Dim neo As NEO240EN = Ui.FreshUnit(Ui.OLD_FIRMWARE_IP)
                    Dim form As formCobranetConfig = OpenCobranet(neo)
-                   Assert.False(form.GroupBoxTools.Visible)
-                   form.GroupBoxTools.Visible = True
+                   Assert.True(form.GroupBoxTools.Visible)
                    form.btnTESTconfig.PerformClick()
                    Assert.Equal(New Byte() {1, 2, 3, 4, 5, 6, 7, 8}, neo.NeoConfig.cm2.inSlot(0).submap)
                    Assert.Equal(New Byte() {1, 2, 3, 4, 5, 6, 7, 8}, neo.NeoConfig.cm2.outSlot(0).submap)
@@ -151,9 +150,8 @@ Public Class ToolsTests
     <Fact>
     Public Sub CobranetRouteAllThenClearRouting()
         Ui.Run(Sub()
-                   Dim neo As NEO240EN = Ui.FreshUnit()
+                   Dim neo As NEO240EN = Ui.FreshUnit(Ui.OLD_FIRMWARE_IP)
                    Dim form As formCobranetConfig = OpenCobranet(neo)
-                   form.GroupBoxTools.Visible = True
                    form.btnRouteAllCobranets.PerformClick()
                    Assert.Equal(New Byte() {9, 10, 11, 12, 13, 14, 15, 16}, neo.NeoConfig.adau.matrix.salida.Take(8).ToArray)
                    form.btnClearCobranetRouting.PerformClick()

@@ -13,6 +13,8 @@ Public Module Ui
 
     Public Const UNIT_IP As String = "127.0.0.1"
     Public Const EXTENSION_IP As String = "127.0.0.2"
+    ''' <summary>A master with older ETX firmware (119), for the windows' firmware rules.</summary>
+    Public Const OLD_FIRMWARE_IP As String = "127.0.0.4"
 
     Private ReadOnly work As New BlockingCollection(Of Action)
     Private ReadOnly thread As Thread = StartThread()

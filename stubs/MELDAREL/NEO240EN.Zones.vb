@@ -899,7 +899,7 @@ Namespace MELDAREL.Device
 
         ''' <summary>
         ''' What follows from the zones: sizes, effective sources, the outputs' zone gain and source,
-        ''' emergency and fault flags; then the linked extensions' view.
+        ''' emergency and fault flags; then the linked extensions' view and the override outputs.
         ''' </summary>
         Public Sub RecomputeZones()
             If Config.zm.zones Is Nothing Then Return
@@ -937,6 +937,8 @@ Namespace MELDAREL.Device
                 Next
             End If
             RecomputeExtension()
+            ' Override outputs follow the emergency of their zones.
+            If Config.gpio.ovZone IsNot Nothing Then ReadGpio()
         End Sub
 
         ''' <summary>An extension's view of its outputs, from its master's zone manager when linked.</summary>

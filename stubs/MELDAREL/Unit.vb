@@ -18,6 +18,8 @@ Namespace MELDAREL.Device
         Public ReadOnly Model As NEO240EN.NEO_DEVICE_MODELS
         Public ReadOnly Master As Boolean
         Public ReadOnly OutputsCount As Byte
+        ''' <summary>The version of the unit's ETX firmware (windows offer some settings by it).</summary>
+        Public ReadOnly EtxFirmware As Integer
 
         ''' <summary>The unit's whole configuration, as NeoConfig shows it.</summary>
         Public Config As NEO240EN.sNEO240EN_NEO_CONFIG
@@ -37,11 +39,12 @@ Namespace MELDAREL.Device
         Private Shared units As Dictionary(Of String, SimulatedUnit)
         Private Shared ReadOnly unitsLock As New Object
 
-        Public Sub New(address As String, model As NEO240EN.NEO_DEVICE_MODELS, master As Boolean, outputs As Byte)
+        Public Sub New(address As String, model As NEO240EN.NEO_DEVICE_MODELS, master As Boolean, outputs As Byte, Optional firmware As Integer = 124)
             Me.Address = address
             Me.Model = model
             Me.Master = master
             Me.OutputsCount = outputs
+            Me.EtxFirmware = firmware
             For Each name In New String() {"logDIS.bin", "logFLT.bin", "logEMG.bin", "logERR.bin", "logFLT.bkp", "logEMG.bkp", "user.log"}
                 Logs(name) = New List(Of NEO240EN.stNEO_LOG_ENTRY)
             Next
@@ -76,7 +79,7 @@ Namespace MELDAREL.Device
         End Function
 
         ''' <summary>
-        ''' Reads units.txt: one unit a line, "address model master|extension outputs"; '#' starts
+        ''' Reads units.txt: one unit a line, "address model master|extension outputs [firmware]"; '#' starts
         ''' a comment. Only loopback addresses are taken. The file sits beside the assembly's
         ''' original location (CodeBase), also when the test runner runs a shadow copy of it.
         ''' </summary>
@@ -94,8 +97,10 @@ Namespace MELDAREL.Device
                     Dim outputs As Byte
                     If Not IPAddress.TryParse(parts(0), addr) OrElse Not IPAddress.IsLoopback(addr) Then Continue For
                     If Not [Enum].TryParse(parts(1), True, model) Then Continue For
+                    Dim firmware As Integer = 124
                     If Not Byte.TryParse(parts(3), outputs) OrElse outputs < 1 OrElse outputs > 8 Then Continue For
-                    list(addr.ToString) = New SimulatedUnit(addr.ToString, model, parts(2).ToLower = "master", outputs)
+                    If parts.Length > 4 AndAlso Not Integer.TryParse(parts(4), firmware) Then Continue For
+                    list(addr.ToString) = New SimulatedUnit(addr.ToString, model, parts(2).ToLower = "master", outputs, firmware)
                 Next
             Else
                 list("127.0.0.1") = New SimulatedUnit("127.0.0.1", NEO240EN.NEO_DEVICE_MODELS.NEO240EN, True, 8)
@@ -121,12 +126,12 @@ Namespace MELDAREL.Device
                 .master = Master
                 .extension = Not Master
                 .outputsCount = OutputsCount
-                .etxFwVer = 124
+                .etxFwVer = EtxFirmware
                 .bootloader_ver = "1.04"
                 .ap_ver = "2.4.0"
                 .so_ver = "1.24"
                 .build = 240
-                .serial = "SIM" & ip(3).ToString("D5")
+                .serial = (24000000 + ip(3)).ToString
                 .place = "Simulated unit"
                 .mac = New Byte() {&H0, &H50, &HC2, &H0, ip(2), ip(3)}
                 .installationVersion = 1
