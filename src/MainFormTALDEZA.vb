@@ -108,4 +108,27 @@ Partial Public Class MainFormTALDEZA
         InitializeComponent()
     End Sub
 
+    ''' <summary>
+    ''' Builds the matrix lists (index = zero-based input or output of the unit), then loads the
+    ''' saved address.
+    ''' </summary>
+    Private Sub MainFormTALDEZA_Load(sender As Object, e As EventArgs) Handles Me.Load
+        entradas = New ArrayList({rbInput1, rbInput2, rbInput3, rbInput4, rbInput5, rbInput6, rbInput7, rbInput8, rbInput9, rbInput10, rbInput11, rbInput12, rbInput13, rbInput14, rbInput15, rbInput16})
+        salidas = New ArrayList({chkOutput1, chkOutput2, chkOutput3, chkOutput4, chkOutput5, chkOutput6, chkOutput7, chkOutput8, chkOutput9, chkOutput10})
+        lineas = New ArrayList({LineShape1, LineShape2, LineShape3, LineShape4, LineShape5, LineShape6, LineShape7, LineShape8, LineShape9, LineShape10})
+        ' Lines run from the right edge of an input to the left edge of their output, in the
+        ' coordinates of the shape container.
+        margenInput = New Point(rbInput1.Width - ShapeContainer1.Left, rbInput1.Height \ 2 - ShapeContainer1.Top)
+        margenOutput = New Point(-ShapeContainer1.Left, chkOutput1.Height \ 2 - ShapeContainer1.Top)
+        ' -1: nothing drawn yet, so the first refresh draws every routed output.
+        ReDim conexiones(salidas.Count - 1)
+        For uiSalida = 0 To salidas.Count - 1
+            conexiones(uiSalida) = -1
+            CType(lineas.Item(uiSalida), Object).Visible = False
+            CType(lineas.Item(uiSalida), Object).EndPoint = CType(CType(salidas.Item(uiSalida), Object).Location, Point) + CType(margenOutput, Size)
+        Next
+        Iniciado = True
+        LoadConfig()
+    End Sub
+
 End Class

@@ -1,0 +1,277 @@
+Imports System.IO
+Imports MELDAREL.Device
+Imports Microsoft.VisualBasic.PowerPacks
+
+''' <summary>Helpers for the main windows' tests (MainForm2, MainFormTALDEZA).</summary>
+Public Module MainWindows
+
+    ''' <summary>Ui.Run, leaving the config.txt the window writes as it was before.</summary>
+    Public Sub RunMain(body As Action)
+        Dim config As String = Path.GetFullPath("config.txt")
+        Dim before As String = If(File.Exists(config), File.ReadAllText(config), Nothing)
+        Try
+            Ui.Run(body)
+        Finally
+            If before Is Nothing Then File.Delete(config) Else File.WriteAllText(config, before)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Runs the click and returns the modal window it opened (Nothing if none); look gets the
+    ''' window and must close it, otherwise it is closed at once.
+    ''' </summary>
+    Public Function Modal(click As Action, Optional look As Action(Of Form) = Nothing) As Form
+        Dim found As Form = Nothing
+        Dim timer As New Timer With {.Interval = 50}
+        AddHandler timer.Tick, Sub()
+                                   found = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Modal AndAlso f.Visible)
+                                   If found Is Nothing Then Return
+                                   timer.Stop()
+                                   If look Is Nothing Then found.Close() Else look(found)
+                               End Sub
+        timer.Start()
+        click()
+        timer.Dispose()
+        Return found
+    End Function
+
+    ''' <summary>The texts of the message boxes shown while the action's events arrive (count of them).</summary>
+    Public Function Boxes(action As Action, count As Integer) As List(Of String)
+        Dim texts As New List(Of String)
+        Dim seen As New HashSet(Of Form)
+        Dim timer As New Timer With {.Interval = 50}
+        AddHandler timer.Tick, Sub()
+                                   For Each box In Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType.Name = "MessageBoxForm" AndAlso f.Visible).ToList
+                                       If seen.Add(box) Then texts.Add(box.Text & ": " & Ui.Field(box, "msgbox_text"))
+                                       box.Close()
+                                   Next
+                               End Sub
+        timer.Start()
+        action()
+        Ui.Pump(Function() texts.Count >= count)
+        timer.Dispose()
+        texts.Sort()
+        Return texts
+    End Function
+
+    ''' <summary>The unit's user log, downloaded through another driver.</summary>
+    Public Function UserLog() As String
+        Dim neo As NEO240EN = Ui.Connect()
+        Dim file As String = Path.Combine(Path.GetTempPath, "mainwindows_user.log")
+        IO.File.Delete(file)
+        neo.foUdpFileReadFromETXSD("user.log", Path.GetTempPath, file)
+        Assert.True(Ui.Pump(Function() IO.File.Exists(file)))
+        neo.pClose()
+        Return IO.File.ReadAllText(file)
+    End Function
+
+End Module
+
+Public Class MainForm2Tests
+
+    ''' <summary>MainForm2 as the start opens it, connected to the unit and Ready.</summary>
+    Private Shared Function Started() As NEOAPP.MainForm2
+        Dim form As New NEOAPP.MainForm2
+        form.Show()
+        form.textIP.Text = Ui.UNIT_IP
+        form.btnConectar.PerformClick()
+        Assert.True(Ui.Pump(Function() form.labelConnected.Text = "Ready"))
+        Return form
+    End Function
+
+    <Fact>
+    Public Sub ConnectShowsTheUnitSavesTheAddressAndDisconnects()
+        RunMain(Sub()
+                Dim form = Started()
+                Assert.Equal("Disconnect", form.btnConectar.Text)
+                Assert.Contains("Model: NEO240EN", form.textMensajes.Text)
+                Assert.Contains("MAC: 00:50:C2:00:00:01", form.textMensajes.Text)
+                Assert.False(form.textIP.Enabled)
+                Dim again As New NEOAPP.MainForm2
+                again.Show()
+                Assert.Equal(Ui.UNIT_IP, again.textIP.Text)
+                form.btnConectar.PerformClick()
+                Assert.True(Ui.Pump(Function() form.btnConectar.Text = "Connect"))
+                Assert.Equal("Disconnected", form.labelConnected.Text)
+                Assert.True(form.textIP.Enabled)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub MatrixShowsTheUnitsRoutesAndSendsNewOnes()
+        RunMain(Sub()
+                Dim other As NEO240EN = Ui.FreshUnit()
+                Dim form = Started()
+                Dim lineas As ArrayList = Ui.Field(form, "lineas")
+                Dim margin As New Size(CType(Ui.Field(form, "margenInput"), Point))
+                other.foSetMatrix(3, 2, False)
+                Assert.True(Ui.Pump(Function() CType(lineas(1), LineShape).StartPoint = form.rbInput3.Location + margin))
+                Assert.True(CType(lineas(1), LineShape).Visible)
+                Assert.False(CType(lineas(8), LineShape).Visible)
+                form.rbInput3.Checked = True
+                Assert.True(form.chkOutput2.Checked)
+                Assert.False(form.chkOutput1.Checked)
+                form.rbInput5.Checked = True
+                form.chkOutput4.Checked = True
+                Assert.Equal(5, other.NeoConfig.adau.matrix.salida(3))
+                Assert.Equal(form.rbInput5.Location + margin, CType(lineas(3), LineShape).StartPoint)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ReadLogShowsDecodedAndPlainLogs()
+        RunMain(Sub()
+                Dim form = Started()
+                Dim other As NEO240EN = Ui.Connect()
+                Dim folder As String = Path.Combine(Path.GetTempPath, "mf2logs")
+                Directory.CreateDirectory(folder)
+                other.foUdpFileWriteToETXSD(Path.Combine(folder, "absent.bin"))
+                For Each name In {"logERR.bin", "user.log"}
+                    File.Delete(Path.Combine(folder, name))
+                    other.foUdpFileReadFromETXSD(name, folder, Path.Combine(folder, name))
+                    Assert.True(Ui.Pump(Function() File.Exists(Path.Combine(folder, name))))
+                Next
+                Ui.Invoke(form, "writeLogFile2Screen", Path.Combine(folder, "logERR.bin"))
+                Assert.Matches("#\d{3} -> .+ -> File transfer failed: absent.bin", form.textLogs.Text)
+                Ui.Invoke(form, "writeLogFile2Screen", Path.Combine(folder, "user.log"))
+                Assert.Matches("^#001 -> \d{4}-\d\d-\d\d ", form.textLogs.Text)
+                File.WriteAllText(Path.Combine(folder, "other.log"), "no log")
+                Ui.Invoke(form, "writeLogFile2Screen", Path.Combine(folder, "other.log"))
+                Assert.Equal("Nothing to show", form.textLogs.Text)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ReadAndClearLogOpenTheLogViewer()
+        RunMain(Sub()
+                Dim form = Started()
+                form.tabInfoPanel.SelectedTab = form.tabLogs
+                Dim reader As Form = Modal(Sub() form.btnReadErrorLog.PerformClick())
+                Assert.IsType(Of NEOAPP.formLogViewer)(reader)
+                Assert.False(Ui.Field(reader, "delMode"))
+                Dim clearer As Form = Modal(Sub() form.btnClearErrorLog.PerformClick())
+                Assert.IsType(Of NEOAPP.formLogViewer)(clearer)
+                Assert.True(Ui.Field(clearer, "delMode"))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SaveLogWritesTheShownLog()
+        RunMain(Sub()
+                Dim form = Started()
+                Dim file As String = Path.Combine(Path.GetTempPath, "mf2_saved.txt")
+                IO.File.Delete(file)
+                form.tabInfoPanel.SelectedTab = form.tabLogs
+                form.textLogs.Text = "#001 -> entry"
+                Modal(Sub() form.btnSaveErrorLog.PerformClick(), Sub(dialog)
+                                                                      Dim save As Object = Ui.Field(dialog, "owner")
+                                                                      CType(Ui.Field(save, "fileNameComboBox"), ComboBox).Text = file
+                                                                      CType(Ui.Field(save, "openSaveButton"), Button).PerformClick()
+                                                                  End Sub)
+                Assert.Equal("#001 -> entry", IO.File.ReadAllText(file))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PasswordMenusEnableAndDisableTheLevels()
+        RunMain(Sub()
+                Dim other As NEO240EN = Ui.Connect()
+                Dim form = Started()
+                form.EnableL2ToolStripMenuItem.PerformClick()
+                Assert.True(other.NeoConfig.deviceInfo.passL2Enable)
+                Assert.False(other.NeoConfig.deviceInfo.passL3Enable)
+                form.EnableL3ToolStripMenuItem1.PerformClick()
+                Assert.True(other.NeoConfig.deviceInfo.passL3Enable)
+                form.DisableL2ToolStripMenuItem.PerformClick()
+                form.DisableL3ToolStripMenuItem1.PerformClick()
+                Assert.False(other.NeoConfig.deviceInfo.passL2Enable)
+                Assert.False(other.NeoConfig.deviceInfo.passL3Enable)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ResetMenusRestartTheUnitAndReconnect()
+        RunMain(Sub()
+                Dim form = Started()
+                form.NEOToolStripMenuItem.PerformClick()
+                Assert.Contains("Reset Command Sent", form.textMensajes.Text)
+                Assert.True(Ui.Pump(Function() form.textMensajes.Text.Contains("Reconnecting"), 10))
+                Assert.True(Ui.Pump(Function() form.labelConnected.Text = "Ready"))
+                form.ETXToolStripMenuItem.PerformClick()
+                Assert.Contains("Reset Command Sent To ETX", form.textMensajes.Text)
+                Assert.Matches("Software reset(.|\n)*ETX reset", UserLog())
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub FrontalResetCalibrationAndDebugTestReachTheUnit()
+        RunMain(Sub()
+                Dim form = Started()
+                form.FrontalToolStripMenuItem.PerformClick()
+                Assert.Contains("Reset Command Sent To Frontal", form.textMensajes.Text)
+                form.ScreenCalibrationToolStripMenuItem.PerformClick()
+                form.numTestValue1.Value = 7
+                form.numTestValue2.Value = 200
+                form.ButtonTest.PerformClick()
+                Assert.Matches("Front panel reset(.|\n)*Screen calibration ordered(.|\n)*Debug test 7 200", UserLog())
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ConfigurationButtonsOpenTheirWindows()
+        RunMain(Sub()
+                Dim form = Started()
+                Dim modals As New Dictionary(Of Button, Type) From {
+                    {form.btnInConf1, GetType(NEOAPP.formInputConfig)}, {form.btnOutConf1, GetType(NEOAPP.formOutputConfig)},
+                    {form.btnOutConf9, GetType(NEOAPP.formRecordConfig)}, {form.btnOutConf10, GetType(NEOAPP.formMonitorConfig)},
+                    {form.btnConfigCobranet1, GetType(NEOAPP.formCobranetConfig)}, {form.btnSupervision, GetType(NEOAPP.formSupervisionConfig)},
+                    {form.btnPrioConfig, GetType(NEOAPP.formPrioInConfig)}, {form.btnAdauTest, GetType(NEOAPP.formAdauTest)},
+                    {form.btnAudioMsg, GetType(NEOAPP.formAudioMessages)}, {form.btnSystem, GetType(NEOAPP.formSystem)},
+                    {form.btnAcsi, GetType(NEOAPP.formAcsiDevices)}, {form.btnFirmware, GetType(NEOAPP.formFirmwareUpdate)},
+                    {form.btnPresets, GetType(NEOAPP.formPresets)}}
+                For Each pair In modals
+                    Assert.IsType(pair.Value, Modal(Sub() pair.Key.PerformClick()))
+                Next
+                For Each b In {form.btnOpenVumeters, form.btnAmpMeas, form.btnEvents, form.btnZoneManager, form.btnZoneManager}
+                    b.PerformClick()
+                Next
+                Dim open = Application.OpenForms.Cast(Of Form).Select(Function(f) f.GetType.Name).ToList
+                For Each name In {"formVumeters", "formMeasurements", "formEvents", "formZoneManager"}
+                    Assert.Single(open, name)
+                Next
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PanelButtonsShowOneWindowInThePanel()
+        RunMain(Sub()
+                Dim form = Started()
+                form.Button1.PerformClick()
+                Dim first As Form = form.Panel1.Controls(0)
+                Assert.IsType(Of NEOAPP.formRecordConfig)(first)
+                form.Button2.PerformClick()
+                Assert.True(first.IsDisposed)
+                Assert.IsType(Of NEOAPP.formMonitorConfig)(Assert.Single(form.Panel1.Controls))
+                form.btnGPIOConfig.PerformClick()
+                Assert.IsType(Of NEOAPP.formGPIO)(Assert.Single(form.Panel1.Controls))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TransferEventsAreShownAsMessages()
+        RunMain(Sub()
+                Dim form = Started()
+                Dim neo As NEO240EN = Ui.Field(form, "_neo")
+                Dim file As String = Path.Combine(Path.GetTempPath, "mf2_transfer.log")
+                Dim shown = Boxes(Sub()
+                                      neo.foUdpFileReadFromETXSD("user.log", Path.GetTempPath, file)
+                                      neo.foUdpFileReadFromETXSD("user.log", Path.GetTempPath, file)
+                                      neo.foUdpFileAbortTransfers()
+                                      neo.foUdpFileWriteToETXSD(file & ".absent")
+                                      neo.foUdpFileReadFromETXSD("user.log", Path.GetTempPath, file)
+                                  End Sub, 4)
+                Assert.Equal({"Error: File transfer aborted", "Error: File transfer denied", "Error: File transfer error", "Info: File transfer success"}, shown)
+            End Sub)
+    End Sub
+
+End Class
