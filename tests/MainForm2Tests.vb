@@ -3,10 +3,10 @@ Imports MELDAREL.Device
 Imports Microsoft.VisualBasic.PowerPacks
 
 ''' <summary>Helpers for the main windows' tests (MainForm2, MainFormTALDEZA).</summary>
-Public Module MainWindows
+Public MustInherit Class MainWindowTests
 
     ''' <summary>Ui.Run, leaving the config.txt the window writes as it was before.</summary>
-    Public Sub RunMain(body As Action)
+    Protected Shared Sub RunMain(body As Action)
         Dim config As String = Path.GetFullPath("config.txt")
         Dim before As String = If(File.Exists(config), File.ReadAllText(config), Nothing)
         Try
@@ -20,7 +20,7 @@ Public Module MainWindows
     ''' Runs the click and returns the modal window it opened (Nothing if none); look gets the
     ''' window and must close it, otherwise it is closed at once.
     ''' </summary>
-    Public Function Modal(click As Action, Optional look As Action(Of Form) = Nothing) As Form
+    Protected Shared Function Modal(click As Action, Optional look As Action(Of Form) = Nothing) As Form
         Dim found As Form = Nothing
         Dim timer As New Timer With {.Interval = 50}
         AddHandler timer.Tick, Sub()
@@ -36,7 +36,7 @@ Public Module MainWindows
     End Function
 
     ''' <summary>The texts of the message boxes shown while the action's events arrive (count of them).</summary>
-    Public Function Boxes(action As Action, count As Integer) As List(Of String)
+    Protected Shared Function Boxes(action As Action, count As Integer) As List(Of String)
         Dim texts As New List(Of String)
         Dim seen As New HashSet(Of Form)
         Dim timer As New Timer With {.Interval = 50}
@@ -55,7 +55,7 @@ Public Module MainWindows
     End Function
 
     ''' <summary>The unit's user log, downloaded through another driver.</summary>
-    Public Function UserLog() As String
+    Protected Shared Function UserLog() As String
         Dim neo As NEO240EN = Ui.Connect()
         Dim file As String = Path.Combine(Path.GetTempPath, "mainwindows_user.log")
         IO.File.Delete(file)
@@ -65,9 +65,10 @@ Public Module MainWindows
         Return IO.File.ReadAllText(file)
     End Function
 
-End Module
+End Class
 
 Public Class MainForm2Tests
+    Inherits MainWindowTests
 
     ''' <summary>MainForm2 as the start opens it, connected to the unit and Ready.</summary>
     Private Shared Function Started() As NEOAPP.MainForm2

@@ -2,6 +2,7 @@ Imports System.IO
 Imports MELDAREL.Device
 
 Public Class MainFormTALDEZATests
+    Inherits MainWindowTests
 
     ''' <summary>MainFormTALDEZA as the start opens it, connected to the unit and Ready.</summary>
     Private Shared Function Started() As NEOAPP.MainFormTALDEZA
