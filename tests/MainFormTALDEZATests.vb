@@ -20,7 +20,7 @@ Public Class MainFormTALDEZATests
                     Dim form = Started()
                     Assert.Equal("Disconnect", form.btnConectar.Text)
                     Assert.Contains("Model: NEO240EN", form.textMensajes.Text)
-                    Assert.Contains("Serial: SIM00001", form.textMensajes.Text)
+                    Assert.Contains("Serial: 24000001", form.textMensajes.Text)
                     Dim again As New NEOAPP.MainFormTALDEZA
                     again.Show()
                     Assert.Equal(Ui.UNIT_IP, again.textIP.Text)

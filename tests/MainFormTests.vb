@@ -245,7 +245,7 @@ Public Class MainFormTests
                    Assert.StartsWith("Invalid range", disc.labelStatus.Text)
                    disc.textTo.Text = "127.0.0.9"
                    disc.btnDiscover.PerformClick()
-                   Assert.True(Ui.Pump(Function() disc.labelStatus.Text = "3 unit(s) found"))
+                   Assert.True(Ui.Pump(Function() disc.labelStatus.Text = "4 unit(s) found"))
                    Assert.Contains(disc.listDevices.Items.Cast(Of String), Function(s) s.StartsWith("127.0.0.2 ") AndAlso s.Contains("NEO8120E") AndAlso s.EndsWith("extension"))
                End Sub)
     End Sub
