@@ -334,7 +334,7 @@ Partial Public Class MainForm2
         If (File.Exists(logFileName) = False) Then Exit Sub
 
         ' === Download the log and put into the application ===
-        If Path.GetFileName(logFileName) = "user.log" Then
+        If Path.GetExtension(logFileName) = ".log" Then
             ' Looking for "user.log" file and reading directly into textBox
             textLogs.Text = ""
             ' A "user.log" file is shown line by line with no decoding. The third line appears as

@@ -327,7 +327,7 @@ Partial Public Class MainFormTALDEZA
     End Sub
 
     ''' <summary>
-    ''' Two formats. A file named user.log is plain text shown line by line. Any other file is
+    ''' Two formats. A .log file (the user log) is plain text shown line by line. Any other file is
     ''' decoded by foLogDecode into stNEO_LOG_ENTRY items.
     ''' </summary>
     Private Sub writeLogFile2Screen(logFileName As String)
@@ -339,7 +339,7 @@ Partial Public Class MainFormTALDEZA
 
         If Not IO.File.Exists(logFileName) Then Return
 
-        If IO.Path.GetFileName(logFileName) = "user.log" Then
+        If IO.Path.GetExtension(logFileName) = ".log" Then
 
             textLogs.Text = ""
 

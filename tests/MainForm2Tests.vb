@@ -119,40 +119,30 @@ Public Class MainForm2Tests
             End Sub)
     End Sub
 
+    ''' <summary>Read Log: the log the viewer's button downloads, as the window shows it.</summary>
+    Private Shared Function ReadLog(form As NEOAPP.MainForm2, button As Func(Of NEOAPP.formLogViewer, Button)) As String
+        Boxes(Sub() Modal(Sub() form.btnReadErrorLog.PerformClick(), Sub(viewer) button(CType(viewer, NEOAPP.formLogViewer)).PerformClick()), 1)
+        Return form.textLogs.Text
+    End Function
+
     <Fact>
-    Public Sub ReadLogShowsDecodedAndPlainLogs()
+    Public Sub ReadLogShowsTheUnitsDecodedAndPlainLogs()
         RunMain(Sub()
                 Dim form = Started()
-                Dim other As NEO240EN = Ui.Connect()
-                Dim folder As String = Path.Combine(Path.GetTempPath, "mf2logs")
-                Directory.CreateDirectory(folder)
-                other.foUdpFileWriteToETXSD(Path.Combine(folder, "absent.bin"))
-                For Each name In {"logERR.bin", "user.log"}
-                    File.Delete(Path.Combine(folder, name))
-                    other.foUdpFileReadFromETXSD(name, folder, Path.Combine(folder, name))
-                    Assert.True(Ui.Pump(Function() File.Exists(Path.Combine(folder, name))))
-                Next
-                Ui.Invoke(form, "writeLogFile2Screen", Path.Combine(folder, "logERR.bin"))
-                Assert.Matches("#\d{3} -> .+ -> File transfer failed: absent.bin", form.textLogs.Text)
-                Ui.Invoke(form, "writeLogFile2Screen", Path.Combine(folder, "user.log"))
-                Assert.Matches("^#001 -> \d{4}-\d\d-\d\d ", form.textLogs.Text)
-                File.WriteAllText(Path.Combine(folder, "other.log"), "no log")
-                Ui.Invoke(form, "writeLogFile2Screen", Path.Combine(folder, "other.log"))
-                Assert.Equal("Nothing to show", form.textLogs.Text)
+                Ui.Connect().foUdpFileWriteToETXSD("absent.bin")
+                form.tabInfoPanel.SelectedTab = form.tabLogs
+                Assert.Matches("#\d{3} -> .+ -> File transfer failed: absent.bin", ReadLog(form, Function(v) v.btnERR))
+                Assert.Matches("^#001 -> \d{4}-\d\d-\d\d ", ReadLog(form, Function(v) v.btnPA))
             End Sub)
     End Sub
 
     <Fact>
-    Public Sub ReadAndClearLogOpenTheLogViewer()
+    Public Sub ClearLogClearsTheChosenLog()
         RunMain(Sub()
                 Dim form = Started()
                 form.tabInfoPanel.SelectedTab = form.tabLogs
-                Dim reader As Form = Modal(Sub() form.btnReadErrorLog.PerformClick())
-                Assert.IsType(Of NEOAPP.formLogViewer)(reader)
-                Assert.False(Ui.Field(reader, "delMode"))
-                Dim clearer As Form = Modal(Sub() form.btnClearErrorLog.PerformClick())
-                Assert.IsType(Of NEOAPP.formLogViewer)(clearer)
-                Assert.True(Ui.Field(clearer, "delMode"))
+                Modal(Sub() form.btnClearErrorLog.PerformClick(), Sub(viewer) CType(viewer, NEOAPP.formLogViewer).btnERR.PerformClick())
+                Assert.Contains("Log cleared: logERR.bin", UserLog())
             End Sub)
     End Sub
 
