@@ -6,22 +6,33 @@ Public Class MainFormTests
 
     ''' <summary>The modal windows (by type name) and message boxes (by text) MainForm opened.</summary>
     Private Shared ReadOnly Dialogs As New List(Of String)
+    ''' <summary>When set, is given the next modal window, which is then left open, instead of closing it.</summary>
+    Private Shared Answer As Action(Of Form)
 
     ''' <summary>
     ''' Runs the body with MainForm shown; every modal window or message box it opens is closed at
-    ''' once and named in Dialogs. Closes MainForm and puts config.txt back as it was.
+    ''' once (or given to Answer) and named in Dialogs. Closes MainForm and puts config.txt back as it was.
     ''' </summary>
     Private Shared Sub RunMain(body As Action(Of MainForm))
         Ui.Run(Sub()
                    Dim config As String = If(File.Exists("config.txt"), File.ReadAllText("config.txt"), Nothing)
+                   Dim answered As Form = Nothing
                    Dim watcher As New Timer With {.Interval = 50}
                    AddHandler watcher.Tick, Sub()
-                                                For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList
+                                                For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal AndAlso x IsNot answered).ToList
                                                     Dialogs.Add(If(f.GetType.Name = "MessageBoxForm", CStr(Ui.Field(f, "msgbox_text")), f.GetType.Name))
-                                                    f.Close()
+                                                    If Answer Is Nothing Then
+                                                        f.Close()
+                                                    Else
+                                                        answered = f
+                                                        Dim look As Action(Of Form) = Answer
+                                                        Answer = Nothing
+                                                        look(f)
+                                                    End If
                                                 Next
                                             End Sub
                    Dialogs.Clear()
+                   Answer = Nothing
                    watcher.Start()
                    Dim form As New MainForm
                    Try
@@ -52,17 +63,6 @@ Public Class MainFormTests
     End Function
 
     <Fact>
-    Public Sub ConnectShowsReadyAndTheUnitInfo()
-        RunMain(Sub(form)
-                    form.textIP.Text = Ui.UNIT_IP
-                    form.btnConectar.PerformClick()
-                    Assert.True(Ui.Pump(Function() form.labelConnected.Text = "Ready"))
-                    Assert.Equal("Disconnect", form.btnConectar.Text)
-                    Assert.Contains("NEO240EN", form.textMensajes.Text)
-                End Sub)
-    End Sub
-
-    <Fact>
     Public Sub TheAddressIsCheckedConnectsWithEnterAndIsKeptForTheNextStart()
         RunMain(Sub(form)
                     form.textIP.Text = "127.0.0"
@@ -71,8 +71,9 @@ Public Class MainFormTests
                     form.textIP.Text = Ui.UNIT_IP
                     Ui.Invoke(form, "txtIP_KeyPress", form.textIP, New KeyPressEventArgs(ChrW(13)))
                     Assert.True(Ui.Pump(Function() form.labelConnected.Text = "Ready"))
+                    Assert.Equal("Disconnect", form.btnConectar.Text)
                     Dim info = Ui.Connect().NeoConfig.deviceInfo
-                    For Each line In {"AP Ver: " & info.ap_ver, "SO Ver: " & info.so_ver, "Serial: " & info.serial, "Place: " & info.place,
+                    For Each line In {"Model: " & info.modelo, "AP Ver: " & info.ap_ver, "SO Ver: " & info.so_ver, "Serial: " & info.serial, "Place: " & info.place,
                                       "MAC: " & String.Join(":", info.mac.Select(Function(b) b.ToString("X2")))}
                         Assert.Contains(line, form.textMensajes.Text)
                     Next
@@ -183,15 +184,25 @@ Public Class MainFormTests
     End Sub
 
     <Fact>
-    Public Sub TheLogsTabShowsALogReadOrDroppedAndClearLogOpensTheClearWindow()
+    Public Sub TheLogsTabReadsSavesOrShowsADroppedLogAndClearLogOpensTheClearWindow()
         RunMain(Sub(form)
                     Connect(form)
                     Dim other As NEO240EN = Ui.Connect()
                     other.foSetAudioTestMode(True, 1, 1)
                     other.foSetAudioTestMode(False, 1, 1)
-                    Dim bin As String = Download("logFLT.bin", "logFLT_test.bin")
-                    Ui.Invoke(form, "writeLogFile2Screen", bin)
+                    Answer = Sub(viewer) DirectCast(viewer, formLogViewer).btnFLT.PerformClick()
+                    form.tabInfoPanel.SelectedIndex = 1
+                    form.btnReadErrorLog.PerformClick()
                     Assert.Matches("^#\d{3} -> .+ -> Fault cleared$", form.textLogs.Lines.Where(Function(l) l <> "").Last)
+                    Dim saved As String = Path.Combine(Path.GetTempPath, "mainform_saved_log.txt")
+                    File.Delete(saved)
+                    Answer = Sub(dialog)
+                                 Dim save As Object = Ui.Field(dialog, "owner")
+                                 CType(Ui.Field(save, "fileNameComboBox"), ComboBox).Text = saved
+                                 CType(Ui.Field(save, "openSaveButton"), Button).PerformClick()
+                             End Sub
+                    form.btnSaveErrorLog.PerformClick()
+                    Assert.Equal(form.textLogs.Text, File.ReadAllText(saved))
                     Dim plain As String = Download("user.log", "USER_TEST.LOG")
                     form.tabInfoPanel.SelectedIndex = 0
                     Ui.Invoke(form, "textLogs_DragDrop", form.textMensajes, New DragEventArgs(New DataObject(DataFormats.FileDrop, {plain}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
@@ -292,7 +303,6 @@ Public Class MainFormTests
                     Assert.All(other.NeoConfig.zm.zones, Sub(z) Assert.Equal(-10, CInt(z.gain)))
                     Assert.Equal(-11, CInt(other.NeoConfig.zm.outputs(0).gain))
                     other.foSetFactoryReset(False)
-                    ' Last, with no pumping after it: the trace window's own timer isn't set up in this branch.
                     For Each b In {form.btnCobranetInfo, form.btnAdauTest, form.btnPrioConfig, form.btnSimeTest, form.btnTrace}
                         b.PerformClick()
                     Next
