@@ -60,7 +60,7 @@ Public Class formInputConfig
 
     Private Sub Salir() Handles btnBack.Click
         On Error Resume Next
-        Me.Hide()
+        Me.Close()
         ControlesEQ = Nothing
         Me.Dispose()
     End Sub

@@ -16,12 +16,13 @@ Partial Public Class formOutputConfig
         Me.BringToFront()
     End Sub
     ''' <summary>
-    ''' Errors here are ignored so closing always runs to the end. The form is hidden before the
-    ''' band control table is dropped and the form is disposed.
+    ''' Errors here are ignored so closing always runs to the end. The form is closed (under Mono a
+    ''' dialog only hidden leaves its owner disabled) before the band control table is dropped and
+    ''' the form is disposed.
     ''' </summary>
     Private Sub Salir()
         On Error Resume Next
-        Me.Hide()
+        Me.Close()
         ControlesEQ = Nothing
         Me.Dispose()
     End Sub

@@ -145,14 +145,18 @@ Public Class AudioTests
     End Sub
 
     <Fact>
-    Public Sub InputGroupsFollowTheFirmwareRule()
+    Public Sub InputAndOutputGroupsFollowTheFirmwareRule()
         ' A master with firmware 122 or later leaves volume, gain, compressor and clip to other
-        ' windows; the equalizer stays editable.
+        ' windows; the equalizer stays editable, and from 124 on the output mixer and noise too.
         WithUnit(Ui.UNIT_IP, Sub(neo, reader)
                                  Dim f = OpenInput(neo)
                                  Assert.True(Ui.Pump(Function() Not f.groupVolume.Enabled))
                                  Assert.False(f.groupLinGain.Enabled Or f.groupHardClip.Enabled Or f.groupCompressor.Enabled)
                                  Assert.True(f.groupEq.Enabled)
+                                 Dim o = OpenOutput(neo)
+                                 Assert.True(Ui.Pump(Function() Not o.groupVolume.Enabled))
+                                 Assert.False(o.groupLimiter.Enabled Or o.groupFilter.Enabled Or o.groupLoudness.Enabled)
+                                 Assert.True(o.groupMixer.Enabled And o.groupNoise.Enabled And o.groupEqualizer.Enabled)
                              End Sub)
     End Sub
 
@@ -466,12 +470,21 @@ Public Class AudioTests
                                  Dim forms As Form() = {New formInputConfig(neo, 1, loc), New formOutputConfig(neo, 1, loc), New formPrioInConfig(neo, loc),
                                      New formRecordConfig(neo, loc), New formMonitorConfig(neo, loc), New formSupervisionConfig(neo, loc),
                                      New formVumeters(neo, loc), New formMeasurements(neo, loc), New formPresets(neo, loc)}
+                                 Dim owner As New Form
+                                 owner.Show()
                                  For Each f In forms
-                                     f.Show()
-                                     Ui.Wait(0.1)
-                                     Assert.Equal(New Point(120, 90), f.Location)
-                                     Raise(f, "OnKeyDown", New KeyEventArgs(Keys.Escape))
-                                     Assert.True(Ui.Pump(Function() f.IsDisposed OrElse Not f.Visible), f.Name)
+                                     Dim shownAt As Point, closed As Boolean
+                                     AddHandler f.Shown, Sub() f.BeginInvoke(Sub()
+                                                                                 shownAt = f.Location
+                                                                                 Raise(f, "OnKeyDown", New KeyEventArgs(Keys.Escape))
+                                                                                 closed = f.IsDisposed OrElse Not f.Visible
+                                                                                 If Not closed Then f.Close()
+                                                                             End Sub)
+                                     ' Modal as the main windows open them, but for vumeters and measurements.
+                                     If TypeOf f Is formVumeters OrElse TypeOf f Is formMeasurements Then f.Show() : Ui.Pump(Function() closed) Else f.ShowDialog()
+                                     Assert.Equal(New Point(120, 90), shownAt)
+                                     Assert.True(closed, f.Name)
+                                     Assert.True(owner.Enabled, f.Name & " left the main window disabled")
                                  Next
                              End Sub)
     End Sub
