@@ -88,10 +88,13 @@ Partial Public Class formSystem
 
         Next i
 
+        ' AllCells columns follow their values only on .NET; under Mono they are resized here.
+        dgDataVersions.AutoResizeColumns()
 
     End Sub
 
-    Private Sub dgDataVersions_CellContentDoubleClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles dgDataVersions.CellContentDoubleClick
+    ' Mono raises no CellContentDoubleClick for text cells: the double-click on a cell is taken.
+    Private Sub dgDataVersions_CellContentDoubleClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles dgDataVersions.CellDoubleClick
         If Iniciado = False Then Exit Sub
         If dgDataVersions_Init_Done = False Then Exit Sub
 

@@ -568,6 +568,7 @@ Namespace MELDAREL.Device
                 .ovStatus = New Boolean(7) {}
                 .cieStatus = Enumerable.Repeat(CByte(1), 10).ToArray
             End With
+            OverrideForced.Clear()
             ReadGpio()
             Dim port As New NEO240EN.sNEO240EN_SERIAL_PORT With {.mode = NEO240EN.SERIAL_MODES.SERIAL_MODE_485, .baud_rate = NEO240EN.SERIAL_BAUD_RATES.BAUD_9600,
                 .parity = NEO240EN.SERIAL_PARITY.PARITY_NONE, .stopBits = NEO240EN.SERIAL_STOP_BITS.STOP_BITS_1}
