@@ -325,27 +325,60 @@ Public Class EventsTests
     End Sub
 
     ''' <summary>
-    ''' Export, import, factory reset and the encoder test open a file dialog or a confirm box, so
-    ''' the members those buttons call are called here, with the form open to show the result.
+    ''' Answers the modal boxes the window opens next, in turn: a DialogResult answers a MessageBox
+    ''' (its text goes to Shown), a path is typed in a file dialog's name box, then Save / Open is pressed.
     ''' </summary>
+    Private Shared Sub Answer(ParamArray answers() As Object)
+        Dim queue As New Queue(Of Object)(answers)
+        Dim last As Form = Nothing
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               Dim f As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Modal AndAlso x IsNot last)
+                               If f Is Nothing Then Return
+                               last = f
+                               Dim a As Object = queue.Dequeue()
+                               If queue.Count = 0 Then t.Dispose()
+                               If TypeOf a Is DialogResult Then
+                                   Shown.Add(CStr(Ui.Field(f, "msgbox_text")))
+                                   f.DialogResult = CType(a, DialogResult)
+                               Else
+                                   f.Controls.OfType(Of ComboBox).Last(Function(c) c.GetType Is GetType(ComboBox)).Text = CStr(a)
+                                   f.Controls.OfType(Of Button).First(Function(b) b.Text = "Save" OrElse b.Text = "Open").PerformClick()
+                               End If
+                           End Sub
+        t.Start()
+    End Sub
+
+    Private Shared ReadOnly Shown As New List(Of String)
+
     <Fact>
-    Public Sub ExportsResetsAndImportsTheEventConfiguration()
+    Public Sub ExportsResetsAndImportsTheEventConfigurationThroughItsButtons()
         Ui.Run(Sub()
                    Dim neo As NEO240EN = UnitWith(NEO240EN.fBuildActionPlayMsg("EM", 2))
                    neo.foSetAddEvent(3, 1, 1, 2, True, False, True, False, 0, 1, 0, {1, 1}, "Ev", "d", False)
                    Dim f = Open(neo)
-                   Dim before() As String = Rows(f.datagridTriggers).Concat(Rows(f.datagridConditions)).Concat(Rows(f.datagridActions)).Concat(Rows(f.datagridEvents, 0, 1, 2, 3, 4, 5, 6, 7, 8, 9, 10, 11, 12, 13, 14, 15, 16)).ToArray
-                   Dim file As String = Path.GetTempFileName, encoded As String = Path.GetTempFileName
-                   neo.foExportEventConfiguration(file)
-                   Assert.Equal(NEO240EN.NEO_RESULT.NEO_RESULT_OK, neo.fEncodeEventManager(neo.NeoConfig.events, encoded)("state"))
+                   Dim grids = Function() Rows(f.datagridTriggers).Concat(Rows(f.datagridConditions)).Concat(Rows(f.datagridActions)).Concat(Rows(f.datagridEvents, 0, 1, 2, 3, 4, 5, 6, 7, 8, 9, 10, 11, 12, 13, 14, 15, 16)).ToArray
+                   Dim before() As String = grids()
+                   Dim file As String = Path.ChangeExtension(Path.GetTempFileName, "bin"), encoded As String = Path.ChangeExtension(Path.GetTempFileName, "bin")
+                   Answer(file)
+                   f.btnExportEvents.PerformClick()
+                   Answer(encoded)
+                   f.btnTEST_Encoder.PerformClick()
                    Assert.Equal(IO.File.ReadAllText(file), IO.File.ReadAllText(encoded))
-                   neo.foSetEventsFactoryReset()
-                   Assert.True(Ui.Pump(Function() f.datagridTriggers.RowCount + f.datagridConditions.RowCount + f.datagridActions.RowCount + f.datagridEvents.RowCount = 0))
-                   Assert.False(neo.CheckValidExportedEventsFile(Path.GetTempFileName))
-                   Assert.True(neo.CheckValidExportedEventsFile(file))
-                   neo.foImportEventConfiguration(file)
+                   f.lbTriggerType.SelectedIndex = 6
+                   Shown.Clear()
+                   Answer(DialogResult.OK)
+                   f.btnFactoryReset.PerformClick()
+                   Assert.True(Ui.Pump(Function() grids().Length = 0))
+                   Assert.Equal({"No conditions available"}, f.lbTrigCondOrEvent.Items.Cast(Of String))
+                   Answer(Path.GetTempFileName, DialogResult.OK)
+                   f.btnImportEvents.PerformClick()
+                   Answer(file, DialogResult.OK)
+                   f.btnImportEvents.PerformClick()
                    Assert.True(Ui.Pump(Function() f.datagridEvents.RowCount = 1))
-                   Assert.Equal(before, Rows(f.datagridTriggers).Concat(Rows(f.datagridConditions)).Concat(Rows(f.datagridActions)).Concat(Rows(f.datagridEvents, 0, 1, 2, 3, 4, 5, 6, 7, 8, 9, 10, 11, 12, 13, 14, 15, 16)))
+                   Assert.Equal(before, grids())
+                   Assert.Equal({"You are about to clear all existing events and restore factory configuration. Confirm?", "Invalid events file",
+                                 "You are about to overwrite all existing events with new configuration file. Confirm?"}, Shown)
                End Sub)
     End Sub
 

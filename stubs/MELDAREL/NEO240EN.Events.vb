@@ -471,6 +471,18 @@ Namespace MELDAREL.Device
             unit.Changed(NEO_DATA_VERSIONS.EVENTS_VERSION)
         End Sub
 
+        ''' <summary>
+        ''' The event manager as the unit reports it: a list with nothing installed is Nothing (the
+        ''' window then shows "No conditions available" and the like).
+        ''' </summary>
+        Private Shared Function ReportedEvents(e As sNEO240EN_EVENTS) As sNEO240EN_EVENTS
+            If e.tInstalled IsNot Nothing AndAlso e.tInstalled.Length = 0 Then e.tInstalled = Nothing
+            If e.cInstalled IsNot Nothing AndAlso e.cInstalled.Length = 0 Then e.cInstalled = Nothing
+            If e.aInstalled IsNot Nothing AndAlso e.aInstalled.Length = 0 Then e.aInstalled = Nothing
+            If e.eInstalled IsNot Nothing AndAlso e.eInstalled.Length = 0 Then e.eInstalled = Nothing
+            Return e
+        End Function
+
         Public Sub foSetAddTrigger(ByVal code As String, ByVal name As String, ByVal desc As String, ByVal data() As Byte)
             If Device Is Nothing OrElse code Is Nothing OrElse code.Length <> 3 OrElse data Is Nothing Then Return
             Dim installed As List(Of sT_TRIGGER) = unit.Config.events.tInstalled.ToList

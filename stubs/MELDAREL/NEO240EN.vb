@@ -179,7 +179,9 @@ Namespace MELDAREL.Device
         Public ReadOnly Property NeoConfig As sNEO240EN_NEO_CONFIG
             Get
                 If unit Is Nothing Then Return New sNEO240EN_NEO_CONFIG
-                Return unit.Config
+                Dim c As sNEO240EN_NEO_CONFIG = unit.Config
+                c.events = ReportedEvents(c.events)
+                Return c
             End Get
         End Property
 
