@@ -23,6 +23,36 @@ Public Class ZonesTests
         Ui.Invoke(grid, "OnCellContentClick", New DataGridViewCellEventArgs(col, row))
     End Sub
 
+    ''' <summary>
+    ''' Answers the modal boxes the next click opens, in turn: a DialogResult answers a message box,
+    ''' a path is typed in a file dialog, then Save / Open is pressed.
+    ''' </summary>
+    Private Shared Sub Answer(ParamArray answers() As Object)
+        Dim queue As New Queue(Of Object)(answers)
+        Dim last As Form = Nothing
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               Dim f As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Modal AndAlso x IsNot last)
+                               If f Is Nothing Then Return
+                               last = f
+                               Dim a As Object = queue.Dequeue()
+                               If queue.Count = 0 Then t.Dispose()
+                               If TypeOf a Is DialogResult Then
+                                   f.DialogResult = CType(a, DialogResult)
+                               Else
+                                   f.Controls.OfType(Of ComboBox).Last(Function(c) c.GetType Is GetType(ComboBox)).Text = CStr(a)
+                                   f.Controls.OfType(Of Button).First(Function(b) b.Text = "Save" OrElse b.Text = "Open").PerformClick()
+                               End If
+                           End Sub
+        t.Start()
+    End Sub
+
+    Private Shared Function TempFile(name As String) As String
+        Dim p As String = Path.Combine(Path.GetTempPath, "neoapp-zones-" & Guid.NewGuid.ToString("N").Substring(0, 8))
+        Directory.CreateDirectory(p)
+        Return Path.Combine(p, name)
+    End Function
+
     Private Shared Function Zm() As NEO240EN.sNEO240EN_ZM
         Return Ui.Connect().NeoConfig.zm
     End Function
@@ -164,9 +194,16 @@ Public Class ZonesTests
         Ui.Run(Sub()
                    Dim neo As NEO240EN = Nothing
                    Dim f = OpenZm(neo)
-                   ' "-" asks OK/Cancel in a message box: the removal it confirms is sent here.
-                   neo.foSetDeleteZone({7US, 8US})
                    f.TabControlMain.SelectedTab = f.TabPageZoneBuilder
+                   f.dgZonesBuilder.SelectAll()
+                   Answer(DialogResult.OK)
+                   f.btnRemoveZones.PerformClick()
+                   Assert.Equal(8, Zm().zones.Length)
+                   f.dgZonesBuilder.ClearSelection()
+                   f.dgZonesBuilder.Rows(7).Selected = True
+                   f.dgZonesBuilder.Rows(6).Selected = True
+                   Answer(DialogResult.OK)
+                   f.btnRemoveZones.PerformClick()
                    Assert.True(Ui.Pump(Function() f.dgZonesBuilder.RowCount = 6))
                    f.btnAddZone.PerformClick()
                    f.btnAddZone.PerformClick()
@@ -196,14 +233,16 @@ Public Class ZonesTests
         Ui.Run(Sub()
                    Dim neo As NEO240EN = Nothing
                    Dim f = OpenZm(neo)
-                   Dim file As String = Path.Combine(Path.GetTempPath, "zm_extra.txt")
+                   Dim file As String = TempFile("zm_extra.txt")
                    f.dgZones.Rows(3).Cells(11).Value = "Bar"
-                   ' Export / import and the reset go through a file dialog or a message box:
-                   ' the calls they confirm are made here.
-                   neo.foEncodeZoneManagerExtraInfo(neo.NeoConfig.zm, file)
-                   neo.foSetZoneManagerFactoryReset()
+                   f.TabControlMain.SelectedTab = f.TabPageZoneBuilder
+                   Answer(file)
+                   f.btnExportExtraInfo.PerformClick()
+                   Answer(DialogResult.OK)
+                   f.btnFactoryReset.PerformClick()
                    Assert.True(Ui.Pump(Function() "Zone 4".Equals(f.dgZones.Rows(3).Cells(11).Value)))
-                   neo.foImportZoneManagerExtraInfo(file)
+                   Answer(file)
+                   f.btnImportExtraInfo.PerformClick()
                    Assert.True(Ui.Pump(Function() "Bar".Equals(f.dgZones.Rows(3).Cells(11).Value)))
                    Assert.Equal("Bar", Zm().zones(3).name)
                End Sub)
@@ -452,22 +491,26 @@ Public Class ZonesTests
         Ui.Run(Sub()
                    Dim neo As NEO240EN = Nothing
                    Dim f = OpenFlexnet(neo)
-                   Dim file As String = Path.Combine(Path.GetTempPath, "flex_cfg.bin")
+                   Dim file As String = TempFile("flex_cfg.bin")
                    Try
-                       ' Export, import and the test net go through file dialogs: the calls they
-                       ' confirm are made here, with the window's own test table.
                        neo.foSetLaunchFlexnetDiscover()
-                       neo.fEncodeFlexnetConfig(neo.NeoConfig.flexnetSlaves, file)
-                       neo.foSetUnlinkAllFlexnetDevices()
-                       Assert.True(Ui.Pump(Function() f.dgFlexDevices.RowCount = 0))
-                       neo.foImportFlexnetConfiguration(file)
                        Assert.True(Ui.Pump(Function() f.dgFlexDevices.RowCount = 2))
-                       Dim net = Ui.Invoke(f, "CreateTestFlexnetTable", New String() {"127.0.0.10", "127.0.0.11"},
-                                           {NEO240EN.NEO_DEVICE_MODELS.NEO8120E_REV1, NEO240EN.NEO_DEVICE_MODELS.NEO2500E})
-                       neo.fEncodeFlexnetConfig(net, file)
-                       neo.foImportFlexnetConfiguration(file)
+                       Answer(file)
+                       f.btnExportConfig.PerformClick()
+                       f.btnUnlinkAll.PerformClick()
+                       Assert.True(Ui.Pump(Function() f.dgFlexDevices.RowCount = 0))
+                       Answer(file)
+                       f.btnImportConfig.PerformClick()
+                       Assert.True(Ui.Pump(Function() f.dgFlexDevices.RowCount = 2))
+                       ' The test net: hosts from .10 of the unit's network, ids from 2, outputs from 9.
+                       Dim net As String = TempFile("test_net.bin")
+                       f.numTestSlavesCount.Value = 2
+                       Answer(net)
+                       f.btnCreateFlexnet.PerformClick()
+                       Answer(net)
+                       f.btnImportConfig.PerformClick()
                        Assert.True(Ui.Pump(Function() "127.0.0.11".Equals(f.dgFlexDevices.Rows(1).Cells(5).Value)))
-                       Assert.Equal("17 - 18 (2)", f.dgFlexDevices.Rows(1).Cells(7).Value)
+                       Assert.Equal("17 - 24 (8)", f.dgFlexDevices.Rows(1).Cells(7).Value)
                        Assert.True(Slaves().All(Function(s) s.missing))
                    Finally
                        neo.foSetUnlinkAllFlexnetDevices()
@@ -490,7 +533,7 @@ Public Class ZonesTests
                 f.btnResetStats.PerformClick()
                 Assert.True(Ui.Pump(Function() "1".Equals(grid.Rows(2).Cells(3).Value)))
                 Dim links As NEO240EN() = Ui.Field(f, "neoExtensions")
-                f.Close()
+                Ui.Invoke(f, "OnKeyDown", New KeyEventArgs(Keys.Escape))
                 Assert.False(links(0).Connected)
             End Sub))
     End Sub

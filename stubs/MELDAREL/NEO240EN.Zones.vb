@@ -684,11 +684,9 @@ Namespace MELDAREL.Device
             unit.Changed(NEO_DATA_VERSIONS.Am_neoFLEX_2_00, NEO_DATA_VERSIONS.GroupsData)
         End Sub
 
-        Private linkRounds As UInteger
         Private linkMonitor() As sNEO240EN_FLEXNET_LINK_MONITOR_NODE
 
         Public Sub foClearFlexnetPingMonitor()
-            linkRounds = 0
             linkMonitor = Nothing
         End Sub
 
@@ -700,7 +698,6 @@ Namespace MELDAREL.Device
             If Device Is Nothing OrElse unit.Config.flexnetSlaves Is Nothing Then Return
             Dim n As Integer = unit.Config.flexnetSlaves.Length
             If linkMonitor Is Nothing OrElse linkMonitor.Length <> n + 1 Then linkMonitor = New sNEO240EN_FLEXNET_LINK_MONITOR_NODE(n) {}
-            linkRounds += 1UI
             For i = 0 To n
                 Dim answers As Boolean = If(i = 0, unit.Master OrElse unit.MasterUnit IsNot Nothing, Not unit.Config.flexnetSlaves(i - 1).missing)
                 With linkMonitor(i)
