@@ -70,8 +70,9 @@ End Class
 Public Class MainForm2Tests
     Inherits MainWindowTests
 
-    ''' <summary>MainForm2 as the start opens it, connected to the unit and Ready.</summary>
+    ''' <summary>MainForm2 as the start opens it, connected to the factory-fresh unit and Ready.</summary>
     Private Shared Function Started() As NEOAPP.MainForm2
+        Ui.FreshUnit().pClose()
         Dim form As New NEOAPP.MainForm2
         form.Show()
         form.textIP.Text = Ui.UNIT_IP

@@ -4,8 +4,9 @@ Imports MELDAREL.Device
 Public Class MainFormTALDEZATests
     Inherits MainWindowTests
 
-    ''' <summary>MainFormTALDEZA as the start opens it, connected to the unit and Ready.</summary>
+    ''' <summary>MainFormTALDEZA as the start opens it, connected to the factory-fresh unit and Ready.</summary>
     Private Shared Function Started() As NEOAPP.MainFormTALDEZA
+        Ui.FreshUnit().pClose()
         Dim form As New NEOAPP.MainFormTALDEZA
         form.Show()
         form.textIP.Text = Ui.UNIT_IP
