@@ -324,33 +324,6 @@ Public Class EventsTests
                End Sub)
     End Sub
 
-    ''' <summary>
-    ''' Answers the modal boxes the window opens next, in turn: a DialogResult answers a MessageBox
-    ''' (its text goes to Shown), a path is typed in a file dialog's name box, then Save / Open is pressed.
-    ''' </summary>
-    Private Shared Sub Answer(ParamArray answers() As Object)
-        Dim queue As New Queue(Of Object)(answers)
-        Dim last As Form = Nothing
-        Dim t As New Timer With {.Interval = 50}
-        AddHandler t.Tick, Sub()
-                               Dim f As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Modal AndAlso x IsNot last)
-                               If f Is Nothing Then Return
-                               last = f
-                               Dim a As Object = queue.Dequeue()
-                               If queue.Count = 0 Then t.Dispose()
-                               If TypeOf a Is DialogResult Then
-                                   Shown.Add(CStr(Ui.Field(f, "msgbox_text")))
-                                   f.DialogResult = CType(a, DialogResult)
-                               Else
-                                   f.Controls.OfType(Of ComboBox).Last(Function(c) c.GetType Is GetType(ComboBox)).Text = CStr(a)
-                                   f.Controls.OfType(Of Button).First(Function(b) b.Text = "Save" OrElse b.Text = "Open").PerformClick()
-                               End If
-                           End Sub
-        t.Start()
-    End Sub
-
-    Private Shared ReadOnly Shown As New List(Of String)
-
     <Fact>
     Public Sub ExportsResetsAndImportsTheEventConfigurationThroughItsButtons()
         Ui.Run(Sub()
@@ -366,7 +339,7 @@ Public Class EventsTests
                    f.btnTEST_Encoder.PerformClick()
                    Assert.Equal(IO.File.ReadAllText(file), IO.File.ReadAllText(encoded))
                    f.lbTriggerType.SelectedIndex = 6
-                   Shown.Clear()
+                   Ui.Shown.Clear()
                    Answer(DialogResult.OK)
                    f.btnFactoryReset.PerformClick()
                    Assert.True(Ui.Pump(Function() grids().Length = 0))
@@ -378,7 +351,7 @@ Public Class EventsTests
                    Assert.True(Ui.Pump(Function() f.datagridEvents.RowCount = 1))
                    Assert.Equal(before, grids())
                    Assert.Equal({"You are about to clear all existing events and restore factory configuration. Confirm?", "Invalid events file",
-                                 "You are about to overwrite all existing events with new configuration file. Confirm?"}, Shown)
+                                 "You are about to overwrite all existing events with new configuration file. Confirm?"}, Ui.Shown)
                End Sub)
     End Sub
 

@@ -69,6 +69,34 @@ Public Module Ui
         Pump(Function() False, seconds)
     End Sub
 
+    ''' <summary>The texts of the message boxes Answer has answered.</summary>
+    Public ReadOnly Shown As New List(Of String)
+
+    ''' <summary>
+    ''' Answers the modal boxes the window opens next, in turn: a DialogResult answers a message box
+    ''' (its text goes to Shown), a path is typed in a file dialog's name box, then Save / Open is pressed.
+    ''' </summary>
+    Public Sub Answer(ParamArray answers() As Object)
+        Dim queue As New Queue(Of Object)(answers)
+        Dim last As Form = Nothing
+        Dim t As New System.Windows.Forms.Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               Dim f As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Modal AndAlso x IsNot last)
+                               If f Is Nothing Then Return
+                               last = f
+                               Dim a As Object = queue.Dequeue()
+                               If queue.Count = 0 Then t.Dispose()
+                               If TypeOf a Is DialogResult Then
+                                   Shown.Add(CStr(Field(f, "msgbox_text")))
+                                   f.DialogResult = CType(a, DialogResult)
+                               Else
+                                   f.Controls.OfType(Of ComboBox).Last(Function(c) c.GetType Is GetType(ComboBox)).Text = CStr(a)
+                                   f.Controls.OfType(Of Button).First(Function(b) b.Text = "Save" OrElse b.Text = "Open").PerformClick()
+                               End If
+                           End Sub
+        t.Start()
+    End Sub
+
     ''' <summary>A driver connected to the unit at that address, with its data read.</summary>
     Public Function Connect(Optional ip As String = UNIT_IP) As NEO240EN
         Dim neo As New NEO240EN

@@ -23,30 +23,6 @@ Public Class ZonesTests
         Ui.Invoke(grid, "OnCellContentClick", New DataGridViewCellEventArgs(col, row))
     End Sub
 
-    ''' <summary>
-    ''' Answers the modal boxes the next click opens, in turn: a DialogResult answers a message box,
-    ''' a path is typed in a file dialog, then Save / Open is pressed.
-    ''' </summary>
-    Private Shared Sub Answer(ParamArray answers() As Object)
-        Dim queue As New Queue(Of Object)(answers)
-        Dim last As Form = Nothing
-        Dim t As New Timer With {.Interval = 50}
-        AddHandler t.Tick, Sub()
-                               Dim f As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Modal AndAlso x IsNot last)
-                               If f Is Nothing Then Return
-                               last = f
-                               Dim a As Object = queue.Dequeue()
-                               If queue.Count = 0 Then t.Dispose()
-                               If TypeOf a Is DialogResult Then
-                                   f.DialogResult = CType(a, DialogResult)
-                               Else
-                                   f.Controls.OfType(Of ComboBox).Last(Function(c) c.GetType Is GetType(ComboBox)).Text = CStr(a)
-                                   f.Controls.OfType(Of Button).First(Function(b) b.Text = "Save" OrElse b.Text = "Open").PerformClick()
-                               End If
-                           End Sub
-        t.Start()
-    End Sub
-
     Private Shared Function TempFile(name As String) As String
         Dim p As String = Path.Combine(Path.GetTempPath, "neoapp-zones-" & Guid.NewGuid.ToString("N").Substring(0, 8))
         Directory.CreateDirectory(p)
