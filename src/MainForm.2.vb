@@ -85,6 +85,8 @@ opret:
             lineas(i).Visible = False
         Next
 
+        ' The window starts as a Disconnect leaves it: an unconnected device object (see btnConectar_Click).
+        neo = New MELDAREL.Device.NEO240EN
         LoadConfig()
         Iniciado = True
     End Sub

@@ -1,5 +1,3 @@
-Imports MELDAREL.Device
-
 Partial Public Class MainForm2
     Inherits System.Windows.Forms.Form
 
@@ -20,6 +18,8 @@ Partial Public Class MainForm2
         secForm = newForm
         newForm.TopLevel = False
         newForm.FormBorderStyle = Windows.Forms.FormBorderStyle.None
+        ' AutoSize against Dock Fill lays out without end under Mono (formGPIO sets AutoSize).
+        newForm.AutoSize = False
         newForm.Dock = DockStyle.Fill
         Panel1.Controls.Add(newForm)
         newForm.Show()
@@ -89,7 +89,7 @@ Partial Public Class MainForm2
             conectado = False
         Else
             If neo.Connected Then
-                If neo.OnDate(NEO240EN.NEO_DATA_VERSIONS.ALL) Then
+                If neo.OnDate(MELDAREL.Device.NEO240EN.NEO_DATA_VERSIONS.ALL) Then
                     labelConnected.Text = "Ready"
                     labelConnected.ForeColor = Color.Green
                     If showDeviceInfoPending Then

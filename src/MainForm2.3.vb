@@ -302,6 +302,7 @@ Partial Public Class MainForm2
 
     Private Sub btnClearErrorLog_Click(sender As Object, e As EventArgs) Handles btnClearErrorLog.Click
         ' Reset the time
+        If (neo Is Nothing) Then Exit Sub
         If (neo.Connected = False) Then Exit Sub
         Call SetLastActionTime()
         Dim formLog As New formLogViewer(neo, Me.Location, True)
@@ -315,7 +316,7 @@ Partial Public Class MainForm2
         saveF.Filter = "Log files (*.txt)|*.txt|All files (*.*)|*.*"
         saveF.FilterIndex = 1
         If saveF.ShowDialog = Windows.Forms.DialogResult.OK Then
-            If (neo.Connected = True) And (textLogs.Text Is Nothing = False) Then
+            If (Not neo Is Nothing) AndAlso (neo.Connected = True) And (textLogs.Text Is Nothing = False) Then
                 File.WriteAllText(saveF.FileName, textLogs.Text)
             End If
         End If
@@ -335,9 +336,9 @@ Partial Public Class MainForm2
 
         ' === Download the log and put into the application ===
         If Path.GetExtension(logFileName) = ".log" Then
-            ' Looking for "user.log" file and reading directly into textBox
+            ' Looking for a ".log" file and reading directly into textBox
             textLogs.Text = ""
-            ' A "user.log" file is shown line by line with no decoding. The third line appears as
+            ' A ".log" file is shown line by line with no decoding. The third line appears as
             ' "#003 -> ...".
             strR = File.ReadAllLines(logFileName)
             For i = 1 To strR.Length

@@ -344,7 +344,7 @@ SinConfiguracion:
                 For Each addr In selDiscoveredAddr
                     For option1 As Integer = 0 To dgDiscovered.Rows.Count - 1
                         If dgDiscovered.Rows(option1).Cells(0).Value = addr Then
-                            dgDiscovered.Rows(option1).Cells(0).Selected = True
+                            dgDiscovered.Rows(option1).Selected = True
                         End If
                     Next
                 Next
@@ -464,7 +464,7 @@ SinConfiguracion:
             End If
         End If
 
-        If bForceUpdate Then UpdatePanel()
+        If bForceUpdate Then need2UpdatePanel = True
         nInstCellValueChanged = False
     End Sub
 

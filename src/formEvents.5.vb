@@ -55,8 +55,7 @@ Partial Public Class formEvents
                     Dim numGpio As Byte
                     If bEdit And lbTrigFreeGPIO.SelectedIndex < 0 Then
                         ' When editing without a new GPIO choice, the number is taken from the
-                        ' first element of the selected row's second cell, at characters 1 and 2
-                        ' of its trimmed text.
+                        ' selected row's second cell, at characters 1 and 2 of its trimmed text.
                         numGpio = CByte(datagridTriggers.SelectedRows(0).Cells(1).Value.ToString.Trim.Substring(1, 2))
                     Else
                         numGpio = CByte(lbTrigFreeGPIO.SelectedItem.ToString.Trim.Substring(1, 2))

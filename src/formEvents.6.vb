@@ -58,8 +58,7 @@ Partial Public Class formEvents
             If lbActionsSequence.Items.Count > 1 And lbActionsSequence.SelectedIndex > 0 Then 'more than one location left, ok
                 aux = lbActionsSequence.SelectedIndex - 1
                 ' Inserting one slot above pushes the original down. With A,B,C and B selected the
-                ' list becomes B,A,B,C, and the RemoveAt below expects SelectedIndex to point at
-                ' the original, now at 2.
+                ' list becomes B,A,B,C, and the RemoveAt below removes the original, now at aux + 2.
                 lbActionsSequence.Items.Insert(aux, lbActionsSequence.SelectedItem)
                 lbActionsSequence.Items.RemoveAt(aux + 2)
                 lbActionsSequence.SelectedIndex = aux

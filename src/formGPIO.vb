@@ -122,7 +122,7 @@ Partial Public Class formGPIO
         textoHighColor = Red
         textoLowColor = Blue
         ' Closing the window turns the GPIO sync off; opening it turns it back on.
-        neo.SetParameterSyncEnable(NEO240EN.NEO_DATA_VERSIONS.CLIENT_GPIO_DATA_VERSION, True)
+        If Not neo Is Nothing Then neo.SetParameterSyncEnable(NEO240EN.NEO_DATA_VERSIONS.CLIENT_GPIO_DATA_VERSION, True)
         Iniciado = True
     End Sub
 

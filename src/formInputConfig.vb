@@ -20,6 +20,9 @@ Public Class formInputConfig
         ControlesEQ.Add(New ArrayList From {eqBar6_filterType, eqBar6_gain, eqBar6_freq, eqBar6_boost, eqBar6_QSlope})
         ControlesEQ.Add(New ArrayList From {eqBar7_filterType, eqBar7_gain, eqBar7_freq, eqBar7_boost, eqBar7_QSlope})
         listPendingActions = New List(Of CONTROLS_CHANGED)
+        ' The controls hold the unit's values before Iniciado, so the band 1 that showing the
+        ' window queues is the unit's own.
+        RefrescaPantalla()
         ' The unit's values are shown at the first tick, without waiting for a change event.
         UpdateScreen = True
         Iniciado = True
@@ -99,9 +102,9 @@ Public Class formInputConfig
         AnnotateEvent(CONTROLS_CHANGED.EqEnable)
     End Sub
     ''' <summary>
-    ''' Only value changes queue a band: showing the window sends nothing.
+    ''' Visibility changes of band 1's combo and slider also queue EqBar1.
     ''' </summary>
-    Private Sub setEqBar(sender As System.Object, e As System.EventArgs) Handles eqBar1_boost.Scroll, eqBar2_boost.Scroll, eqBar3_boost.Scroll, eqBar4_boost.Scroll, eqBar5_boost.Scroll, eqBar6_boost.Scroll, eqBar7_boost.Scroll, eqBar1_filterType.SelectedIndexChanged, eqBar2_filterType.SelectedIndexChanged, eqBar3_filterType.SelectedIndexChanged, eqBar4_filterType.SelectedIndexChanged, eqBar5_filterType.SelectedIndexChanged, eqBar6_filterType.SelectedIndexChanged, eqBar7_filterType.SelectedIndexChanged, eqBar6_QSlope.ValueChanged, eqBar1_QSlope.ValueChanged, eqBar7_QSlope.ValueChanged, eqBar5_QSlope.ValueChanged, eqBar4_QSlope.ValueChanged, eqBar3_QSlope.ValueChanged, eqBar2_QSlope.ValueChanged, eqBar1_gain.ValueChanged, eqBar2_gain.ValueChanged, eqBar3_gain.ValueChanged, eqBar4_gain.ValueChanged, eqBar5_gain.ValueChanged, eqBar6_gain.ValueChanged, eqBar7_gain.ValueChanged, eqBar1_freq.ValueChanged, eqBar2_freq.ValueChanged, eqBar3_freq.ValueChanged, eqBar4_freq.ValueChanged, eqBar5_freq.ValueChanged, eqBar6_freq.ValueChanged, eqBar7_freq.ValueChanged
+    Private Sub setEqBar(sender As System.Object, e As System.EventArgs) Handles eqBar1_boost.Scroll, eqBar2_boost.Scroll, eqBar3_boost.Scroll, eqBar4_boost.Scroll, eqBar5_boost.Scroll, eqBar6_boost.Scroll, eqBar7_boost.Scroll, eqBar1_filterType.SelectedIndexChanged, eqBar2_filterType.SelectedIndexChanged, eqBar3_filterType.SelectedIndexChanged, eqBar4_filterType.SelectedIndexChanged, eqBar5_filterType.SelectedIndexChanged, eqBar6_filterType.SelectedIndexChanged, eqBar7_filterType.SelectedIndexChanged, eqBar6_QSlope.ValueChanged, eqBar1_QSlope.ValueChanged, eqBar7_QSlope.ValueChanged, eqBar5_QSlope.ValueChanged, eqBar4_QSlope.ValueChanged, eqBar3_QSlope.ValueChanged, eqBar2_QSlope.ValueChanged, eqBar1_gain.ValueChanged, eqBar2_gain.ValueChanged, eqBar3_gain.ValueChanged, eqBar4_gain.ValueChanged, eqBar5_gain.ValueChanged, eqBar6_gain.ValueChanged, eqBar7_gain.ValueChanged, eqBar1_freq.ValueChanged, eqBar2_freq.ValueChanged, eqBar3_freq.ValueChanged, eqBar4_freq.ValueChanged, eqBar5_freq.ValueChanged, eqBar6_freq.ValueChanged, eqBar7_freq.ValueChanged, eqBar1_filterType.VisibleChanged, eqBar1_boost.VisibleChanged
         If Not Iniciado Or RefrescandoPantalla Then Exit Sub
         If neo Is Nothing OrElse Not neo.Connected Then Exit Sub
 

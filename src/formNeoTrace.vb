@@ -121,6 +121,8 @@ Public Class formNeoTrace
         Dim timestamp As String = now.ToString("h:mm:ss") & ", " & now.Millisecond.ToString("D3") & " ms"
         dgTraces.Rows.Add(New Object() {trace_num, timestamp, ip, trace})
         Me.dgTraces.FirstDisplayedScrollingRowIndex = trace_num - 1
+        ' Mono stores FirstDisplayedScrollingRowIndex without scrolling; a current cell scrolls there.
+        Me.dgTraces.CurrentCell = Me.dgTraces.Rows(trace_num - 1).Cells(0)
     End Sub
 
     Private Sub btnReset_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnReset.Click

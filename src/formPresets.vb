@@ -185,7 +185,7 @@ Public Class formPresets
             Dim i As Byte
             For i = 0 To datagridPresets.RowCount - 1
                 If datagridPresets.Rows(i).Cells(0).Value = guardaSelected Then
-                    datagridPresets.Rows(i).Cells(0).Selected = True
+                    datagridPresets.Rows(i).Selected = True
                     Exit For
                 End If
             Next

@@ -16,7 +16,7 @@ Public Class formPrioInConfig
         parentLoc = loc
         prioTxSources = New ArrayList From {rbPrioNetTX_Input1, rbPrioNetTX_Input2, rbPrioNetTX_Input3, rbPrioNetTX_Input4, rbPrioNetTX_Input5, rbPrioNetTX_Input6, rbPrioNetTX_Input7, rbPrioNetTX_Input8}
         Iniciado = True
-        TimerRefresco.Start()
+        If Not neo Is Nothing Then TimerRefresco.Start()
     End Sub
     Private Iniciado As Boolean
     Private Automatico As Boolean

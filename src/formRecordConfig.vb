@@ -8,7 +8,7 @@ Public Class formRecordConfig
         Me.neo = neo
         parentLoc = loc
         Iniciado = True
-        TimerRefresco.Start()
+        If Not neo Is Nothing Then TimerRefresco.Start()
     End Sub
     Private Iniciado As Boolean
     Private Automatico As Boolean

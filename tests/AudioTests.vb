@@ -121,11 +121,13 @@ Public Class AudioTests
     <Fact>
     Public Sub InputEqualizerBandsReachTheUnitAndShowBack()
         WithUnit(Ui.EXTENSION_IP, Sub(neo, reader)
+                                      reader.foSetEqBar(1, 2, 1, True, NEO240EN.BAR_EQ_TYPE.lowShelf, 2000, 3, 1, 1.5F, False)
+                                      Ui.Pump(Function() neo.NeoConfig.adau.inProc(1).eq_bar(0).freq = 2000)
                                       Dim f = OpenInput(neo)
-                                      ' Opening the window leaves the unit's bands as they were.
+                                      ' Opening the window (which sends band 1 as shown) leaves the unit's bands as they were.
                                       Ui.Wait(1)
-                                      Assert.Equal(NEO240EN.BAR_EQ_TYPE.peakingEQ, CType(Adau(reader).inProc(1).eq_bar(0).type, NEO240EN.BAR_EQ_TYPE))
-                                      Assert.Equal(CDec(Adau(reader).inProc(1).eq_bar(0).freq), f.eqBar1_freq.Value)
+                                      Assert.Equal(NEO240EN.BAR_EQ_TYPE.lowShelf, CType(Adau(reader).inProc(1).eq_bar(0).type, NEO240EN.BAR_EQ_TYPE))
+                                      Assert.Equal(2000D, f.eqBar1_freq.Value)
                                       f.eqEnable.Checked = True
                                       f.eqBar3_filterType.SelectedIndex = 1
                                       f.eqBar3_freq.Value = 500
@@ -434,6 +436,12 @@ Public Class AudioTests
                                  reader.foSetVolume(2, 1, 0, False)
                                  Ui.Pump(Function() neo.NeoConfig.adau.outProc(0).vol = 0)
                                  SelectRow(f, PresetRow(f, "Quieter"))
+                                 f.btnLoadSelected.PerformClick()
+                                 Assert.True(Ui.Pump(Function() Adau(reader).outProc(0).vol = -50))
+                                 ' The chosen row stays chosen after the refresh a change brings.
+                                 reader.foSetVolume(2, 1, -10, False)
+                                 Ui.Pump(Function() neo.NeoConfig.adau.outProc(0).vol = -10)
+                                 Ui.Wait(0.5)
                                  f.btnLoadSelected.PerformClick()
                                  Assert.True(Ui.Pump(Function() Adau(reader).outProc(0).vol = -50))
                                  SelectRow(f, f.datagridPresets.Rows(0))

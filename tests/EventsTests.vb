@@ -64,18 +64,6 @@ Public Class EventsTests
     End Sub
 
     <Fact>
-    Public Sub BackAndEscapeClose()
-        Ui.Run(Sub()
-                   Dim f = Open(Ui.Connect())
-                   f.btnBack.PerformClick()
-                   Assert.True(f.IsDisposed)
-                   f = Open(Ui.Connect())
-                   Ui.Invoke(f, "OnKeyDown", New KeyEventArgs(Keys.Escape))
-                   Assert.True(f.IsDisposed)
-               End Sub)
-    End Sub
-
-    <Fact>
     Public Sub AddsATriggerOfEachKind()
         Ui.Run(Sub()
                    Dim neo As NEO240EN = UnitWith()

@@ -235,6 +235,20 @@ Public Class MainForm2Tests
     End Sub
 
     <Fact>
+    Public Sub WithNoUnitTheLogButtonsDoNothingAndTheWindowsOpenEmpty()
+        RunMain(Sub()
+                Dim form As New NEOAPP.MainForm2
+                form.Show()
+                form.btnClearErrorLog.PerformClick()
+                Modal(Sub() form.btnSaveErrorLog.PerformClick())
+                form.btnGPIOConfig.PerformClick()
+                form.Button1.PerformClick()
+                Ui.Wait(0.5)
+                Assert.IsType(Of NEOAPP.formRecordConfig)(Assert.Single(form.Panel1.Controls))
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub PanelButtonsShowOneWindowInThePanel()
         RunMain(Sub()
                 Dim form = Started()

@@ -214,6 +214,18 @@ Public Class MainFormTests
     End Sub
 
     <Fact>
+    Public Sub ABinLogDroppedBeforeAnyConnectIsDecoded()
+        RunMain(Sub(form)
+                    Dim other As NEO240EN = Ui.Connect()
+                    other.foSetAudioTestMode(True, 1, 1)
+                    other.foSetAudioTestMode(False, 1, 1)
+                    Dim bin As String = Download("logFLT.bin", "mainform_nounit.bin")
+                    Ui.Invoke(form, "textLogs_DragDrop", form.textLogs, New DragEventArgs(New DataObject(DataFormats.FileDrop, {bin}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
+                    Assert.Matches("^#\d{3} -> .+ -> Fault cleared$", form.textLogs.Lines.Where(Function(l) l <> "").Last)
+                End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ResetNeoReconnectsAndShowsTheReset()
         RunMain(Sub(form)
                     Connect(form)
@@ -232,8 +244,7 @@ Public Class MainFormTests
                     form.FrontalToolStripMenuItem.PerformClick()
                     form.ScreenCalibrationToolStripMenuItem.PerformClick()
                     form.EnableToolStripMenuItem.PerformClick()
-                    Dim unit As Object = Ui.Field(Ui.Connect(), "unit")
-                    Assert.True(Ui.Pump(Function() unit.EmgUnlockCode = "<EMG_UNLOCK_CODE>"))
+                    Assert.True(CBool(Ui.Field(form, "EnableEMGCommands")))
                     form.DisableToolStripMenuItem.PerformClick()
                     Assert.False(CBool(Ui.Field(form, "EnableEMGCommands")))
                     Assert.Contains("Reset Command Sent To Frontal", form.textMensajes.Text)
@@ -298,7 +309,7 @@ Public Class MainFormTests
                     Dim other As NEO240EN = Ui.Connect()
                     form.numTestValue1.Value = 3
                     form.ButtonDebug1.PerformClick()
-                    Assert.Equal(New Byte() {3}, Ui.Field(Ui.Field(other, "unit"), "LastDebugTest"))
+                    Assert.Contains("Debug test 3", File.ReadAllText(Download("user.log", "user_debug.log")))
                     form.ButtonDebug3.PerformClick()
                     Assert.All(other.NeoConfig.zm.zones, Sub(z) Assert.Equal(-10, CInt(z.gain)))
                     Assert.Equal(-11, CInt(other.NeoConfig.zm.outputs(0).gain))

@@ -343,6 +343,9 @@ Public Class ToolsTests
                        Assert.True(Ui.Pump(Function() form.dgTraces.RowCount = 1))
                        Assert.Equal("127.0.0.1", CStr(form.dgTraces.Rows(0).Cells(2).Value).Trim)
                        Assert.StartsWith("ping from NEO240EN", CStr(form.dgTraces.Rows(0).Cells(3).Value))
+                       ' The table scrolls to the newest trace.
+                       For i = 1 To 30 : form.btnPing.PerformClick() : Next
+                       Assert.True(Ui.Pump(Function() form.dgTraces.RowCount = 31 AndAlso form.dgTraces.VerticalScrollingOffset > 0))
                        form.btnReset.PerformClick()
                        Assert.Equal(0, form.dgTraces.RowCount)
                    Finally
@@ -421,8 +424,9 @@ Public Class ToolsTests
                    Dim form As formSimeEmulation = OpenSime()
                    form.numNeoSource.Value = 5
                    form.btnRouteNeoSource.PerformClick()
-                   Assert.Equal({5US, 5US}, neo.NeoConfig.zm.zones.Take(2).Select(Function(z) z.effectiveSource).ToArray)
+                   Assert.True(Ui.Pump(Function() form.dgZones.Rows(0).Cells(3).Value = 5 AndAlso form.dgZones.Rows(1).Cells(3).Value = 5))
                    form.btnUnroute.PerformClick()
+                   Assert.True(Ui.Pump(Function() form.dgZones.Rows(1).Cells(3).Value = 2))
                    form.btnBack.PerformClick()
                End Sub)
     End Sub

@@ -459,10 +459,7 @@ Namespace MELDAREL.Device
 
 #Region " Event manager commands "
 
-        Private subscriptionEnd As Date
-
         Public Sub EventManagerActivateSubscription(ByVal seconds As Integer)
-            subscriptionEnd = Date.Now.AddSeconds(seconds)
         End Sub
 
         Private Sub EventsChanged(what As String)

@@ -83,10 +83,7 @@ Namespace MELDAREL.Device
 
 #Region " Audio messages "
 
-        Private recordsSubscriptionEnd As Date
-
         Public Sub AudioRecordsActivateSubscription(ByVal seconds As Integer)
-            recordsSubscriptionEnd = Date.Now.AddSeconds(seconds)
         End Sub
 
         Private Sub RecordsChanged(what As String)
@@ -158,14 +155,12 @@ Namespace MELDAREL.Device
             Dim r As SimulatedUnit.AudioRecord = Record(id)
             If r Is Nothing Then Return
             unit.Config.systemStatus.Record_Playing = True
-            unit.PlayingRecord = CStr(id)
             SystemChanged("Playing audio message " & id, NEO_DATA_VERSIONS.DATA_VER_DEVICE_INFO)
         End Sub
 
         Public Sub foSetAudioRecordStop()
             If Device Is Nothing OrElse Not unit.Config.systemStatus.Record_Playing Then Return
             unit.Config.systemStatus.Record_Playing = False
-            unit.PlayingRecord = Nothing
             SystemChanged("Audio message stopped", NEO_DATA_VERSIONS.DATA_VER_DEVICE_INFO)
         End Sub
 
@@ -323,15 +318,11 @@ Namespace MELDAREL.Device
         ''' <summary>Writes bytes into a register of one of the two DSPs (ADAU).</summary>
         Public Sub foSetWriteAdauRegister(ByVal dsp As Byte, ByVal address As UShort, ByVal data() As Byte)
             If Device Is Nothing OrElse (dsp <> 1 AndAlso dsp <> 2) OrElse data Is Nothing OrElse data.Length = 0 Then Return
-            For i = 0 To data.Length - 1
-                unit.AdauRegisters(dsp - 1)((address + i) And &HFFFF) = data(i)
-            Next
             unit.AddLog("ADAU " & dsp & " register " & address.ToString("X4") & " written: " & String.Join(" ", data.Select(Function(b) b.ToString("X2"))))
         End Sub
 
         Public Sub foSetEjecutaPruebaDebug(ByVal test() As Byte)
             If Device Is Nothing OrElse test Is Nothing Then Return
-            unit.LastDebugTest = CType(test.Clone, Byte())
             unit.AddLog("Debug test " & String.Join(" ", test))
             unit.SendTrace("debug test " & String.Join(" ", test))
         End Sub
@@ -379,10 +370,8 @@ Namespace MELDAREL.Device
         End Class
 
         Public ReadOnly Records As New SortedDictionary(Of String, AudioRecord)(StringComparer.Ordinal)
-        Public PlayingRecord As String
         Public TestRxBundle As UShort
         Public ReadOnly EtxRegisters(127) As Byte
-        Public ReadOnly AdauRegisters()() As Byte = {New Byte(65535) {}, New Byte(65535) {}}
 
         Friend Sub FactoryTools()
             Records.Clear()

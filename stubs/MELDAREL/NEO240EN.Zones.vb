@@ -756,7 +756,7 @@ Namespace MELDAREL.Device
             mute = ZoneOf(zone).mute
         End Sub
 
-        ''' <summary>The zone's own source and the Sime source routed over it (0 when none).</summary>
+        ''' <summary>The zone's local source (the routed one while a local route is on) and the Sime source routed over it (0 when none).</summary>
         Public Sub foGetZoneSource(ByVal zone As UShort, ByRef localSource As UShort, ByRef simeSource As UShort)
             Dim s As sT_ZONE_STATUS = ZoneOf(zone)
             localSource = s.source
@@ -764,7 +764,7 @@ Namespace MELDAREL.Device
             Dim z As SimulatedUnit = Zm()
             If z Is Nothing OrElse s.effectiveSource = s.source Then Return
             Dim i As Integer = Array.FindIndex(z.Config.zm.sources_cn, Function(c) c.id = s.effectiveSource AndAlso c.hidden)
-            If i >= 0 Then simeSource = z.Config.zm.sources_cn(i).simeId
+            If i >= 0 Then simeSource = z.Config.zm.sources_cn(i).simeId Else localSource = s.effectiveSource
         End Sub
 
         Public Sub foGetZoneExtraInfo(ByVal zone As UShort, ByRef name As String, ByRef desc As String)
@@ -934,8 +934,13 @@ Namespace MELDAREL.Device
                 Next
             End If
             RecomputeExtension()
-            ' Override outputs follow the emergency of their zones.
-            If Config.gpio.ovZone IsNot Nothing Then ReadGpio()
+            ' Override outputs follow the emergency of their zones; a new status is new GPIO data.
+            If Config.gpio.ovZone IsNot Nothing Then
+                Dim ovBefore() As Boolean = CType(Config.gpio.ovStatus.Clone, Boolean())
+                ReadGpio()
+                Dim v As Integer = NEO240EN.NEO_DATA_VERSIONS.CLIENT_GPIO_DATA_VERSION
+                If Not ovBefore.SequenceEqual(Config.gpio.ovStatus) Then Versions(v) = CShort((Versions(v) Mod Int16.MaxValue) + 1)
+            End If
         End Sub
 
         ''' <summary>An extension's view of its outputs, from its master's zone manager when linked.</summary>

@@ -36,7 +36,6 @@ Namespace MELDAREL.Device
         Private bound As Boolean
         Private isConnected As Boolean
         Private dataRead As Boolean
-        Private online As Boolean = True
         Private ReadOnly dll(SimulatedUnit.VERSIONS_COUNT - 1) As Int16
         Private ReadOnly syncEnabled(SimulatedUnit.VERSIONS_COUNT - 1) As Boolean
         Private ReadOnly pending As New List(Of Timer)
@@ -166,7 +165,6 @@ Namespace MELDAREL.Device
         End Sub
 
         Public Sub pSetOnline(ByVal value As Boolean)
-            online = value
         End Sub
 
         Public ReadOnly Property Connected As Boolean
@@ -233,11 +231,8 @@ Namespace MELDAREL.Device
             Return syncEnabled(version)
         End Function
 
-        ''' <summary>The unlock call for actions while EMG is active; the code is kept as given.</summary>
+        ''' <summary>The unlock call for actions while EMG is active; the code is taken as given.</summary>
         Public Sub EnableAllActionsWhenEMGActive(ByVal code As String, ByVal mode As Integer)
-            If Device Is Nothing Then Return
-            unit.EmgUnlockCode = code
-            unit.EmgActionsEnabled = (mode <> 0)
         End Sub
 
 #End Region

@@ -55,7 +55,6 @@ Namespace MELDAREL.Device
             success = 1
             RESULT_OK = 1
             NEO_RESULT_OK = 1
-            RESULT_BUSY = 2
         End Enum
 
         Public Structure sNEO240EN_SCREEN_SAVER

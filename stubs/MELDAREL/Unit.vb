@@ -32,9 +32,6 @@ Namespace MELDAREL.Device
         ''' <summary>The unit's logs, by the name of the file that holds each one.</summary>
         Public ReadOnly Logs As New Dictionary(Of String, List(Of NEO240EN.stNEO_LOG_ENTRY))(StringComparer.OrdinalIgnoreCase)
 
-        Public EmgUnlockCode As String
-        Public EmgActionsEnabled As Boolean
-        Public LastDebugTest() As Byte
 
         Private Shared units As Dictionary(Of String, SimulatedUnit)
         Private Shared ReadOnly unitsLock As New Object
