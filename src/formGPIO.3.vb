@@ -84,8 +84,9 @@ Partial Public Class formGPIO
         If (Not neo.OnDate(MELDAREL.Device.NEO240EN.NEO_DATA_VERSIONS.CLIENT_GPIO_DATA_VERSION)) Then Return
         ' Redrawn only when the unit's GPIO data changes, so a zone being typed is not overwritten.
         Static drawnVersion As Integer = -1
-        If (neo.pvdll(MELDAREL.Device.NEO240EN.NEO_DATA_VERSIONS.CLIENT_GPIO_DATA_VERSION) = drawnVersion) Then Return
-        drawnVersion = neo.pvdll(MELDAREL.Device.NEO240EN.NEO_DATA_VERSIONS.CLIENT_GPIO_DATA_VERSION)
+        Dim gpioVersion As Integer = neo.pvdll(MELDAREL.Device.NEO240EN.NEO_DATA_VERSIONS.CLIENT_GPIO_DATA_VERSION)
+        If (gpioVersion = drawnVersion) Then Return
+        drawnVersion = gpioVersion
         With neo.NeoConfig.gpio
             ' Automatico keeps the zone handler from sending back the values shown here.
             Automatico = True

@@ -54,6 +54,18 @@ Public MustInherit Class MainWindowTests
         Return texts
     End Function
 
+    ''' <summary>The main window (MainForm2 or MainFormTALDEZA) as the start opens it, connected to the factory-fresh unit and Ready.</summary>
+    Protected Shared Function Started(Of T As {Form, New})() As T
+        Ui.FreshUnit().pClose()
+        Dim form As New T
+        form.Show()
+        Dim named = Function(name As String) form.Controls.Find(name, True).Single()
+        named("textIP").Text = Ui.UNIT_IP
+        CType(named("btnConectar"), Button).PerformClick()
+        Assert.True(Ui.Pump(Function() named("labelConnected").Text = "Ready"))
+        Return form
+    End Function
+
     ''' <summary>The unit's user log, downloaded through another driver.</summary>
     Protected Shared Function UserLog() As String
         Dim neo As NEO240EN = Ui.Connect()
@@ -70,15 +82,8 @@ End Class
 Public Class MainForm2Tests
     Inherits MainWindowTests
 
-    ''' <summary>MainForm2 as the start opens it, connected to the factory-fresh unit and Ready.</summary>
     Private Shared Function Started() As NEOAPP.MainForm2
-        Ui.FreshUnit().pClose()
-        Dim form As New NEOAPP.MainForm2
-        form.Show()
-        form.textIP.Text = Ui.UNIT_IP
-        form.btnConectar.PerformClick()
-        Assert.True(Ui.Pump(Function() form.labelConnected.Text = "Ready"))
-        Return form
+        Return MainWindowTests.Started(Of NEOAPP.MainForm2)()
     End Function
 
     <Fact>

@@ -4,15 +4,8 @@ Imports MELDAREL.Device
 Public Class MainFormTALDEZATests
     Inherits MainWindowTests
 
-    ''' <summary>MainFormTALDEZA as the start opens it, connected to the factory-fresh unit and Ready.</summary>
     Private Shared Function Started() As NEOAPP.MainFormTALDEZA
-        Ui.FreshUnit().pClose()
-        Dim form As New NEOAPP.MainFormTALDEZA
-        form.Show()
-        form.textIP.Text = Ui.UNIT_IP
-        form.btnConectar.PerformClick()
-        Assert.True(Ui.Pump(Function() form.labelConnected.Text = "Ready"))
-        Return form
+        Return MainWindowTests.Started(Of NEOAPP.MainFormTALDEZA)()
     End Function
 
     <Fact>

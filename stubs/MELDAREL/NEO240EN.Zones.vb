@@ -938,8 +938,7 @@ Namespace MELDAREL.Device
             If Config.gpio.ovZone IsNot Nothing Then
                 Dim ovBefore() As Boolean = CType(Config.gpio.ovStatus.Clone, Boolean())
                 ReadGpio()
-                Dim v As Integer = NEO240EN.NEO_DATA_VERSIONS.CLIENT_GPIO_DATA_VERSION
-                If Not ovBefore.SequenceEqual(Config.gpio.ovStatus) Then Versions(v) = CShort((Versions(v) Mod Int16.MaxValue) + 1)
+                If Not ovBefore.SequenceEqual(Config.gpio.ovStatus) Then BumpVersion(NEO240EN.NEO_DATA_VERSIONS.CLIENT_GPIO_DATA_VERSION)
             End If
         End Sub
 

@@ -177,14 +177,17 @@ Namespace MELDAREL.Device
             End Select
         End Function
 
+        ''' <summary>A new value of one data version, without telling the clients.</summary>
+        Public Sub BumpVersion(v As NEO240EN.NEO_DATA_VERSIONS)
+            If v >= 0 AndAlso v < VERSIONS_COUNT Then Versions(v) = CShort((Versions(v) Mod Int16.MaxValue) + 1)
+        End Sub
+
         ''' <summary>
         ''' A change of the unit's data: bumps the versions it touches and tells every connected client.
         ''' </summary>
         Public Sub Changed(ParamArray touched() As NEO240EN.NEO_DATA_VERSIONS)
             For Each v In touched
-                If v >= 0 AndAlso v < VERSIONS_COUNT Then
-                    Versions(v) = CShort((Versions(v) Mod Int16.MaxValue) + 1)
-                End If
+                BumpVersion(v)
             Next
             UpdateStatus()
             RecomputeEvents()
