@@ -935,6 +935,7 @@ SinConfiguracion:
 
     Private Sub btnExportConf_Click(sender As System.Object, e As System.EventArgs) Handles btnExportConf.Click
 
+        If neo Is Nothing Then Exit Sub
         Dim sfd As New SaveFileDialog
         sfd.Filter = "Binary files (*.bin)|*.bin"
         sfd.FileName = ""
@@ -949,6 +950,7 @@ SinConfiguracion:
 
     Private Sub btnImportConf_Click(sender As System.Object, e As System.EventArgs) Handles btnImportConf.Click
 
+        If neo Is Nothing Then Exit Sub
         Dim ofd As New OpenFileDialog
         ofd.Filter = "Binary files (*.bin)|*.bin"
         ofd.FileName = ""
@@ -966,6 +968,7 @@ SinConfiguracion:
 
     Private Sub btnTestEncode_Click(sender As System.Object, e As System.EventArgs) Handles btnTestEncode.Click
 
+        If neo Is Nothing Then Exit Sub
         Dim sfd As New SaveFileDialog
         sfd.Filter = "Binary files (*.bin)|*.bin"
         sfd.FileName = "acsiEncoded.bin"

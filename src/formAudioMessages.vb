@@ -204,6 +204,7 @@ Saliendo:
     End Sub
 
     Private Sub btnSendFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSendFile.Click
+        If neo Is Nothing Then Exit Sub
         ' If the path does not exist, nothing is sent and no message is shown.
         If System.IO.File.Exists(Me.textFilePath.Text) Then
             Me.sendingFile = System.IO.Path.GetFileName(Me.textFilePath.Text)
@@ -253,10 +254,12 @@ Saliendo:
     End Sub
 
     Private Sub btnAbort_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAbort.Click
+        If neo Is Nothing Then Exit Sub
         neo.foUdpFileAbortTransfers()
     End Sub
 
     Private Sub menuItemClearInfo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuItemClearInfo.Click
+        If neo Is Nothing Then Exit Sub
         If Not neo.Connected Then Exit Sub
 
         If Me.dgMessages.SelectedRows Is Nothing Then Exit Sub
@@ -268,6 +271,7 @@ Saliendo:
     End Sub
 
     Private Sub menuItemSetAsEMG_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuItemSetAsEMG.Click
+        If neo Is Nothing Then Exit Sub
         If Not neo.Connected Then Exit Sub
 
         If Me.dgMessages.SelectedRows Is Nothing Then Exit Sub
@@ -277,6 +281,7 @@ Saliendo:
     End Sub
 
     Private Sub menuItemSetAsALM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuItemSetAsALM.Click
+        If neo Is Nothing Then Exit Sub
         If Not neo.Connected Then Exit Sub
 
         If Me.dgMessages.SelectedRows Is Nothing Then Exit Sub
@@ -286,6 +291,7 @@ Saliendo:
     End Sub
 
     Private Sub menuItemReadFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuItemReadFile.Click
+        If neo Is Nothing Then Exit Sub
         If Not neo.Connected Then Exit Sub
 
         If Me.dgMessages.SelectedRows Is Nothing Then Exit Sub
@@ -303,6 +309,7 @@ Saliendo:
     End Sub
 
     Private Sub menuItemPlayFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuItemPlayFile.Click
+        If neo Is Nothing Then Exit Sub
         If Not neo.Connected Then Exit Sub
 
         If Me.dgMessages.SelectedRows Is Nothing Then Exit Sub
@@ -314,6 +321,7 @@ Saliendo:
     Private Sub menuItemClearFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuItemClearFile.Click
         Dim serial As String
 
+        If neo Is Nothing Then Exit Sub
         If Not neo.Connected Then Exit Sub
 
         If Me.dgMessages.SelectedRows Is Nothing Then Exit Sub
@@ -355,6 +363,7 @@ Saliendo:
     End Sub
 
     Private Sub menuItemStop_Click(sender As Object, e As EventArgs) Handles menuItemStop.Click
+        If neo Is Nothing Then Exit Sub
         neo.foSetAudioRecordStop()
     End Sub
 End Class

@@ -216,6 +216,7 @@ Partial Public Class formEvents
         'Actualiza el tamanyo restante
         txtExprRemainingSize.Text = (64 - ConvertText2Cond(txtExprBuilding.Text).Length).ToString
 
+        If neo Is Nothing Then Exit Sub
         'Cambia el color del texto del panle de expresiones en funcion de la validez de la Expresion
         If neo.fCheckValidCondition(ConvertText2Cond(txtExprBuilding.Text), False) Then
             txtExprBuilding.ForeColor = Color.Black

@@ -766,6 +766,7 @@ Partial Public Class formEvents
 
         'Clear Triggers
 
+        If neo Is Nothing Then Exit Sub
         If sender.Equals(btnClearAllTriggers) Then
             neo.foSetClearAllTriggers()
         ElseIf sender.Equals(btnClearSelTrigger) Then

@@ -21,6 +21,7 @@ Partial Public Class formEvents
 
         Dim arrDOW As Byte() = Nothing
 
+        If neo Is Nothing Then Return
         ' When the device is not connected, the click does nothing.
         If Not neo.Connected Then Return
 
@@ -232,6 +233,7 @@ Partial Public Class formEvents
         condString = txtExprBuilding.Text.Trim
         ' An empty expression sends nothing, for both add and edit.
         If condString.Length < 1 Then Return
+        If neo Is Nothing Then Return
         If sender.Equals(btnEditCondition) Then
             'check selection
             If datagridConditions.Rows Is Nothing Then Return
@@ -250,6 +252,7 @@ Partial Public Class formEvents
 
     Private Sub btnClearCond_Click(sender As System.Object, e As System.EventArgs) Handles btnClearSelCond.Click, btnClearAllCond.Click
 
+        If neo Is Nothing Then Return
         If sender.Equals(btnClearAllCond) Then
             neo.foSetClearAllConditions()
 
@@ -268,6 +271,7 @@ Partial Public Class formEvents
 
     Private Sub btnClearActions_Click(sender As System.Object, e As System.EventArgs) Handles btnClearSelAction.Click, btnClearAllActions.Click
 
+        If neo Is Nothing Then Return
         If sender.Equals(btnClearAllActions) Then
             neo.foSetClearAllActions()
 
@@ -297,6 +301,7 @@ Partial Public Class formEvents
         Dim si As UShort
 
 
+        If neo Is Nothing Then Return
         If sender.Equals(btnEditAction) Then
 
             'check selection
@@ -622,6 +627,7 @@ Partial Public Class formEvents
     End Sub
 
     Private Sub btnClearEvents_Click(sender As System.Object, e As System.EventArgs) Handles btnClearSelEvents.Click, btnClearAllEvents.Click
+        If neo Is Nothing Then Return
         If sender.Equals(btnClearAllEvents) Then
             neo.foSetClearAllEvents()
         Else

@@ -217,11 +217,11 @@ Partial Public Class formEvents
     End Sub
     Private Sub datagridEvents_MouseDoubleClick(sender As Object, e As MouseEventArgs) Handles datagridEvents.MouseDoubleClick
         Dim aux As Byte
+        If neo Is Nothing Then Return
         If neo.Connected = False Then Return
         If datagridEvents.SelectedRows Is Nothing Then Return
         If datagridEvents.SelectedRows.Count <= 0 Then Return
         If datagridEvents.Rows.Count <= 0 Then Return
-        If neo Is Nothing Then Return
         If neo.NeoConfig.events.eInstalled Is Nothing Then Return
         aux = datagridEvents.SelectedRows.Item(0).Cells(0).Value
         ' Double-click toggles the event: it is launched unless its id appears in eInExecution,
@@ -239,8 +239,8 @@ Partial Public Class formEvents
 
     Private Sub btnTEST_Encoder_Click(sender As Object, e As EventArgs) Handles btnTEST_Encoder.Click
         Dim aux As Collection, finestra As SaveFileDialog
-        If neo.Connected = False Then Return
         If neo Is Nothing Then Return
+        If neo.Connected = False Then Return
         finestra = New SaveFileDialog With {.FileName = String.Empty, .InitialDirectory = events_working_path, .Filter = "Binary files (*.bin)|*.bin"}
         ' Suggests a fixed file name in place of the empty one set above.
         finestra.FileName = "eventTest.bin"

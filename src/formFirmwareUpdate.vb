@@ -31,6 +31,7 @@ Public Class formFirmwareUpdate
     Private Sub btnSendFirmware_Click(sender As System.Object, e As System.EventArgs) Handles btnSendFirmware.Click
         ' Nothing happens until Iniciado is set.
         If Not Iniciado Then Exit Sub
+        If neo Is Nothing Then Exit Sub
 
         If OpenFileDialog1.ShowDialog <> Windows.Forms.DialogResult.OK Then Exit Sub
 
@@ -49,12 +50,14 @@ Public Class formFirmwareUpdate
             Exit Sub
         End If
 
+        If neo Is Nothing Then Exit Sub
         If neo.foSetNEOFirmwareUpdate(Path.GetFileName(textFirmName.Text), False)("state") <> 1 Then
             ShowMessage("ERROR: can't send firmware to NEO")
         End If
     End Sub
 
     Private Sub btnAbort_Click(sender As Object, e As System.EventArgs) Handles btnAbort.Click
+        If neo Is Nothing Then Exit Sub
         neo.foUdpFileAbortTransfers()
     End Sub
 
@@ -79,7 +82,7 @@ Public Class formFirmwareUpdate
 
         Else
             ShowMessage("")
-            neo.foUdpFileWriteToPICSD(path)
+            If neo IsNot Nothing Then neo.foUdpFileWriteToPICSD(path)
         End If
         tx = False
 
@@ -104,7 +107,7 @@ Public Class formFirmwareUpdate
             ShowMessage("ERROR: file name too long")
         Else
             ShowMessage("")
-            neo.foUdpFileReadFromPICSD(fn, "", "")
+            If neo IsNot Nothing Then neo.foUdpFileReadFromPICSD(fn, "", "")
         End If
         tx = False
     End Sub
@@ -139,7 +142,7 @@ Public Class formFirmwareUpdate
             ShowMessage("ERROR: file doesn't exist")
         Else
             ShowMessage("")
-            neo.foUdpFileWriteToETXSD(path)
+            If neo IsNot Nothing Then neo.foUdpFileWriteToETXSD(path)
         End If
         tx = False
     End Sub
@@ -160,7 +163,7 @@ Public Class formFirmwareUpdate
             ShowMessage("ERROR: file name too long")
         Else
             ShowMessage("")
-            neo.foUdpFileReadFromETXSD(fn, "", "")
+            If neo IsNot Nothing Then neo.foUdpFileReadFromETXSD(fn, "", "")
         End If
         tx = False
     End Sub
@@ -181,7 +184,7 @@ Public Class formFirmwareUpdate
             ShowMessage("ERROR: file name too long")
         Else
             ShowMessage("")
-            neo.foUdpFileDeleteFromETXSD(fn)
+            If neo IsNot Nothing Then neo.foUdpFileDeleteFromETXSD(fn)
         End If
         tx = False
     End Sub
@@ -202,7 +205,7 @@ Public Class formFirmwareUpdate
             ShowMessage("ERROR: file name too long")
         Else
             ShowMessage("")
-            neo.foUdpFileDeleteFromPICSD(fn)
+            If neo IsNot Nothing Then neo.foUdpFileDeleteFromPICSD(fn)
         End If
         tx = False
     End Sub
@@ -302,6 +305,7 @@ Public Class formFirmwareUpdate
             Exit Sub
         End If
 
+        If neo Is Nothing Then Exit Sub
         If neo.foSetNEOFirmwareUpdate(s(0), True)("state") <> 1 Then
             ShowMessage("ERROR: can't send firmware to NEO")
         End If

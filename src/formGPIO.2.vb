@@ -21,13 +21,13 @@ Partial Public Class formGPIO
     Private Sub btnBack_Click(sender As Object, e As EventArgs) Handles btnBack.Click
         ' GPIO parameter sync is switched off before the window closes. Escape does the same, so
         ' any new way of closing this form should too.
-        neo.SetParameterSyncEnable(NEO240EN.NEO_DATA_VERSIONS.CLIENT_GPIO_DATA_VERSION, False)
+        If neo IsNot Nothing Then neo.SetParameterSyncEnable(NEO240EN.NEO_DATA_VERSIONS.CLIENT_GPIO_DATA_VERSION, False)
         Me.Close()
     End Sub
 
     Private Sub form_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Escape Then
-            neo.SetParameterSyncEnable(NEO240EN.NEO_DATA_VERSIONS.CLIENT_GPIO_DATA_VERSION, False)
+            If neo IsNot Nothing Then neo.SetParameterSyncEnable(NEO240EN.NEO_DATA_VERSIONS.CLIENT_GPIO_DATA_VERSION, False)
             Me.Close()
         End If
     End Sub
@@ -61,7 +61,7 @@ Partial Public Class formGPIO
         End If
 
         ' send data to neo
-        If neo.Connected Then
+        If neo IsNot Nothing AndAlso neo.Connected Then
             neo.foSetGPIOPinConfig(pin, dir, value, False)
         End If
     End Sub

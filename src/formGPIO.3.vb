@@ -29,7 +29,7 @@ Partial Public Class formGPIO
             labelsVal(dPin - 1).Text = textoHigh
             labelsVal(dPin - 1).ForeColor = textoHighColor
         End If
-        If (neo.Connected) Then neo.foSetGPIOPinConfig(dPin, dIn, dValue, False)
+        If neo IsNot Nothing AndAlso neo.Connected Then neo.foSetGPIOPinConfig(dPin, dIn, dValue, False)
     End Sub
 
     Private Sub numOv1Zone_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles numOv8Zone.ValueChanged, numOv7Zone.ValueChanged, numOv6Zone.ValueChanged, numOv4Zone.ValueChanged, numOv5Zone.ValueChanged, numOv3Zone.ValueChanged, numOv2Zone.ValueChanged, numOv1Zone.ValueChanged

@@ -32,7 +32,7 @@ Public Class formMeasurements
     Private Sub btnBack_Click(sender As Object, e As EventArgs) Handles btnBack.Click
         ' Vumeter reading is stopped before the form closes, and the Escape key takes the same
         ' path.
-        neo.foGetStopVumetersRead()
+        If neo IsNot Nothing Then neo.foGetStopVumetersRead()
         Close()
     End Sub
 
@@ -41,7 +41,7 @@ Public Class formMeasurements
     ''' </summary>
     Private Sub form_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Escape Then
-            Me.neo.foGetStopVumetersRead()
+            If Me.neo IsNot Nothing Then Me.neo.foGetStopVumetersRead()
             Me.Close()
         End If
     End Sub
@@ -328,13 +328,13 @@ Public Class formMeasurements
         Me.measurementEnable = True
         ' Go sends 100 and Stop sends 0, the same argument that Timer1_Tick sends on each tick
         ' while measuring.
-        Me.neo.foGetAmpSupervisionData(100)
+        If Me.neo IsNot Nothing Then Me.neo.foGetAmpSupervisionData(100)
     End Sub
 
     Private Sub btnStop_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnStop.Click
         Me.MuestraMensajeInfo("Measurements Disabled")
         Me.measurementEnable = False
-        Me.neo.foGetAmpSupervisionData(0)
+        If Me.neo IsNot Nothing Then Me.neo.foGetAmpSupervisionData(0)
     End Sub
 
     ''' <summary>

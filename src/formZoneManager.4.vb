@@ -68,7 +68,7 @@ Partial Public Class formZoneManager
         ' The buttons are disabled before the guard, so undo always leaves no pending-edit state.
         btnConfirmAssignation.Enabled = False
         btnUndoChanges.Enabled = False
-        If dgZonesBuilder.SelectedRows Is Nothing Then Exit Sub
+        If dgZonesBuilder.SelectedRows.Count = 0 Then Exit Sub
         Dim selectedID As UInt16
         If UInt16.TryParse(dgZonesBuilder.SelectedRows(0).Cells(0).Value, selectedID) Then UpdateOutputsAssignationDatagrid(selectedID)
     End Sub

@@ -240,13 +240,30 @@ Public Class MainForm2Tests
     End Sub
 
     <Fact>
-    Public Sub WithNoUnitTheLogButtonsDoNothingAndTheWindowsOpenEmpty()
+    Public Sub WithNoUnitTheWindowsWorkAndCloseAndABinLogIsDecoded()
         RunMain(Sub()
+                Dim neo As NEO240EN = Ui.Connect()
+                neo.foSetAudioTestMode(True, 1, 1)
+                neo.foSetAudioTestMode(False, 1, 1)
+                Dim bin As String = Path.Combine(Path.GetTempPath, "mainform2_nounit.bin")
+                File.Delete(bin)
+                neo.foUdpFileReadFromETXSD("logFLT.bin", Path.GetTempPath, bin)
+                Assert.True(Ui.Pump(Function() File.Exists(bin)))
                 Dim form As New NEOAPP.MainForm2
                 form.Show()
                 form.btnClearErrorLog.PerformClick()
                 Modal(Sub() form.btnSaveErrorLog.PerformClick())
+                form.btnAmpMeas.PerformClick()
+                Dim measurements = Application.OpenForms.OfType(Of NEOAPP.formMeasurements).Single()
+                measurements.btnGo.PerformClick()
+                measurements.btnBack.PerformClick()
+                Assert.True(measurements.IsDisposed)
                 form.btnGPIOConfig.PerformClick()
+                CType(form.Panel1.Controls(0), NEOAPP.formGPIO).btnBack.PerformClick()
+                Assert.Empty(form.Panel1.Controls)
+                form.tabInfoPanel.SelectedTab = form.tabLogs
+                Modal(Sub() form.btnReadErrorLog.PerformClick(), Sub(viewer) Ui.Invoke(viewer, "ReadLogFromFile", bin))
+                Assert.Matches("^#\d{3} -> .+ -> Fault cleared$", form.textLogs.Lines.Where(Function(l) l <> "").Last)
                 form.Button1.PerformClick()
                 Ui.Wait(0.5)
                 Assert.IsType(Of NEOAPP.formRecordConfig)(Assert.Single(form.Panel1.Controls))

@@ -410,7 +410,7 @@ Namespace MELDAREL.Device
         ''' Reads a downloaded log back into stNEO_LOG_ENTRY items (1-based); Nothing when the file is
         ''' missing or not in the log format.
         ''' </summary>
-        Public Function foLogDecode(ByVal file As String) As Collection
+        Public Shared Function foLogDecode(ByVal file As String) As Collection
             If String.IsNullOrEmpty(file) OrElse Not IO.File.Exists(file) Then Return Nothing
             Dim lines() As String = IO.File.ReadAllLines(file)
             If lines.Length = 0 OrElse lines(0) <> LOG_HEADER Then Return Nothing
