@@ -68,13 +68,7 @@ Public MustInherit Class MainWindowTests
 
     ''' <summary>The unit's user log, downloaded through another driver.</summary>
     Protected Shared Function UserLog() As String
-        Dim neo As NEO240EN = Ui.Connect()
-        Dim file As String = Path.Combine(Path.GetTempPath, "mainwindows_user.log")
-        IO.File.Delete(file)
-        neo.foUdpFileReadFromETXSD("user.log", Path.GetTempPath, file)
-        Assert.True(Ui.Pump(Function() IO.File.Exists(file)))
-        neo.pClose()
-        Return IO.File.ReadAllText(file)
+        Return File.ReadAllText(Ui.Download("user.log", "mainwindows_user.log"))
     End Function
 
 End Class
@@ -245,10 +239,7 @@ Public Class MainForm2Tests
                 Dim neo As NEO240EN = Ui.Connect()
                 neo.foSetAudioTestMode(True, 1, 1)
                 neo.foSetAudioTestMode(False, 1, 1)
-                Dim bin As String = Path.Combine(Path.GetTempPath, "mainform2_nounit.bin")
-                File.Delete(bin)
-                neo.foUdpFileReadFromETXSD("logFLT.bin", Path.GetTempPath, bin)
-                Assert.True(Ui.Pump(Function() File.Exists(bin)))
+                Dim bin As String = Ui.Download("logFLT.bin", "mainform2_nounit.bin")
                 Dim form As New NEOAPP.MainForm2
                 form.Show()
                 form.btnClearErrorLog.PerformClick()

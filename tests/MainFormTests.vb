@@ -53,15 +53,6 @@ Public Class MainFormTests
         Assert.True(Ui.Pump(Function() form.labelConnected.Text = "Ready"))
     End Sub
 
-    ''' <summary>Downloads one of the unit's logs into the temp folder, under the local name given.</summary>
-    Private Shared Function Download(logName As String, localName As String) As String
-        Dim local As String = Path.Combine(Path.GetTempPath, localName)
-        File.Delete(local)
-        Ui.Connect().foUdpFileReadFromETXSD(logName, Path.GetTempPath, local)
-        Assert.True(Ui.Pump(Function() File.Exists(local)))
-        Return local
-    End Function
-
     <Fact>
     Public Sub TheAddressIsCheckedConnectsWithEnterAndIsKeptForTheNextStart()
         RunMain(Sub(form)

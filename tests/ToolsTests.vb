@@ -446,11 +446,7 @@ Public Class ToolsTests
                    form.textValue.Text = "12 3;abc-"
                    Assert.Equal(Color.Black, form.textValue.ForeColor)
                    form.btnSend.PerformClick()
-                   Dim file As String = Path.Combine(Path.GetTempPath, "tools_user.log")
-                   If IO.File.Exists(file) Then IO.File.Delete(file)
-                   neo.foUdpFileReadFromETXSD("user.log", "", file)
-                   Assert.True(Ui.Pump(Function() IO.File.Exists(file)))
-                   Assert.Contains("ADAU 2 register 0010 written: 12 03 0A BC", IO.File.ReadAllText(file))
+                   Assert.Contains("ADAU 2 register 0010 written: 12 03 0A BC", IO.File.ReadAllText(Ui.Download("user.log", "tools_user.log")))
                End Sub)
     End Sub
 

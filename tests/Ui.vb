@@ -113,6 +113,17 @@ Public Module Ui
         Return neo
     End Function
 
+    ''' <summary>Downloads one of the unit's logs into the temp folder, under the local name given.</summary>
+    Public Function Download(logName As String, localName As String) As String
+        Dim local As String = IO.Path.Combine(IO.Path.GetTempPath, localName)
+        IO.File.Delete(local)
+        Dim neo As NEO240EN = Connect()
+        neo.foUdpFileReadFromETXSD(logName, IO.Path.GetTempPath, local)
+        Assert.True(Pump(Function() IO.File.Exists(local)))
+        neo.pClose()
+        Return local
+    End Function
+
     ''' <summary>A private field of a window (its device object, flags, lists).</summary>
     Public Function Field(target As Object, name As String) As Object
         Dim t As Type = target.GetType
