@@ -45,10 +45,10 @@ Partial Public Class MainForm
         clrV2Form = New System.DateTime(1970, 1, 1, 0, 0, 0)
         clrV2Form = clrV2Form.AddSeconds(secondsSince1970)
         Dim tmeZn As TimeSpan = TimeZone.CurrentTimeZone.GetUtcOffset(clrV2Form)
-        ' Only the whole hours of the UTC offset are added, so the local time of the stamp is
-        ' shifted by hours only.
-        clrV2Form = clrV2Form.AddHours(tmeZn.Hours)
+        ' The full UTC offset, hours and minutes, is added to give the local time of the stamp.
+        clrV2Form = clrV2Form.Add(tmeZn)
 
+        s.Close()
         Return clrV2Form
 
 opret:
@@ -164,6 +164,7 @@ opret:
 
         Dim wInConfig As New formInputConfig(neo, numbr, Me.Location)
         wInConfig.ShowDialog()
+        wInConfig.Dispose()
         wInConfig = Nothing
 
     End Sub
@@ -200,6 +201,7 @@ opret:
 
         Dim wOutConfig As New formOutputConfig(neo, numbr, Me.Location)
         wOutConfig.ShowDialog()
+        wOutConfig.Dispose()
         wOutConfig = Nothing
 
     End Sub
