@@ -96,6 +96,7 @@ Partial Public Class MainForm
         For i = 12 To 15
             entradas(i).Visible = master Or extension8ch
             entradas_conf(i).Visible = master Or extension8ch
+            If Not (master Or extension8ch) Then entradas(i).Checked = False
         Next
 
         form_Master_Mode = master
