@@ -52,6 +52,7 @@ Partial Public Class MainFormTALDEZA
 
         Dim formInput As New formInputConfig(neo, conf, MyClass.Location)
         formInput.ShowDialog()
+        formInput.Dispose()
         formInput = Nothing
 
     End Sub
@@ -81,6 +82,7 @@ Partial Public Class MainFormTALDEZA
 
         Dim formOutput As New formOutputConfig(neo, conf, Me.Location)
         formOutput.ShowDialog()
+        formOutput.Dispose()
         formOutput = Nothing
 
     End Sub
@@ -98,6 +100,7 @@ Partial Public Class MainFormTALDEZA
     Private Sub btnSupervision_Click(sender As Object, e As EventArgs) Handles btnSupervision.Click
         Dim formSupervision As New formSupervisionConfig(neo, Me.Location)
         formSupervision.ShowDialog()
+        formSupervision.Dispose()
     End Sub
 
     ''' <summary>
@@ -123,7 +126,7 @@ Partial Public Class MainFormTALDEZA
     Private Sub btnGPIOConfig_Click(sender As System.Object, e As System.EventArgs) Handles btnGPIOConfig.Click
         Dim formGPIO As New formGPIO(neo, Me.Location)
         formGPIO.ShowDialog()
-        formGPIO.Close()
+        formGPIO.Dispose()
         formGPIO = Nothing
     End Sub
 
@@ -164,6 +167,7 @@ Partial Public Class MainFormTALDEZA
         On Error Resume Next
         Dim formAudio As New formAudioMessages(neo, Me.Location)
         formAudio.ShowDialog()
+        formAudio.Dispose()
     End Sub
 
     Private Sub ButtonSystem_Click(sender As Object, e As EventArgs) Handles btnSystem.Click
@@ -220,6 +224,7 @@ Partial Public Class MainFormTALDEZA
     Private Sub btnSerialPorts_Click(sender As Object, e As EventArgs) Handles btnSerialPorts.Click
         Dim formSerial As New formSerialPorts(neo, Me.Location)
         formSerial.ShowDialog()
+        formSerial.Dispose()
         formSerial = Nothing
     End Sub
 #End Region
