@@ -166,7 +166,7 @@ Public Class myFlexnetSlaveInfoTable
     ''' Used only as an index into the data version arrays, so both arrays need at least 42 entries.
     ''' </summary>
     Private DATA_VERSION_EXTENSION_ZM As UInt16 = 41
-    Private lastDataVersion As Int16 = 0
+    Private lastDataVersion As Int16 = -1
     Private deviceIp As String = String.Empty
 
     Public ReadOnly Property Location() As Point
@@ -231,7 +231,7 @@ Public Class myFlexnetSlaveInfoTable
         End If
 
         neo = New MELDAREL.Device.NEO240EN()
-        lastDataVersion = 0
+        lastDataVersion = -1
         Dim connMsg As Collection = neo.foConnect(extension_ip, 60000, False)
         ' Only state 1 counts as connected. On any other state the device object is released, and
         ' Connected then returns False.
@@ -281,6 +281,7 @@ Public Class myFlexnetSlaveInfoTable
                 ' Fourteen blanks, one per column. False is used for the check box columns.
                 dgInfo.Rows(i).SetValues(New Object() {"", "", False, False, False, "", "", False, "", "", "", False, "", ""})
             Next
+            lastDataVersion = -1
             Return
         End If
 
@@ -291,6 +292,7 @@ Public Class myFlexnetSlaveInfoTable
             For i = 0 To dgInfo.Rows.Count - 1
                 dgInfo.Rows(i).SetValues(New Object() {"", "", False, False, False, "", "", False, "", "", "", False, "", ""})
             Next
+            lastDataVersion = -1
             Return
         Else
             titleLabel.Text = "Connected to NEO_Extension with IP " & deviceIp
