@@ -117,7 +117,7 @@ COM_Exit:
         ' confirmar que la tabla está disponible
         If dgRegistersTable.Rows Is Nothing Then Exit Sub
 
-        Dim num_str As String = dgRegistersTable.Rows(e.RowIndex).Cells(colNewVal.Index).Value.ToUpper
+        Dim num_str As String = Convert.ToString(dgRegistersTable.Rows(e.RowIndex).Cells(colNewVal.Index).Value).ToUpper
         Dim value As Integer = 0
         Dim is_valid As Boolean = True
 
@@ -135,6 +135,10 @@ COM_Exit:
                 ' add digit
                 value = value << 4
                 value = value + "0123456789ABCDEF".IndexOf(num_str(i))
+                If value > 255 Then
+                    is_valid = False
+                    Exit For
+                End If
             End If
         Next
 
@@ -477,7 +481,7 @@ COM_Exit:
         Else
             If Me.dgVLANTable.Rows Is Nothing Then Exit Sub
             If Me.dgVLANTable.Rows.Count <= 0 Then Exit Sub
-            If Me.dgVLANTable.SelectedCells Is Nothing Then Exit Sub
+            If Me.dgVLANTable.SelectedCells Is Nothing OrElse Me.dgVLANTable.SelectedCells.Count = 0 Then Exit Sub
 
             Dim index As Integer
 
@@ -524,9 +528,8 @@ COM_Exit:
 
 
         For index = 0 To 4
+            ' Only the list changes: each panel keeps the port config currently shown on it.
             Me.port_forms(index).SetVlanList(vlans)
-            ' Each panel is loaded with the device's stored port config.
-            Me.port_forms(index).SetPortConfig(Me.neo.NeoConfig.etx_comm.ports(index))
         Next
 
     End Sub
