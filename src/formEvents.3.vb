@@ -87,12 +87,12 @@ Partial Public Class formEvents
     End Sub
 
     Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer2.Tick
-        On Error Resume Next
+        On Error GoTo UpdateFailed
 
         'checks if the datas are already setup
         Static counter As Integer = 0
 
-        If neo Is Nothing Or Not neo.Connected Then
+        If neo Is Nothing OrElse Not neo.Connected Then
             ToolStripStatusLabel1.Text = "Not connected"
             ' A disconnect or stale data marks the panel for a full reload once the data is
             ' current again.
@@ -127,6 +127,12 @@ Partial Public Class formEvents
                 counter += 1
             End If
         End If
+        Exit Sub
+
+UpdateFailed:
+        ' The panel is reloaded on the next tick.
+        ToolStripStatusLabel1.Text = "Update failed: " & Err.Description
+        needToUpdatePanel = True
     End Sub
 
     Private Sub GoToPageTriggers()
