@@ -89,7 +89,7 @@ Partial Public Class formEvents
         Next ac
 
         If i >= cbAAvailable.Items.Count Then i = 0
-        cbAAvailable.SelectedIndex = i
+        If cbAAvailable.Items.Count > 0 Then cbAAvailable.SelectedIndex = i
 
     End Sub
 
@@ -145,6 +145,7 @@ Partial Public Class formEvents
 
         For Each e In neo.NeoConfig.events.eInstalled
 
+            eventReturn = "Unknown"
             If e.ret = 1 Then eventReturn = "Single"
             If e.ret = 2 Then eventReturn = "In-out"
             If e.ret = 3 Then eventReturn = "Action"
