@@ -481,7 +481,8 @@ Partial Public Class formEvents
                     outputIndex = CType(numMsgRepetitions.Value, UInt16)
                 End If
                 ' The message is identified by the first two characters of the selected item. With
-                ' no message selected, SelectedItem is Nothing and this line throws.
+                ' no message selected, nothing is sent.
+                If cbMsgAvailable.SelectedItem Is Nothing Then Return
                 actionBytes = neo.fBuildActionPlayMsg(cbMsgAvailable.SelectedItem.ToString.Trim.Substring(0, 2), outputIndex)
 
             Case 8
