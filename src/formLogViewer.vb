@@ -230,7 +230,12 @@ Public Class formLogViewer
             If readingDone Then
                 If File.Exists(logFileName) Then
                     ' user.log is not decoded. The caller gets only its path.
+                    Err.Clear()
                     If String.Compare(Path.GetExtension(logFileName), ".log") <> 0 Then logEntries = neo.foLogDecode(logFileName)
+                    If Err.Number <> 0 Then
+                        readingLog = False
+                        MessageBox.Show(Err.Description, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    End If
                 End If
                 Me.Close()
             Else
