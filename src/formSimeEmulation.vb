@@ -66,10 +66,10 @@ Partial Public Class formSimeEmulation
 
         If e.ColumnIndex = 1 Then
             Dim zone As UShort = CUShort(Me.dgZones.Rows(e.RowIndex).Cells(0).Value)
-            Dim level As SByte = CSByte(Me.dgZones.Rows(e.RowIndex).Cells(e.ColumnIndex).Value)
+            Dim level As Integer = CInt(Me.dgZones.Rows(e.RowIndex).Cells(e.ColumnIndex).Value)
             ' Values outside -100..0 are not sent, and the cell keeps what was typed.
             If level >= -100 And level <= 0 Then
-                myNeo.foSetZoneVolume(zone, level, False)
+                myNeo.foSetZoneVolume(zone, CSByte(level), False)
                 ' This holds off queued zone refreshes for 500 ms, in EventProcessingTask.
                 lastVolumeSent = System.DateTime.Now
             End If
