@@ -21,12 +21,11 @@ Partial Public Class formSystem
         End If
     End Sub
     Private Sub btnSet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSet.Click
-        ' A field that is not a number or is above 255 makes Convert.ToByte throw; this skips just
-        ' that assignment, so that octet stays 0 and the rest are still sent.
-        On Error Resume Next
+        ' A field that is not a number or is above 255 makes Convert.ToByte throw; the user is told
+        ' and nothing is sent.
+        On Error GoTo badInput
 
-        ' Each array has four elements, indices 0 to 3, and all start at 0, which is the value any
-        ' skipped or failed conversion leaves behind.
+        ' Each array has four elements, indices 0 to 3, and all start at 0.
         Dim my_ip(3) As Byte
         Dim my_sm(3) As Byte
         Dim my_gw(3) As Byte
@@ -84,10 +83,14 @@ Partial Public Class formSystem
             my_dns(3) = Convert.ToByte(textDNS3.Text)
         End If
 
+        On Error Resume Next
         ' With no connection nothing is sent and nothing is shown to the user.
         If neo.Connected Then
             neo.foSetEthernetConfig(my_ip, my_sm, my_gw, my_dns, False)
         End If
+        Exit Sub
 
+badInput:
+        MessageBox.Show("Each address field must be a number from 0 to 255.")
     End Sub
 End Class
