@@ -74,16 +74,16 @@ Partial Public Class formSystem
 
         For i = 1 To dgDataVersions.ColumnCount - 1
             'NEO Row
-            dgDataVersions.Rows(1).Cells(i).Value = vNEO(i - 1).ToString
+            dgDataVersions.Rows(1).Cells(i).Value = If(i <= vNEO.Length, vNEO(i - 1).ToString, "")
 
             'DLL Row
-            dgDataVersions.Rows(2).Cells(i).Value = vDLL(i - 1).ToString
+            dgDataVersions.Rows(2).Cells(i).Value = If(i <= vDLL.Length, vDLL(i - 1).ToString, "")
             ' Only the DLL row is recoloured. It is reset to black on a match because cell styles
             ' persist between refreshes.
-            If vNEO(i - 1) <> vDLL(i - 1) Then
-                dgDataVersions.Rows(2).Cells(i).Style.ForeColor = Color.Red
-            Else
+            If i <= vNEO.Length AndAlso i <= vDLL.Length AndAlso vNEO(i - 1) = vDLL(i - 1) Then
                 dgDataVersions.Rows(2).Cells(i).Style.ForeColor = Color.Black
+            Else
+                dgDataVersions.Rows(2).Cells(i).Style.ForeColor = Color.Red
             End If
 
         Next i
