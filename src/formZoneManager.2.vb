@@ -56,6 +56,7 @@ Partial Public Class formZoneManager
 
 
         Dim hiddenSrc As Integer
+        Dim cnIdx As Integer = 0
         Dim hiddensourcesCount As UShort = 0
         Dim hiddensourcesActive As UShort = 0
 
@@ -76,15 +77,18 @@ Partial Public Class formZoneManager
             End If
             LabelHiddenSrcTotal.Text = "Hidden sources count = " & hiddensourcesCount.ToString
             LabelHiddenSrcActive.Text = "Hidden sources active = " & hiddensourcesActive.ToString
-            ' Each row appended after sourcesCount is paired with the sources_cn entry at the same
-            ' offset. Violet marks hidden, red marks linked and blue marks the rest. Enhancer and
+            ' Each row appended after sourcesCount is paired, in order, with the next sources_cn entry
+            ' below id 100. Violet marks hidden, red marks linked and blue marks the rest. Enhancer and
             ' equalizer (cells 3 and 4) were added as False for these rows, so they are greyed and
             ' made read-only.
             For hiddenSrc = sourcesCount To dgSources.Rows.Count - 1
-                If neo.NeoConfig.zm.sources_cn(hiddenSrc - sourcesCount).hidden Then
+                While neo.NeoConfig.zm.sources_cn(cnIdx).id >= 100
+                    cnIdx += 1
+                End While
+                If neo.NeoConfig.zm.sources_cn(cnIdx).hidden Then
                     dgSources.Rows(hiddenSrc).Cells(0).Style.ForeColor = Color.DarkViolet
                 Else
-                    If neo.NeoConfig.zm.sources_cn(hiddenSrc - sourcesCount).linked Then
+                    If neo.NeoConfig.zm.sources_cn(cnIdx).linked Then
                         dgSources.Rows(hiddenSrc).Cells(0).Style.ForeColor = Color.Red
                     Else
                         dgSources.Rows(hiddenSrc).Cells(0).Style.ForeColor = Color.Blue
@@ -94,6 +98,7 @@ Partial Public Class formZoneManager
                 dgSources.Rows(hiddenSrc).Cells(4).Style.BackColor = Color.LightGray
                 dgSources.Rows(hiddenSrc).Cells(3).ReadOnly = True
                 dgSources.Rows(hiddenSrc).Cells(4).ReadOnly = True
+                cnIdx += 1
 
             Next
         End If
@@ -324,23 +329,26 @@ fin: updatingTabs = False
 
         If cv Then Exit Sub
         cv = True
+        Try
 
-        Automatico = True
+            Automatico = True
 
 
-        UpdateSourcesOnPanel()
-        UpdateOutputsOnPanel()
-        UpdateZonesOnPanel()
+            UpdateSourcesOnPanel()
+            UpdateOutputsOnPanel()
+            UpdateZonesOnPanel()
 
-        UpdateSourcesBroadcastOnPanel()
+            UpdateSourcesBroadcastOnPanel()
 
-        UpdateBuilderTab()
+            UpdateBuilderTab()
 
-        AddMessage("Data Updated")
-        ' The pending flag is cleared only after every grid has been refilled.
-        need2UpdatePanel = False
-        Automatico = False
-        cv = False
+            AddMessage("Data Updated")
+            ' The pending flag is cleared only after every grid has been refilled.
+            need2UpdatePanel = False
+        Finally
+            Automatico = False
+            cv = False
+        End Try
 
     End Sub
 
