@@ -66,6 +66,7 @@ Partial Public Class MainForm
         If (neo.Connected = False) Then Return
         formAudioMessagesT = New formAudioMessages(neo, Me.Location)
         formAudioMessagesT.ShowDialog()
+        formAudioMessagesT.Dispose()
         formAudioMessagesT = Nothing
 
     End Sub

@@ -51,6 +51,7 @@ Partial Public Class MainForm2
         End If
         Dim f As New formInputConfig(neo, index, Me.Location)
         f.ShowDialog()
+        f.Dispose()
         f = Nothing
     End Sub
 
@@ -78,6 +79,7 @@ Partial Public Class MainForm2
         End If
         Dim f As New formOutputConfig(neo, index, Me.Location)
         f.ShowDialog()
+        f.Dispose()
         f = Nothing
     End Sub
 
@@ -97,6 +99,7 @@ Partial Public Class MainForm2
     Private Sub btnSupervision_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSupervision.Click
         Dim confSuper As New formSupervisionConfig(neo, Me.Location)
         confSuper.ShowDialog()
+        confSuper.Dispose()
     End Sub
 
     Private Sub recordOutConfig(sender As Object, e As EventArgs) Handles btnOutConf9.Click
@@ -151,6 +154,7 @@ Partial Public Class MainForm2
         On Error Resume Next
         Dim FormConfiguration As New formAudioMessages(neo, Me.Location)
         FormConfiguration.ShowDialog()
+        FormConfiguration.Dispose()
     End Sub
 
     Private Sub ButtonSystem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSystem.Click
