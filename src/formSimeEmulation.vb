@@ -191,7 +191,7 @@ Partial Public Class formSimeEmulation
             zones(i) = CUShort(row.Cells(0).Value)
             ' Steps are clamped to -100..0. For example, -100 - 1 gives -101, which is stored as
             ' -100; 0 + 1 gives 1, which is stored as 0.
-            levels(i) = CSByte(row.Cells(1).Value) + dir
+            levels(i) = CSByte(Math.Max(SByte.MinValue, Math.Min(SByte.MaxValue, CInt(row.Cells(1).Value) + dir)))
             If levels(i) < -100 Then
                 levels(i) = -100
             End If
