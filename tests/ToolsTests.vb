@@ -227,6 +227,9 @@ Public Class ToolsTests
                    form.dgRegistersTable.Rows(5).Cells(form.colNewVal.Index).Value = "0x1f"
                    Assert.Equal("0x1F", form.dgRegistersTable.Rows(5).Cells(form.colNewVal.Index).Value)
                    Assert.True(Ui.Pump(Function() value() = "0x1F"))
+                   ' Nine digits are refused, not wrapped round into a byte.
+                   form.dgRegistersTable.Rows(5).Cells(form.colNewVal.Index).Value = "100000005"
+                   Assert.Equal("<invalid value>", form.dgRegistersTable.Rows(5).Cells(form.colNewVal.Index).Value)
                End Sub)
     End Sub
 
@@ -413,6 +416,24 @@ Public Class ToolsTests
                    neo.foGetZoneSource(2, local, sime)
                    Assert.Equal(0US, sime)
                    Assert.True(Ui.Pump(Function() form.dgZones.Rows(1).Cells(4).Value = 0))
+                   form.btnBack.PerformClick()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SimeVolumeTypedOrSteppedReachesTheUnit()
+        Ui.Run(Sub()
+                   Dim neo As NEO240EN = Ui.FreshUnit()
+                   Dim form As formSimeEmulation = OpenSime()
+                   Dim volume As SByte
+                   form.dgZones.Rows(0).Cells(1).Value = "-20"
+                   neo.foGetZoneVolume(1, volume)
+                   Assert.Equal(-20, CInt(volume))
+                   ' A volume outside the signed-byte range is not sent, and a step from it is clamped.
+                   form.dgZones.Rows(0).Cells(1).Value = "500"
+                   form.btn1dBUp.PerformClick()
+                   neo.foGetZoneVolume(1, volume)
+                   Assert.Equal(0, CInt(volume))
                    form.btnBack.PerformClick()
                End Sub)
     End Sub
