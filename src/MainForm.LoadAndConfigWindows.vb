@@ -28,7 +28,7 @@ Partial Public Class MainForm
         ' GetCallingAssembly gives the assembly of the method that called this one, so the file
         ' read is the one holding that caller.
         Dim filePath As String = System.Reflection.Assembly.GetCallingAssembly().Location
-        Dim clrV2Form As DateTime
+        Dim linkerTime As DateTime
         Dim b(2047) As Byte
         Dim s As IO.Stream = Nothing
 
@@ -42,14 +42,14 @@ Partial Public Class MainForm
         Dim secondsSince1970 As Integer = BitConverter.ToInt32(b, i + 8)
 
         'Retrieving local times depending on the country
-        clrV2Form = New System.DateTime(1970, 1, 1, 0, 0, 0)
-        clrV2Form = clrV2Form.AddSeconds(secondsSince1970)
-        Dim tmeZn As TimeSpan = TimeZone.CurrentTimeZone.GetUtcOffset(clrV2Form)
+        linkerTime = New System.DateTime(1970, 1, 1, 0, 0, 0)
+        linkerTime = linkerTime.AddSeconds(secondsSince1970)
+        Dim utcOffset As TimeSpan = TimeZone.CurrentTimeZone.GetUtcOffset(linkerTime)
         ' The full UTC offset, hours and minutes, is added to give the local time of the stamp.
-        clrV2Form = clrV2Form.Add(tmeZn)
+        linkerTime = linkerTime.Add(utcOffset)
 
         s.Close()
-        Return clrV2Form
+        Return linkerTime
 
 opret:
         If Not s Is Nothing Then s.Close()
