@@ -54,7 +54,7 @@ Public Class formSerialPorts
         Dim dev As NEO240EN.sNEO240EN_VCC_DEVICE
         ' Only addresses 0 to 7 are offered. Device addresses outside that range appear in the
         ' grid but do not block any choice.
-        Dim isAddrInstapled(0 To 7) As Boolean
+        Dim isAddrInstalled(0 To 7) As Boolean
 
 
         ' Any error jumps to L0, which clears Automatico and leaves Need2UpdateForm set, so the
@@ -70,7 +70,7 @@ Public Class formSerialPorts
 
         selectedIndx = -1
         For index = 0 To 7
-            isAddrInstapled(index) = False
+            isAddrInstalled(index) = False
         Next
 
         ' If the requested data is not ready yet, Need2UpdateForm stays set and the refresh is
@@ -105,7 +105,7 @@ Public Class formSerialPorts
             For Each dev In neo.NeoConfig.vcc
                 dgVCC.Rows.Add(dev.addr, dev.zoneId, dev.info)
                 If (dev.addr >= 0 And dev.addr < 8) Then
-                    isAddrInstapled(dev.addr) = True
+                    isAddrInstalled(dev.addr) = True
                 End If
             Next
         End If
@@ -120,7 +120,7 @@ Public Class formSerialPorts
             selectedIndx = cbAddr.SelectedIndex
             cbAddr.Items.Clear()
             For index = 0 To 7
-                If (Not isAddrInstapled(index)) Then
+                If (Not isAddrInstalled(index)) Then
                     cbAddr.Items.Add(index)
                 End If
             Next

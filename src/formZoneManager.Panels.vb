@@ -133,7 +133,7 @@ Partial Public Class formZoneManager
     Private Sub UpdateOutputsOnPanel()
         Dim outputs_x As Integer = 0
         Dim outputs_y As Integer = 0
-        Dim outpu_li As Integer = 0
+        Dim outputsListIndex As Integer = 0
 
         If Not IsNothing(dgOutputs.SelectedCells) Then
             If dgOutputs.SelectedCells.Count > 0 Then
@@ -142,7 +142,7 @@ Partial Public Class formZoneManager
             End If
         End If
 
-        If Me.listOutputs.SelectedIndex >= 0 Then outpu_li = Me.listOutputs.SelectedIndex
+        If Me.listOutputs.SelectedIndex >= 0 Then outputsListIndex = Me.listOutputs.SelectedIndex
 
         dgOutputs.Rows.Clear()
         listOutputs.Items.Clear()
@@ -174,7 +174,7 @@ Partial Public Class formZoneManager
             dgOutputs.Rows(outputs_y).Cells(outputs_x).Selected = True
         End If
         ' The previous list index is kept only while the rebuilt list is still long enough.
-        If Me.listOutputs.Items.Count > outpu_li Then Me.listOutputs.SelectedIndex = outpu_li
+        If Me.listOutputs.Items.Count > outputsListIndex Then Me.listOutputs.SelectedIndex = outputsListIndex
     End Sub
 
     Private Sub UpdateZonesOnPanel()

@@ -20,7 +20,7 @@ Public Class formZoneManagerEx
 
     Private need2UpdatePanel As Boolean
     Private lastMessage As Date
-    Private currOuputsCount As UInt16
+    Private currOutputsCount As UInt16
 
     Private Sub formLoad(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Opens the window 20 px right of and 40 px below parentLoc.
@@ -67,7 +67,7 @@ Public Class formZoneManagerEx
         dgPrioConfig.Rows.Add(outputsCount)
         ' The stored count lets UpdatePanel rebuild the grids only when the device reports a
         ' different number of outputs.
-        currOuputsCount = outputsCount
+        currOutputsCount = outputsCount
         Automatico = False
     End Sub
 
@@ -89,7 +89,7 @@ Public Class formZoneManagerEx
 
         If neo.NeoConfig.zm_ex.outputs Is Nothing Then GoTo L0
 
-        If currOuputsCount <> neo.NeoConfig.zm_ex.outputs.Length Then
+        If currOutputsCount <> neo.NeoConfig.zm_ex.outputs.Length Then
             BuildDataGrids(neo.NeoConfig.zm_ex.outputs.Length)
             ' BuildDataGrids ends by clearing Automatico, so it is set again before the grids are
             ' filled.
