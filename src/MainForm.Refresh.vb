@@ -140,7 +140,11 @@ Partial Public Class MainForm
         static_LOCK_REFRESCO = True
 
         If last_event <> NEO_EVENTS.NONE Then
-            Select Case last_event
+            ' The event is taken and cleared before its box is shown, so one raised while the box
+            ' is open is kept for a later tick.
+            Dim shownEvent As NEO_EVENTS = last_event
+            last_event = NEO_EVENTS.NONE
+            Select Case shownEvent
                 Case NEO_EVENTS.TRANSFER_ERROR
                     MessageBox.Show("File transfer error", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Case NEO_EVENTS.TRANSFER_DENIED
@@ -158,9 +162,6 @@ Partial Public Class MainForm
                 Case NEO_EVENTS.FIRMWARE_UPDATE_ERROR
                     MessageBox.Show("Firmware update error occurred", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Select
-
-            ' The event is cleared only after it has been shown, so it is reported once.
-            last_event = NEO_EVENTS.NONE
         End If
 
 error0:

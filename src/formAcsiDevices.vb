@@ -245,6 +245,9 @@ SinConfiguracion:
         ' Set so that grid and combo events raised during the rebuild are ignored instead of being
         ' sent to the device.
         Automatico = True
+        ' A failing step jumps to L0, which releases both flags; need2UpdatePanel stays set, so the
+        ' next tick tries again.
+        On Error GoTo L0
 
 
         ' Guardamos los valores seleccionados
@@ -360,7 +363,7 @@ SinConfiguracion:
         ' of date.
         need2UpdatePanel = False
 
-        actualizando = False
+L0:     actualizando = False
         Automatico = False
 
     End Sub

@@ -184,9 +184,9 @@ L0:
         End If
 
 
-        If e.ColumnIndex = 6 Or e.ColumnIndex = 7 Then  'Src_bundle or src_channel
+        If e.ColumnIndex = 3 Or e.ColumnIndex = 4 Then  'Src_bundle or src_channel
             If Byte.TryParse(row.Cells(0).Value, iSrcId) Then
-                neo.foSetSourceExtraInfo(iSrcId, row.Cells(6).Value, row.Cells(7).Value)
+                neo.foEditCobranetSource(iSrcId, row.Cells(3).Value, row.Cells(4).Value, False)
                 Exit Sub
             End If
         End If

@@ -284,6 +284,14 @@ Public Class MainFormTests
                     drop()
                     Assert.True(Ui.Pump(Function() Dialogs.Contains("File transfer error")))
                     File.Delete(fw)
+                    ' An event raised while the box of an earlier one is open is shown after it.
+                    Answer = Sub(box)
+                                 Ui.Invoke(form, "FileTransferDenied")
+                                 box.Close()
+                             End Sub
+                    Ui.Invoke(form, "FirmwareUpdateResult", True)
+                    Assert.True(Ui.Pump(Function() Dialogs.Contains("File transfer denied")))
+                    Assert.Contains("Firmware update received OK", Dialogs)
                 End Sub)
     End Sub
 

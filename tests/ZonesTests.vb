@@ -313,6 +313,13 @@ Public Class ZonesTests
                 Assert.True(z.sources(0).mute)
                 Assert.False(z.sources(0).enhancer OrElse z.sources(0).equalizer)
                 Assert.True(Ui.Pump(Function() f.dgZoneInfo.Rows(0).Cells(1).Value = -8 AndAlso f.dgSourceInfo.Rows(0).Cells(2).Value = True))
+                master.foAddCobranetSource(20US, 3, "Remote", "", False)
+                master.foSetZoneRoute(1US, 9US, False)
+                Assert.True(Ui.Pump(Function() f.dgSourceInfo.Rows(0).Cells(0).Value = 9 AndAlso f.dgSourceInfo.Rows(0).Cells(3).Value = 20))
+                f.dgSourceInfo.Rows(0).Cells(3).Value = "21"
+                Dim cn = Zm().sources_cn.Single
+                Assert.Equal({21, 3}, {CInt(cn.cn_bundle), CInt(cn.cn_channel)})
+                Assert.Equal("Remote", cn.name)
             End Sub))
     End Sub
 
